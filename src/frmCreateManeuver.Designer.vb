@@ -1,0 +1,50 @@
+Partial Class frmCreateManeuver
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents optCoplanar_0 As System.Windows.Forms.RadioButton
+    Public WithEvents optTypeManeuver_2 As System.Windows.Forms.RadioButton
+    Public WithEvents optNoncoplanar_2 As System.Windows.Forms.RadioButton
+    Public WithEvents optNoncoplanar_1 As System.Windows.Forms.RadioButton
+    Public WithEvents optNoncoplanar_0 As System.Windows.Forms.RadioButton
+    Public WithEvents optTypeManeuver_1 As System.Windows.Forms.RadioButton
+    Public WithEvents optTypeManeuver_0 As System.Windows.Forms.RadioButton
+    Public WithEvents fraTypeManeuver As System.Windows.Forms.GroupBox
+    Public WithEvents txtStartDate As System.Windows.Forms.MaskedTextBox
+    Public WithEvents txtStartTime As System.Windows.Forms.MaskedTextBox
+    Public WithEvents lblTime As System.Windows.Forms.Label
+    Public WithEvents lblDate As System.Windows.Forms.Label
+    Public WithEvents fraTime As System.Windows.Forms.GroupBox
+    Public WithEvents cmbOldEccentricity As System.Windows.Forms.ComboBox
+    Public WithEvents cmbOldSemiMajor As System.Windows.Forms.ComboBox
+    Public WithEvents txtOldW As System.Windows.Forms.TextBox
+    Public WithEvents txtOldAnom As System.Windows.Forms.TextBox
+    Public WithEvents txtOldRAAN As System.Windows.Forms.TextBox
+    Public WithEvents txtOldI As System.Windows.Forms.TextBox
+    Public WithEvents txtOldE As System.Windows.Forms.TextBox
+    Public WithEvents txtOldA As System.Windows.Forms.TextBox
+    Public WithEvents cmbOldRAAN As System.Windows.Forms.ComboBox
+    Public WithEvents cmbOldAnomaly As System.Windows.Forms.ComboBox
+    Public WithEvents lblOldW As System.Windows.Forms.Label
+    Public WithEvents lblOldI As System.Windows.Forms.Label
+    Public WithEvents lblOldAUnits As System.Windows.Forms.Label
+    Public WithEvents lblDeg As System.Windows.Forms.Label
+    Public WithEvents lblRAANUnits As System.Windows.Forms.Label
+    Public WithEvents lblWUnits As System.Windows.Forms.Label
+    Public WithEvents lblAnomUnits As System.Windows.Forms.Label
+    Public WithEvents lblOldEUnits As System.Windows.Forms.Label
+    Public WithEvents fraOldElements As System.Windows.Forms.GroupBox
+    Public WithEvents optDirectionV_2 As System.Windows.Forms.RadioButton
+    Public WithEvents optDirectionV_1 As System.Windows.Forms.RadioButton
+    Public WithEvents optDirectionV_0 As System.Windows.Forms.RadioButton
+    Public WithEvents fraTypeDeltaV As System.Windows.Forms.GroupBox
+    Public WithEvents txtRadial As System.Windows.Forms.TextBox
+    Public WithEvents txtCross As System.Windows.Forms.TextBox
+    Public WithEvents txtAlong As System.Windows.Forms.TextBox
+    Public WithEvents lblRadialUnits As System.Windows.Forms.Label
+    Public WithEvents lblCrossUnits As System.Windows.Forms.Label
+    Public WithEvents lblAlongUnits As System.Windows.Forms.Label
+    Public WithEvents lblRadial As System.Windows.Forms.Label
+    Public WithEvents lblCross As System.Windows.Forms.Label
+    Public WithEvents lblAlong As System.Windows.Forms.Label
+    Public WithEvents fraDeltaV As System.Windows.Forms.GroupBox
+End Class

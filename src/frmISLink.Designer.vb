@@ -1,0 +1,56 @@
+Partial Class frmISLink
+  Inherits System.Windows.Forms.Form
+
+  Public WithEvents txtRLline_dB As System.Windows.Forms.TextBox
+  Public WithEvents txtRLline_perc As System.Windows.Forms.TextBox
+  Public WithEvents lblR_perc2 As System.Windows.Forms.Label
+  Public WithEvents lblRLline As System.Windows.Forms.Label
+  Public WithEvents lblR_dB2 As System.Windows.Forms.Label
+  Public WithEvents lblRLlineFactorSmall As System.Windows.Forms.Label
+  Public WithEvents zfrm_0 As System.Windows.Forms.GroupBox
+  Public WithEvents txtROtsys_NF As System.Windows.Forms.TextBox
+  Public WithEvents txtRLtmpr_NF As System.Windows.Forms.TextBox
+  Public WithEvents txtRLtmpr_K As System.Windows.Forms.TextBox
+  Public WithEvents txtRLtmpa_K As System.Windows.Forms.TextBox
+  Public WithEvents txtRLtmpa_NF As System.Windows.Forms.TextBox
+  Public WithEvents txtROtsys_K As System.Windows.Forms.TextBox
+  Public WithEvents lblR_NF3 As System.Windows.Forms.Label
+  Public WithEvents lblR_NF2 As System.Windows.Forms.Label
+  Public WithEvents lblRLtmpr As System.Windows.Forms.Label
+  Public WithEvents lblR_K2 As System.Windows.Forms.Label
+  Public WithEvents lblR_K1 As System.Windows.Forms.Label
+  Public WithEvents lblR_NF1 As System.Windows.Forms.Label
+  Public WithEvents lblR_K3 As System.Windows.Forms.Label
+  Public WithEvents lblROtsys As System.Windows.Forms.Label
+  Public WithEvents lblRLtmpAnt As System.Windows.Forms.Label
+  Public WithEvents zfrm_1 As System.Windows.Forms.GroupBox
+  Public WithEvents picRA As System.Windows.Forms.PictureBox
+  Public WithEvents txtRAabw As System.Windows.Forms.TextBox
+  Public WithEvents txtRAgain As System.Windows.Forms.TextBox
+  Public WithEvents txtRAeff As System.Windows.Forms.TextBox
+  Public WithEvents txtRAdia As System.Windows.Forms.TextBox
+  Public WithEvents cmbRAtype As System.Windows.Forms.ComboBox
+  Public WithEvents cmbRattMethod As System.Windows.Forms.ComboBox
+  Public WithEvents cmbRattMount As System.Windows.Forms.ComboBox
+  Public WithEvents cmbRcfgAnt As System.Windows.Forms.Button
+  Public WithEvents lblRattMethod As System.Windows.Forms.Label
+  Public WithEvents lblRattMount As System.Windows.Forms.Label
+  Public WithEvents frmRatt_1 As System.Windows.Forms.GroupBox
+  Public WithEvents lblR_perc1 As System.Windows.Forms.Label
+  Public WithEvents lblR_dB1 As System.Windows.Forms.Label
+  Public WithEvents lblRAgain As System.Windows.Forms.Label
+  Public WithEvents lblR_m As System.Windows.Forms.Label
+  Public WithEvents lblRAtype As System.Windows.Forms.Label
+  Public WithEvents lblRAeff_len As System.Windows.Forms.Label
+  Public WithEvents lblRAdia As System.Windows.Forms.Label
+  Public WithEvents lblR_deg1 As System.Windows.Forms.Label
+  Public WithEvents lblRAabw As System.Windows.Forms.Label
+  Public WithEvents zfrm_2 As System.Windows.Forms.GroupBox
+  Public WithEvents cmbSat_1 As System.Windows.Forms.ComboBox
+  Public WithEvents z_lbl_0 As System.Windows.Forms.Label
+  Public WithEvents fraPeer_1 As System.Windows.Forms.GroupBox
+  Public WithEvents cmbLPtype As System.Windows.Forms.ComboBox
+  Public WithEvents cmbLPmethod As System.Windows.Forms.ComboBox
+  Public WithEvents Label1 As System.Windows.Forms.Label
+  Public WithEvents lblLPmethod As System.Windows.Forms.Label
+End Class

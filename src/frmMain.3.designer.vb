@@ -1,0 +1,59 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picMap As System.Windows.Forms.PictureBox
+    Friend WithEvents displayRefresh As System.Windows.Forms.Timer
+    Friend WithEvents SimTrackBar As System.Windows.Forms.TrackBar
+    Public WithEvents dlgMainOpen As System.Windows.Forms.OpenFileDialog
+    Public WithEvents tmrSendData As System.Windows.Forms.Timer
+    Public WithEvents fraProject As System.Windows.Forms.GroupBox
+    Public WithEvents zlbl_18 As System.Windows.Forms.Label
+    Public WithEvents zlbl_17 As System.Windows.Forms.Label
+    Public WithEvents zlbl_16 As System.Windows.Forms.Label
+    Public WithEvents cmdQuit As System.Windows.Forms.RadioButton
+    Public WithEvents cmdOpen As System.Windows.Forms.RadioButton
+    Public WithEvents cmdSave As System.Windows.Forms.RadioButton
+    Public WithEvents zlbl_3 As System.Windows.Forms.Label
+    Public WithEvents zlbl_5 As System.Windows.Forms.Label
+    Public WithEvents zlbl_4 As System.Windows.Forms.Label
+    Public WithEvents zlbl_2 As System.Windows.Forms.Label
+    Public WithEvents cmdNew As System.Windows.Forms.RadioButton
+    Public WithEvents zlbl_7 As System.Windows.Forms.Label
+    Public WithEvents cmdDisplaySet As System.Windows.Forms.Button
+    Friend WithEvents txt_date_debut As System.Windows.Forms.DateTimePicker
+    Public WithEvents lblDate As System.Windows.Forms.Label
+    Public WithEvents zlbl_1 As System.Windows.Forms.Label
+    Friend WithEvents updwTimeStep As System.Windows.Forms.DomainUpDown
+    Public WithEvents zlbl_8 As System.Windows.Forms.Label
+    Public WithEvents zlbl_9 As System.Windows.Forms.Label
+    Public WithEvents fraAnalysis As System.Windows.Forms.GroupBox
+    Public WithEvents zlbl_11 As System.Windows.Forms.Label
+    Public WithEvents zlbl_14 As System.Windows.Forms.Label
+    Public WithEvents zlbl_13 As System.Windows.Forms.Label
+    Public WithEvents zlbl_10 As System.Windows.Forms.Label
+    Public WithEvents cmdAnalyseLink As System.Windows.Forms.RadioButton
+    Public WithEvents cmdAnalyseEph As System.Windows.Forms.RadioButton
+    Public WithEvents cmdAnalyseAtt As System.Windows.Forms.RadioButton
+    Public WithEvents cmdAnalyseAcc As System.Windows.Forms.RadioButton
+    Public WithEvents zlbl_12 As System.Windows.Forms.Label
+    Public WithEvents zlbl_15 As System.Windows.Forms.Label
+    Public WithEvents cmdAnalyseCov As System.Windows.Forms.RadioButton
+    Public WithEvents cmdAnalyseMan As System.Windows.Forms.RadioButton
+    Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Public WithEvents zlbl_20 As System.Windows.Forms.Label
+    Public WithEvents zlbl_19 As System.Windows.Forms.Label
+    Public WithEvents cmdToolDate As System.Windows.Forms.RadioButton
+    Public WithEvents cmdToolTle As System.Windows.Forms.RadioButton
+    Public WithEvents cmdOneFwd As System.Windows.Forms.Button
+    Public WithEvents cmdFwd As System.Windows.Forms.Button
+    Public WithEvents cmdOneBack As System.Windows.Forms.Button
+    Public WithEvents cmdStop As System.Windows.Forms.Button
+    Public WithEvents cmdPause As System.Windows.Forms.Button
+    Public WithEvents cmdLink_New As System.Windows.Forms.Button
+    Public WithEvents cmdModify_Link As System.Windows.Forms.Button
+    Public WithEvents cmdRemove_Link As System.Windows.Forms.Button
+    Public WithEvents lstLink As System.Windows.Forms.ListBox
+    Public WithEvents fraLinks As System.Windows.Forms.GroupBox
+    Friend WithEvents bt_about As System.Windows.Forms.Button
+
+End Class

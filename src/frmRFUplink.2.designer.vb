@@ -1,0 +1,57 @@
+Partial Class frmRFUplink
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents optattenuation_1 As System.Windows.Forms.RadioButton
+    Public WithEvents lblLoss_Att_Units As System.Windows.Forms.Label
+    Public WithEvents fraPropMedium As GroupBox
+    Public WithEvents txtSpecUtil As TextBox
+    Public WithEvents cmbFrequency As ComboBox
+    Public WithEvents txt_f As TextBox
+    Public WithEvents txtB_T As TextBox
+    Public WithEvents txtR_Data As TextBox
+    Public WithEvents txtBER As TextBox
+    Public WithEvents cmbModulation As ComboBox
+    Public WithEvents cmbBER As ComboBox
+    Public WithEvents lblSpecUtil_Units As Label
+    Public WithEvents lblSpecUtil As Label
+    Public WithEvents lbl_f_units As Label
+    Public WithEvents lblBandwidth As Label
+    Public WithEvents lblB_T_Units As Label
+    Public WithEvents lblDataRate As Label
+    Public WithEvents lblR_Data_Units As Label
+    Public WithEvents lblModulation As Label
+    Public WithEvents lblMinDigSigStrength As Label
+    Public WithEvents lblLE_req As Label
+    Public WithEvents lblLE_req_Units As Label
+    Public WithEvents lblBER_Units As Label
+    Public WithEvents fraCarrier As GroupBox
+    Public WithEvents cmdStaAntPattern As Button
+    Public WithEvents imgStaAntType As PictureBox
+    Public WithEvents z_frm_1 As GroupBox
+    Public WithEvents txtG_T As TextBox
+    Public WithEvents txtPhi_3dB_T As TextBox
+    Public WithEvents cmbStaDepError As ComboBox
+    Public WithEvents txtStaDepError As TextBox
+    Public WithEvents optStaAntAttitude_2 As RadioButton
+    Public WithEvents optStaAntAttitude_1 As RadioButton
+    Public WithEvents optStaAntAttitude_0 As RadioButton
+    Public WithEvents lblStaDepError_Units As Label
+    Public WithEvents fraStaAntAttitude As GroupBox
+    Public WithEvents txt_n_T As TextBox
+    Public WithEvents txtD_Ant_T As TextBox
+    Public WithEvents cmbStaAnt As ComboBox
+    Public WithEvents lblG_T_Units As Label
+    Public WithEvents lblStaAntGain As Label
+    Public WithEvents lblPhi_3dB_T_Units As Label
+    Public WithEvents lblStaAngBeamwidth As Label
+    Public WithEvents lbl_n_T_Units As Label
+    Public WithEvents lblStaAntEfficiency As Label
+    Public WithEvents lblD_T_Units As Label
+    Public WithEvents lblStaDia As Label
+    Public WithEvents lblAntType As Label
+    Public WithEvents fraStaAnt As GroupBox
+    Public WithEvents txt_l_line_T As TextBox
+    Public WithEvents cmbStaLineLossFactor As ComboBox
+    Public WithEvents txtP_T As TextBox
+    Public WithEvents cmbTransPower As ComboBox
+End Class

@@ -1,0 +1,61 @@
+Partial Class frmRFUplink
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Public WithEvents z_frm_0 As System.Windows.Forms.GroupBox
+    Public WithEvents txtG_R As System.Windows.Forms.TextBox
+    Public WithEvents txtPhi_3dB_R As System.Windows.Forms.TextBox
+    Public WithEvents txt_n_R As System.Windows.Forms.TextBox
+    Public WithEvents txtD_Ant_R As System.Windows.Forms.TextBox
+    Public WithEvents cmbSatAnt As System.Windows.Forms.ComboBox
+    Public WithEvents cmdMount As System.Windows.Forms.Button
+    Public WithEvents cmbSatDepError As System.Windows.Forms.ComboBox
+    Public WithEvents txtSatDepError As System.Windows.Forms.TextBox
+    Public WithEvents optSatAntAttitude_0 As System.Windows.Forms.RadioButton
+    Public WithEvents optSatAntAttitude_1 As System.Windows.Forms.RadioButton
+    Public WithEvents optSatAntAttitude_2 As System.Windows.Forms.RadioButton
+    Public WithEvents lblSatDepError_Units As System.Windows.Forms.Label
+    Public WithEvents fraSatAntAttitude As System.Windows.Forms.GroupBox
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents lblG_R_Units As System.Windows.Forms.Label
+    Public WithEvents lblSatAntGain As System.Windows.Forms.Label
+    Public WithEvents lblPhi_3dB_R_Units As System.Windows.Forms.Label
+    Public WithEvents lblSatAngBeamwidth As System.Windows.Forms.Label
+    Public WithEvents lbl_n_R_Units As System.Windows.Forms.Label
+    Public WithEvents lblSatAntEfficiency As System.Windows.Forms.Label
+    Public WithEvents lblD_Ant_R_Units As System.Windows.Forms.Label
+    Public WithEvents lblSatDia As System.Windows.Forms.Label
+    Public WithEvents lblSatAntType As System.Windows.Forms.Label
+    Public WithEvents fraSatAnt As System.Windows.Forms.GroupBox
+    Public WithEvents cmbRecTemp As System.Windows.Forms.ComboBox
+    Public WithEvents txtT_R As System.Windows.Forms.TextBox
+    Public WithEvents txtT_Ant As System.Windows.Forms.TextBox
+    Public WithEvents optNoise_0 As System.Windows.Forms.RadioButton
+    Public WithEvents optNoise_1 As System.Windows.Forms.RadioButton
+    Public WithEvents lblT_R_Units As System.Windows.Forms.Label
+    Public WithEvents lblT_Ant_Units As System.Windows.Forms.Label
+    Public WithEvents lblAntNoiseTemp As System.Windows.Forms.Label
+    Public WithEvents lblSysNoiseTemp As System.Windows.Forms.Label
+    Public WithEvents lblT_Sys_R_Units As System.Windows.Forms.Label
+    Public WithEvents lblT_Sys_R As System.Windows.Forms.Label
+    Public WithEvents fraSatNoise As System.Windows.Forms.GroupBox
+    Public WithEvents cmbSat As System.Windows.Forms.ComboBox
+    Public WithEvents lbl_l_Line_R_Units As System.Windows.Forms.Label
+    Public WithEvents lblSat As System.Windows.Forms.Label
+    Public WithEvents fraRecSat As System.Windows.Forms.GroupBox
+    Public WithEvents txtLoss_Att As System.Windows.Forms.TextBox
+    Public WithEvents cmbAttLoss As System.Windows.Forms.ComboBox
+    Public WithEvents optWeather_1 As System.Windows.Forms.RadioButton
+    Public WithEvents optWeather_0 As System.Windows.Forms.RadioButton
+    Public WithEvents txtR_Rain As System.Windows.Forms.TextBox
+    Public WithEvents lblAtmoAttenuation As System.Windows.Forms.Label
+    Public WithEvents lblL_Atmo As System.Windows.Forms.Label
+    Public WithEvents lblL_Atmo_Units As System.Windows.Forms.Label
+    Public WithEvents lblRainAttenuation As System.Windows.Forms.Label
+    Public WithEvents lblL_Rain As System.Windows.Forms.Label
+    Public WithEvents lblL_Rain_Units As System.Windows.Forms.Label
+    Public WithEvents lblRainRate As System.Windows.Forms.Label
+    Public WithEvents lblR_Rain_Units As System.Windows.Forms.Label
+    Public WithEvents fraWeather As System.Windows.Forms.GroupBox
+    Public WithEvents optattenuation_0 As System.Windows.Forms.RadioButton
+#End Region
+End Class
