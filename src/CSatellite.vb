@@ -724,7 +724,7 @@ Class CSatellite
         Dim m As CSatelliteModel = getModel()
 
         For id = 0 To m.numMountpoints - 1
-            If Not isOccupiedMountpoint(m.Item(id)) Then
+            If Not isOccupiedMountpoint(m.mountpoints(id)) Then
                 ffMP = id
                 Exit For
             End If

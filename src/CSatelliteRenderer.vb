@@ -250,9 +250,9 @@ Friend Class CSatelliteRenderer
             Gl.glVertex3f(0.0!, 0.0!, s)
             Gl.glEnd()
             If bFontsInitialized Then
-                gl_DrawTextColored("X ", e, 0.0#, 0.0#, vbRed, normalfont)
-                gl_DrawTextColored("Y ", 0.0#, e, 0.0#, vbGreen, normalfont)
-                gl_DrawTextColored("Z ", 0.0#, 0.0#, e, vbBlue, normalfont)
+                gl_DrawTextColored("X ", e, 0.0#, 0.0#, RGB(255, 0, 0), normalfont)
+                gl_DrawTextColored("Y ", 0.0#, e, 0.0#, RGB(0, 255, 0), normalfont)
+                gl_DrawTextColored("Z ", 0.0#, 0.0#, e, RGB(0, 0, 255), normalfont)
             End If
             ' Re-enabled because the body and attachments that follow are drawn lit and textured.
             Gl.glEnable(Gl.GL_LIGHTING)

@@ -388,7 +388,7 @@ OpenErr:
         End Select
         ' Entities added before the failing stage stay where they were added. Only IsNew is set
         ' here.
-        IsNew = True
+        basProject.IsNew = True
         MessageBox.Show(tempMessage, "File corrupted !", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
     End Sub
@@ -734,7 +734,7 @@ OpenErr:
                 Case 8
                     tempMessage = "An error with the maneuvers has occured. A new project will be started."
             End Select
-            IsNew = True
+            basProject.IsNew = True
             MessageBox.Show(tempMessage, "File corrupted !", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try

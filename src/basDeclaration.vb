@@ -32,6 +32,12 @@ Module basDeclaration
 	''' </summary>
 	Public Const RAD As Double = PI / 180
 	Public Const DEG As Double = 180 / PI '57.29577951....
+	Public Const Deg_to_Rad As Double = RAD
+	Public Const Rad_to_Deg As Double = DEG
+	Public Const deg2rad As Double = RAD
+	Public Const rad2deg As Double = DEG
+	Public Const pi2 As Double = 2 * PI
+	Public Const twoPi As Double = 2 * PI
 	''' <summary>
 	''' RE and POLARRADIUS are the WGS-84 equatorial and polar radii in km. Every distance combined
 	''' with them must also be in km.

@@ -238,7 +238,7 @@ Module basGraphics
 		Dim lpEXT As Integer
 		Dim lpExtensionString As String
 
-		lpExtensionString = PtrStr(7939)
+		lpExtensionString = glGetString(GL_EXTENSIONS)
 
 		' InStr does a case-insensitive substring match, so a longer extension name that contains
 		' extensionName also counts as a match.
@@ -394,7 +394,7 @@ LoadGLTextures_Error:
 		Dim bitmapData As System.Drawing.Imaging.BitmapData
         glGenTextures(1, textureid)
 		glBindTexture(GL_TEXTURE_2D, textureid)
-        myBitmap = New System.Drawing.Bitmap(filename)
+        myBitmap = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(filename)))
         ' Pure black pixels get alpha 0. The flip is needed because bitmap rows start at the top
         ' while GL texture rows start at the bottom.
         myBitmap.MakeTransparent(Color.Black)

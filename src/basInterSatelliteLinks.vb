@@ -12,4 +12,29 @@ Module basInterSatelliteLinks
     ''' </summary>
     Public tmpVrt As Object
 
+    ' Orders of the link type, method, modulation and antenna type combos of frmISLink.
+    Public Enum eISLType As Short
+        ISLMW = 0
+        ISLOpt = 1
+    End Enum
+
+    Public Enum eISLModSpec As Short
+        RFQPSK = 0
+    End Enum
+
+    Public Enum eISLMod As Short
+        Moderate_Detect_Direct = 0
+    End Enum
+
+    Public Enum eAntennaType As Short
+        Ant_Parabolic = 0
+        Ant_Horn = 1
+        Ant_Helix = 2
+        Ant_Dipole = 3
+        Ant_Whip = 4
+        Ant_Patch = 5
+        Ant_Yagi = 6
+        Ant_A_H_Curve = 7
+    End Enum
+
 End Module

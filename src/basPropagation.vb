@@ -616,4 +616,76 @@ Module basPropagation
         ma = Mod2pi(ma)
     End Sub
 
+    '- SGP ----------------------------------------------------------------------------------
+
+    '
+    'Calculates the mean elements of a body using the NORAD SGP theory (Spacetrack Report No. 3).
+    'Only the secular part is kept: the periodic terms of the theory correct the position, which
+    'this routine does not return.
+    '
+    Public Sub SGP(ByRef ao As Double, ByRef eo As Double,
+                   ByRef xio As Double, ByRef pomo As Double,
+                   ByRef omo As Double, ByRef xmo As Double,
+                   ByRef xndt2o As Double, ByRef xndd6o As Double, ByRef bstar As Double,
+                   ByRef t0 As Double, ByRef T As Double,
+                   ByRef a As Double, ByRef E As Double,
+                   ByRef xi As Double, ByRef pom As Double,
+                   ByRef om As Double, ByRef xm As Double)
+        Dim xno As Double, xndt As Double, xndd As Double, dt As Double
+        Dim cosio As Double, theta2 As Double, eta2 As Double
+        Dim rp As Double, del1 As Double, a0 As Double, p0 As Double, q0 As Double
+        Dim k2p2 As Double, omdot As Double, pomdot As Double
+
+        ' bstar is not read: in SGP the drag acts only through the mean motion derivatives.
+        '
+        ' Mean motion of the element set in rad/day. ao comes from that mean motion through
+        ' a = (mu / n²)^(1/3), so this gives it back.
+        xno = 86400.0# * System.Math.Sqrt(398600.8 / ao) / ao
+        ' ṅ/2 and n̈/6 come in rev/day² and rev/day³; 2π turns them into radians.
+        xndt = xndt2o * 6.28318530717958
+        xndd = xndd6o * 6.28318530717958
+        ' Dates are in days, like the rates.
+        dt = T - t0
+        cosio = System.Math.Cos(xio)
+        theta2 = cosio * cosio
+        eta2 = 1.0# - eo * eo
+        '
+        'mean semi-major axis
+        '
+        ' The axis of the element set (a1) holds the J2 part of the mean motion. It is turned into
+        ' the mean axis a0 = a1(1 − δ/3 − δ² − 134δ³/81). k2 = J2/2 = 0.000541308 for an Earth
+        ' radius of 6378.135 km.
+        rp = 6378.135 / ao
+        del1 = 1.5 * 0.000541308 * rp * rp * (3.0# * theta2 - 1.0#) / (eta2 * System.Math.Sqrt(eta2))
+        a0 = ao * (1.0# - del1 * (0.3333333333333333 + del1 * (1.0# + 1.654320987654321 * del1)))
+        p0 = a0 * eta2
+        ' The perigee distance stays fixed while drag shrinks the axis.
+        q0 = a0 * (1.0# - eo)
+        '
+        'secular perturbations
+        '
+        ' Node and perigee rates of J2, in rad/day: −3 k2 n cos i / p² and
+        ' 1.5 k2 n (5cos²i − 1) / p².
+        rp = 6378.135 / p0
+        k2p2 = 0.000541308 * rp * rp
+        omdot = -3.0# * k2p2 * xno * cosio
+        pomdot = 1.5 * k2p2 * xno * (5.0# * theta2 - 1.0#)
+        ' The mean motion grows to n0 + ṅ dt + n̈ dt²/2, and the axis follows as n^(-2/3).
+        a = a0 * (xno / (xno + (2.0# * xndt + 3.0# * xndd * dt) * dt)) ^ 0.6666666666666666
+        ' With q0 kept the eccentricity falls with the axis. Once the axis has come down to q0 the
+        ' orbit is circular and a tiny value is kept.
+        If a > q0 Then
+            E = 1.0# - q0 / a
+        Else
+            E = 0.000001
+        End If
+        xi = Mod2pi(xio)
+        pom = Mod2pi(pomo + pomdot * dt)
+        om = Mod2pi(omo + omdot * dt)
+        ' The mean longitude M + ω + Ω advances by (n0 + ω̇ + Ω̇) dt + ṅ/2 dt² + n̈/6 dt³. Without the
+        ' node and perigee rates this is the mean anomaly.
+        xm = xmo + (xno + (xndt + xndd * dt) * dt) * dt
+        xm = Mod2pi(xm)
+    End Sub
+
 End Module

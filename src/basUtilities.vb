@@ -336,4 +336,25 @@ Module basUtilities
 
     End Function
 
+    ''' <summary>
+    ''' Makes "." the decimal separator of this program's culture, whatever the system's.
+    ''' </summary>
+    Public Sub ForceDotForCurrentApplication()
+        Dim culture As Globalization.CultureInfo = CType(Threading.Thread.CurrentThread.CurrentCulture.Clone(), Globalization.CultureInfo)
+        culture.NumberFormat.NumberDecimalSeparator = "."
+        culture.NumberFormat.CurrencyDecimalSeparator = "."
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
+    ''' <summary>
+    ''' Waits ms milliseconds while the forms keep painting.
+    ''' </summary>
+    Public Sub hbwait(ByVal ms As Integer)
+        Dim watch As Stopwatch = Stopwatch.StartNew()
+        Do While watch.ElapsedMilliseconds < ms
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
 End Module

@@ -372,7 +372,7 @@ Friend Class frmAccessStation
             ' convert in Julian
             dGreg.wYear = Year(Date_Start)
             dGreg.wMonth = Month(Date_Start)
-            dGreg.wDay = Day(Date_Start)
+            dGreg.wDay = DateAndTime.Day(Date_Start)
             dGreg.wHour = Hour(Time_Start)
             dGreg.wMinute = Minute(Time_Start)
             dGreg.wSecond = Second(Time_Start)
@@ -401,7 +401,7 @@ Friend Class frmAccessStation
             ' convert in Julian
             dGreg.wYear = Year(Date_Start)
             dGreg.wMonth = Month(Date_Start)
-            dGreg.wDay = Day(Date_Start)
+            dGreg.wDay = DateAndTime.Day(Date_Start)
             dGreg.wHour = Hour(Time_Start)
             dGreg.wMinute = Minute(Time_Start)
             dGreg.wSecond = Second(Time_Start)
@@ -426,7 +426,7 @@ Friend Class frmAccessStation
             ' convert in Julian
             dGreg.wYear = Year(Date_End)
             dGreg.wMonth = Month(Date_End)
-            dGreg.wDay = Day(Date_End)
+            dGreg.wDay = DateAndTime.Day(Date_End)
             dGreg.wHour = Hour(Time_End)
             dGreg.wMinute = Minute(Time_End)
             dGreg.wSecond = Second(Time_End)
@@ -451,7 +451,7 @@ Friend Class frmAccessStation
             ' convert in Julian
             dGreg.wYear = Year(Date_End)
             dGreg.wMonth = Month(Date_End)
-            dGreg.wDay = Day(Date_End)
+            dGreg.wDay = DateAndTime.Day(Date_End)
             dGreg.wHour = Hour(Time_End)
             dGreg.wMinute = Minute(Time_End)
             dGreg.wSecond = Second(Time_End)

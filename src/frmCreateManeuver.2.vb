@@ -306,9 +306,9 @@ Partial Friend Class frmCreateManeuver
             If strCmbText = "Mean Anomaly" Then
                 txtOldAnom.Text = Format$(Old_Orbit.Mean_Anomaly, "#0.0000")
             ElseIf strCmbText = "True Anomaly" Then
-                txtOldAnom.Text = Format$(trueAnom(Old_Orbit), "#0.0000")
+                txtOldAnom.Text = Format$(get_trueAnom(Old_Orbit), "#0.0000")
             ElseIf strCmbText = "Eccentric Anomaly" Then
-                txtOldAnom.Text = Format$(eccentricAnom(Old_Orbit), "#0.0000")
+                txtOldAnom.Text = Format$(get_eccentricAnom(Old_Orbit), "#0.0000")
             End If
         End If
 
@@ -325,17 +325,17 @@ Partial Friend Class frmCreateManeuver
                 ' over and over.
                 If cmbOldSemiMajor.Text <> "Apogee Radius" Then
                     cmbOldSemiMajor.Text = "Apogee Radius"
-                    txtOldA.Text = Format$(apogeeRadius(Old_Orbit), "#,#0.000")
+                    txtOldA.Text = Format$(get_apogeeRadius(Old_Orbit), "#,#0.000")
                     lblOldAUnits.Text = "km"
-                    txtOldE.Text = Format$(perigeeRadius(Old_Orbit), "#,#0.000")
+                    txtOldE.Text = Format$(get_perigeeRadius(Old_Orbit), "#,#0.000")
                     lblOldEUnits.Text = "km"
                 End If
             ElseIf strCmbText = "Perigee Altitude" Then
                 If cmbOldSemiMajor.Text <> "Apogee Altitude" Then
                     cmbOldSemiMajor.Text = "Apogee Altitude"
-                    txtOldA.Text = Format$(apogeeAlt(Old_Orbit), "#,#0.000")
+                    txtOldA.Text = Format$(get_apogeeAlt(Old_Orbit), "#,#0.000")
                     lblOldAUnits.Text = "km"
-                    txtOldE.Text = Format$(perigeeAlt(Old_Orbit), "#,#0.000")
+                    txtOldE.Text = Format$(get_perigeeAlt(Old_Orbit), "#,#0.000")
                     lblOldEUnits.Text = "km"
                 End If
             Else 'semilatus rectum
@@ -381,17 +381,17 @@ Partial Friend Class frmCreateManeuver
                 ' two from re-triggering each other.
                 If cmbOldEccentricity.Text <> "Perigee Radius" Then
                     cmbOldEccentricity.Text = "Perigee Radius"
-                    txtOldA.Text = Format$(apogeeRadius(Old_Orbit), "#,#0.000")
+                    txtOldA.Text = Format$(get_apogeeRadius(Old_Orbit), "#,#0.000")
                     lblOldAUnits.Text = "km"
-                    txtOldE.Text = Format$(perigeeRadius(Old_Orbit), "#,#0.000")
+                    txtOldE.Text = Format$(get_perigeeRadius(Old_Orbit), "#,#0.000")
                     lblOldEUnits.Text = "km"
                 End If
             ElseIf strCmbText = "Apogee Altitude" Then
                 If cmbOldEccentricity.Text <> "Perigee Altitude" Then
                     cmbOldEccentricity.Text = "Perigee Altitude"
-                    txtOldA.Text = Format$(apogeeAlt(Old_Orbit), "#,#0.000")
+                    txtOldA.Text = Format$(get_apogeeAlt(Old_Orbit), "#,#0.000")
                     lblOldAUnits.Text = "km"
-                    txtOldE.Text = Format$(perigeeAlt(Old_Orbit), "#,#0.000")
+                    txtOldE.Text = Format$(get_perigeeAlt(Old_Orbit), "#,#0.000")
                     lblOldEUnits.Text = "km"
                 End If
             ElseIf strCmbText = "Period" Then
@@ -403,7 +403,7 @@ Partial Friend Class frmCreateManeuver
                     lblOldEUnits.Text = ""
                 End If
                 ' period returns minutes, which matches the "min" unit label below.
-                txtOldA.Text = Format$(period(Old_Orbit), "#,#0.00")
+                txtOldA.Text = Format$(get_period(Old_Orbit), "#,#0.00")
                 lblOldAUnits.Text = "min"
             ElseIf strCmbText = "Mean Motion" Then
                 If cmbOldEccentricity.Text <> "Eccentricity" Then
@@ -412,7 +412,7 @@ Partial Friend Class frmCreateManeuver
                     lblOldEUnits.Text = ""
                 End If
                 ' 1440 is the number of minutes in a day, so a 90 min period gives 16.000 rev/day.
-                txtOldA.Text = Format$(1440# / period(Old_Orbit), "#,#0.000")
+                txtOldA.Text = Format$(1440# / get_period(Old_Orbit), "#,#0.000")
                 lblOldAUnits.Text = "rev/day"
             Else 'sma
                 If cmbOldEccentricity.Text <> "Eccentricity" Then
@@ -435,17 +435,17 @@ Partial Friend Class frmCreateManeuver
             If strCmbText = "Perigee Radius" Then
                 If cmbNewSemiMajor.Text <> "Apogee Radius" Then
                     cmbNewSemiMajor.Text = "Apogee Radius"
-                    txtNewA.Text = Format$(apogeeRadius(NewOrbit), "#,#0.000")
+                    txtNewA.Text = Format$(get_apogeeRadius(NewOrbit), "#,#0.000")
                     lblNewAUnits.Text = "km"
-                    txtNewE.Text = Format$(perigeeRadius(NewOrbit), "#,#0.000")
+                    txtNewE.Text = Format$(get_perigeeRadius(NewOrbit), "#,#0.000")
                     lblNewEUnits.Text = "km"
                 End If
             ElseIf strCmbText = "Perigee Altitude" Then
                 If cmbNewSemiMajor.Text <> "Apogee Altitude" Then
                     cmbNewSemiMajor.Text = "Apogee Altitude"
-                    txtNewA.Text = Format$(apogeeAlt(NewOrbit), "#,#0.000")
+                    txtNewA.Text = Format$(get_apogeeAlt(NewOrbit), "#,#0.000")
                     lblNewAUnits.Text = "km"
-                    txtNewE.Text = Format$(perigeeAlt(NewOrbit), "#,#0.000")
+                    txtNewE.Text = Format$(get_perigeeAlt(NewOrbit), "#,#0.000")
                     lblNewEUnits.Text = "km"
                 End If
             Else 'semilatus rectum

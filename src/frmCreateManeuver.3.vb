@@ -15,18 +15,18 @@ Partial Class frmCreateManeuver
 
                 If Not cmbNewEccentricity.Text = "Perigee Radius" Then
                     cmbNewEccentricity.Text = "Perigee Radius"
-                    txtNewA.Text = Format(apogeeRadius(NewOrbit), "#,#0.000")
+                    txtNewA.Text = Format(get_apogeeRadius(NewOrbit), "#,#0.000")
                     lblNewAunits.Text = "km"
-                    txtNewE.Text = Format(perigeeRadius(NewOrbit), "#,#0.000")
+                    txtNewE.Text = Format(get_perigeeRadius(NewOrbit), "#,#0.000")
                     lblNewEunits.Text = "km"
                 End If
 
             Case "Apogee Altitude"
                 If Not cmbNewEccentricity.Text = "Perigee Altitude" Then
                     cmbNewEccentricity.Text = "Perigee Altitude"
-                    txtNewA.Text = Format(apogeeAlt(NewOrbit), "#,#0.000")
+                    txtNewA.Text = Format(get_apogeeAlt(NewOrbit), "#,#0.000")
                     lblNewAunits.Text = "km"
-                    txtNewE.Text = Format(perigeeAlt(NewOrbit), "#,#0.000")
+                    txtNewE.Text = Format(get_perigeeAlt(NewOrbit), "#,#0.000")
                     lblNewEunits.Text = "km"
                 End If
 
@@ -36,7 +36,7 @@ Partial Class frmCreateManeuver
                     txtNewE.Text = Format(NewOrbit.Eccentricity, "#0.000000")
                     lblNewEunits.Text = ""
                 End If
-                txtNewA.Text = Format(period(NewOrbit), "#,#0.00")
+                txtNewA.Text = Format(get_period(NewOrbit), "#,#0.00")
                 lblNewAunits.Text = "min"
 
             Case "Mean Motion"
@@ -47,7 +47,7 @@ Partial Class frmCreateManeuver
                 End If
                 ' Period is in minutes, so 1440 divided by it gives rev/day; 90 min gives 16
                 ' rev/day.
-                txtNewA.Text = Format((1440 / period(NewOrbit)), "#,#0.000")
+                txtNewA.Text = Format((1440 / get_period(NewOrbit)), "#,#0.000")
                 lblNewAunits.Text = "rev/day"
             Case Else
                 If Not cmbNewEccentricity.Text = "Eccentricity" Then
@@ -96,38 +96,38 @@ Partial Class frmCreateManeuver
         With cmbNewSemiMajor
             Select Case .Text
                 Case "Semimajor Axis"
-                    If Not WithinLimits(.Text, Value, Earth.equat_radius, 1.0E+69) Then txtNewA.Focus()
+                    If Not WithinLimits(.Text, Value, RE, 1.0E+69) Then txtNewA.Focus()
                     NewOrbit.SemiMajor_Axis = Value
                 ' Apogee radius is a·(1 + e), so the axis is derived with the eccentricity held
                 ' fixed. 7,000 km at e = 0.1 gives a ≈ 6,363.636 km and a perigee radius of about
                 ' 5,727.273 km.
                 Case "Apogee Radius"
-                    If Not WithinLimits(.Text, Value, Earth.equat_radius, 1.0E+69) Then txtNewA.Focus()
+                    If Not WithinLimits(.Text, Value, RE, 1.0E+69) Then txtNewA.Focus()
                     'We need to update orbit's semimajor axis and keep eccentricity constant
                     NewOrbit.SemiMajor_Axis = Value / (1 + NewOrbit.Eccentricity)
                     'The perigee radius will change
-                    txtNewE.Text = Format(perigeeRadius(NewOrbit), "#,#0.000")
+                    txtNewE.Text = Format(get_perigeeRadius(NewOrbit), "#,#0.000")
 
                 ' Same as the apogee radius case, with equat_radius added first to turn the
                 ' altitude into a radius.
                 Case "Apogee Altitude"
                     If Not WithinLimits(.Text, Value, 0.0, 1.0E+69) Then txtNewA.Focus()
                     'We need to update orbit's semimajor axis and keep eccentricity constant
-                    NewOrbit.SemiMajor_Axis = (Value + Earth.equat_radius) / (1 + NewOrbit.Eccentricity)
+                    NewOrbit.SemiMajor_Axis = (Value + RE) / (1 + NewOrbit.Eccentricity)
                     'The perigee radius will change
-                    txtNewE.Text = Format(perigeeAlt(NewOrbit), "#,#0.000")
+                    txtNewE.Text = Format(get_perigeeAlt(NewOrbit), "#,#0.000")
                 Case "Period"
                     If Not WithinLimits(.Text, Value, 85, 1.0E+69) Then txtNewA.Focus()
                     ' Inverts T = 2π·sqrt(a³/GM) after turning the minutes into seconds. 90 min
                     ' gives 5400 s, and 5400/2π ≈ 859.4 s is squared, multiplied by GM, then
                     ' cube-rooted.
-                    NewOrbit.SemiMajor_Axis = (Earth.GM * ((Value * 60 / twoPi) ^ 2)) ^ (1 / 3)
+                    NewOrbit.SemiMajor_Axis = (MYEARTH * ((Value * 60 / twoPi) ^ 2)) ^ (1 / 3)
                 Case "Mean Motion"
                     If Not WithinLimits(.Text, Value, 0, 16.93) Then txtNewA.Focus()
                     ' Same inversion, with 86400/Value giving the seconds per revolution; 16
                     ' rev/day gives 5400 s. The 16.93 cap matches the 85-minute floor on Period,
                     ' since 1440/16.93 ≈ 85.06 min.
-                    NewOrbit.SemiMajor_Axis = (Earth.GM * ((86400 / Value / twoPi) ^ 2)) ^ (1 / 3)
+                    NewOrbit.SemiMajor_Axis = (MYEARTH * ((86400 / Value / twoPi) ^ 2)) ^ (1 / 3)
             End Select
 
         End With
@@ -149,7 +149,7 @@ Partial Class frmCreateManeuver
                     ' The eccentricity limit check cannot see the axis, so a larger eccentricity
                     ' can push perigee below equat_radius. This test catches that after
                     ' NewOrbit.Eccentricity is stored.
-                    If NewOrbit.SemiMajor_Axis * (1 - NewOrbit.Eccentricity) < Earth.equat_radius Then
+                    If NewOrbit.SemiMajor_Axis * (1 - NewOrbit.Eccentricity) < RE Then
                         ' Raises the axis so that the perigee radius a·(1 − e) equals 6478.137 km
                         ' while the typed eccentricity is kept. With e = 0.5 the axis becomes
                         ' 12,956.274 km.
@@ -159,17 +159,17 @@ Partial Class frmCreateManeuver
                 ' Perigee radius is a·(1 − e), so the axis is derived with the eccentricity held
                 ' fixed, and the apogee value in the upper field is recalculated.
                 Case "Perigee Radius"
-                    If Not WithinLimits(.Text, Value, Earth.equat_radius, 1.0E+69) Then txtNewE.Focus()
+                    If Not WithinLimits(.Text, Value, RE, 1.0E+69) Then txtNewE.Focus()
                     'We need to update orbit's semimajor axis and keep perigee radius constant
                     NewOrbit.SemiMajor_Axis = Value / (1 - NewOrbit.Eccentricity)
                     'The apogee radius will change
-                    txtNewA.Text = Format(apogeeRadius(NewOrbit), "#,#0.000")
+                    txtNewA.Text = Format(get_apogeeRadius(NewOrbit), "#,#0.000")
                 Case "Perigee Altitude"
                     If Not WithinLimits(.Text, Value, 0.0, 1.0E+69) Then txtNewE.Focus()
                     'We need to update orbit's semimajor axis and keep perigee altitude constant
-                    NewOrbit.SemiMajor_Axis = (Value + Earth.equat_radius) / (1 - NewOrbit.Eccentricity)
+                    NewOrbit.SemiMajor_Axis = (Value + RE) / (1 - NewOrbit.Eccentricity)
                     'The apogee radius will change
-                    txtNewA.Text = Format(apogeeAlt(NewOrbit), "#,#0.000")
+                    txtNewA.Text = Format(get_apogeeAlt(NewOrbit), "#,#0.000")
             End Select
         End With
     End Sub

@@ -121,7 +121,7 @@ Friend Class frmDisplaySettings
                         If .Item(i) <> -1 Then
                             ' A list index is used directly as an index into STATIONS, so the list
                             ' order must match STATIONS.
-                            nSta = STATIONS.Item(.Item(i)).staid
+                            nSta = STATIONS(.Item(i)).staid
                             frmMain.attsph.setdrawtrace("sta", nSta)
                         End If
                     Next

@@ -389,7 +389,7 @@ Partial Friend Class frmISLink
 	
 	Private Sub cmbOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbOK.Click
 		'/// IT is new now
-		If IsNew Then
+		If basLink.IsNew Then
 			If Not blnIsModified Then
 				If Not askForSave("You haven't modified any of the link values.", "Save?") Then Exit Sub
 			End If
@@ -400,7 +400,7 @@ Partial Friend Class frmISLink
 	
 	Private Sub cmbCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbCancel.Click
 		' /// Delete the ITRGCISL Antennas
-		If IsNew Then
+		If basLink.IsNew Then
 			If blnIsModified Then
 				If askForSave("You have modified some of the link values.", "Save?") Then
 					Call linkCreateOrSave()
@@ -432,7 +432,7 @@ Partial Friend Class frmISLink
 	Private Sub txtLPname_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtLPname.Validating
 		Dim Cancel As Boolean = eventArgs.Cancel
 		'//sanityvalues
-		If Not IsNew Then
+		If Not basLink.IsNew Then
 			' An existing link is also renamed in LINKS at its list index.
 			LINKS(CISL.getFMlstLinkIdx).LinkName = txtLPname.Text
 		End If

@@ -423,7 +423,7 @@ Partial Friend Class frmISLink
             mpID1 = Me.cmbTattMount.SelectedIndex
             ' The transmit antenna always mounts on a point of the first satellite's model
             ' (CISL.sat). The receive handler below uses CISL.Sat2.
-            CISL.transAntenna.mount(CISL.sat.getModel.getMountpoint(CShort(mpID1)))
+            CISL.transAntenna.mount(CISL.sat.getModel.mountpoints(CShort(mpID1)))
 
             updateAttitude()
             updatePeers()
@@ -449,7 +449,7 @@ Partial Friend Class frmISLink
             mpID2 = Me.cmbRattMount.SelectedIndex
 
             ' The receive antenna mounts only on a point of the second satellite's model.
-            CISL.recvAntenna.mount(CISL.Sat2.getModel.getMountpoint(CShort(mpID2)))
+            CISL.recvAntenna.mount(CISL.Sat2.getModel.mountpoints(CShort(mpID2)))
 
             updateAttitude()
             updatePeers()

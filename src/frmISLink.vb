@@ -19,7 +19,7 @@ Partial Friend Class frmISLink
 
         prepareForm()
 
-        If IsNew Then
+        If basLink.IsNew Then
             prepareNewLink()
         End If
 
@@ -39,7 +39,7 @@ Partial Friend Class frmISLink
 
 
     Public Sub resetFormData()
-        loadLinkPreset(IsNew)
+        loadLinkPreset(basLink.IsNew)
         distributeSatToCB(False)
         updateLinkType()
         updateAttitude()
@@ -207,7 +207,7 @@ Partial Friend Class frmISLink
     End Sub
 
     Private Sub distributeSatToCB(Optional ByRef useValues As Boolean = False)
-        If IsNew = False Then
+        If basLink.IsNew = False Then
             CISL = getLink(intSelectedLink)
         End If
         blnFormUpdate = True

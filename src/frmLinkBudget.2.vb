@@ -44,13 +44,13 @@ Partial Class frmLinkBudget
     Private Sub cmbLink_SelectedIndexChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles cmbLink.SelectedIndexChanged
         If Not basProject.bInitialization Then
             'Update Link variable with respect to the selected index from cmbLink combo
-            Link = basProject.LINKS.Item(Me.cmbLink.SelectedIndex)
+            Link = basProject.LINKS(Me.cmbLink.SelectedIndex)
             'Initialize link budget variable
 			strLinkName = Link.name
 			With Me
 				' The caption is the link name, its id, then the combo index, e.g. "Report for
 				' 'L1' 7 2".
-				.Text = "Report for '" & strLinkName & "' " & basProject.LINKS.Item(Me.cmbLink.SelectedIndex).id
+				.Text = "Report for '" & strLinkName & "' " & basProject.LINKS(Me.cmbLink.SelectedIndex).id
 				.Text = .Text & " " & Me.cmbLink.SelectedIndex
 			End With
             'checkBoxes management for different link types

@@ -537,7 +537,7 @@ frmMain_Load_Error:
             ' The context is released from the thread before it is deleted. End then terminates
             ' the process, so nothing after it runs.
             Wgl.wglMakeCurrent(0, 0)
-            Wgl.wglDeleteContext(m_intptrHandler)
+            Wgl.wglDeleteContext(hGLRC)
             End
         Catch excep As Exception
         End Try
@@ -757,7 +757,7 @@ frmMain_Load_Error:
         basSatellite.SatEvent.SatellitesChanged()
 
         ' The start is today at 00:00:00.
-        txt_date_debut.Value = CDate(Format(Day(Now), "00") & "/" & Format(Month(Now), "00") & "/" & Format(Year(Now), "0000") & " " & Format(0, "00") & ":" & Format(0, "00") & ":" & Format(0, "00"))
+        txt_date_debut.Value = CDate(Format(DateAndTime.Day(Now), "00") & "/" & Format(Month(Now), "00") & "/" & Format(Year(Now), "0000") & " " & Format(0, "00") & ":" & Format(0, "00") & ":" & Format(0, "00"))
 
         t.wYear = CShort(Year(txt_date_debut.Value))
         t.wMonth = CShort(Month(txt_date_debut.Value))

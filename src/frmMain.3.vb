@@ -370,7 +370,7 @@ Partial Friend Class frmMain
             Call AlreadySaved()
         End If
 
-        IsNew = False
+        basProject.IsNew = False
 
         ' Any error ends the handler without a message. Error 2 is tested, but other errors also
         ' reach End Sub.

@@ -138,7 +138,7 @@ Partial Friend Class frmMain
                     ' Atan(-x / Sqrt(1 - x²)) + pi/2 equals Arccos(x), so this yields a boundary
                     ' latitude of 0..90 degrees. The cos_aa = 1 case is handled separately because
                     ' the square root there is zero.
-                    pos_lat_1 = (Atan(-cos_aa / Sqrt(-cos_aa * cos_aa + 1)) + pi / 2) * 180 / pi
+                    pos_lat_1 = (Math.Atan(-cos_aa / Sqrt(-cos_aa * cos_aa + 1)) + pi / 2) * 180 / pi
                 End If
                 If pos_lon1 < 0 Then
                     pos_lat_1 = -pos_lat_1

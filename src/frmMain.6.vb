@@ -407,10 +407,10 @@ Partial Class frmMain
     End Sub
 
     Private Sub cmdNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNew.Click
-        If Not IsNew Then
+        If Not basProject.IsNew Then
             AlreadySaved()
         End If
-        IsNew = False
+        basProject.IsNew = False
         NewProject()
     End Sub
 

@@ -14,7 +14,7 @@ Friend Class frmModifyConstellation
     ''' Nothing is written to the constellation or its satellites until this handler runs. Cancel
     ''' only closes, so every edit in the dialog is discarded.
     ''' </summary>
-    Private Sub cmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOk.Click
+    Protected Overridable Sub cmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOk.Click
         Dim strMessage As String
         Dim ReponseOnglet As Short
 		Dim satCheck As New CSatellite

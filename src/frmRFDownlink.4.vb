@@ -110,10 +110,10 @@ Partial Friend Class frmRFDownlink
 			' An existing link's antenna is registered on its satellite under the link id, so it
 			' is removed from the old satellite before switching. New links get an id only in
 			' cmdOk_Click.
-			If IsNew = False Then Link.sat.removeAntenna((Link.id))
+			If basLink.IsNew = False Then Link.sat.removeAntenna((Link.id))
 			Link.IDSat = SATELLITES(cmbSat.SelectedIndex).satid
 			Link.sat = getsat((Link.IDSat))
-			If IsNew = False Then Link.sat.addAntenna((Link.transAntenna), (Link.id))
+			If basLink.IsNew = False Then Link.sat.addAntenna((Link.transAntenna), (Link.id))
 			' The previous mount belonged to the old satellite, so it is cleared; OK then asks for
 			' a new mount when bAttitude is set.
 			Link.transAntenna.unmount()
@@ -323,7 +323,7 @@ Partial Friend Class frmRFDownlink
 		Else
 			' The link id is assigned only now, so the antenna is registered on the satellite
 			' here.
-			If IsNew = True Then
+			If basLink.IsNew = True Then
 				Link.id = getNewLinkID()
 				Link.sat.addAntenna((Link.transAntenna), (Link.id))
 			End If
@@ -344,7 +344,7 @@ Partial Friend Class frmRFDownlink
 			Link.transAntenna.helixLen = L_Helix_T
 			Link.recvAntenna.helixLen = L_Helix_R
 			' Only new links are added, and existing ones are not added a second time.
-			If IsNew = True Then Call addLink(Link)
+			If basLink.IsNew = True Then Call addLink(Link)
 			frmMain.cmdAnalyseLink.Enabled = True
 			
 			backupLink = Nothing
@@ -387,7 +387,7 @@ Partial Friend Class frmRFDownlink
 		Next i
 		cmbSta.SelectedItem = getSta(intSelectedSta).StaName
 		
-		If IsNew = True Then
+		If basLink.IsNew = True Then
 			'initial settings
 			Link = New CLink
 			

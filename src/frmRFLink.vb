@@ -65,7 +65,7 @@ Friend Class frmRFLink
         ' Addition binds tighter than &, so an ID of 3 gives the default name "LINK_4".
         strLinkName = "LINK_" & intLinkID + 1 'Definir le nom de la liaison (format: LINK_ID)
         txtName.Text = Trim(strLinkName) 'Afficher dans la zone de texte, le nom de la liaison
-        IsNew = True 'C'est une nouvelle liaison
+        basLink.IsNew = True 'C'est une nouvelle liaison
 
         ' Uplink and downlink both need at least one satellite and one ground station.
         If Not SATELLITES(0) Is Nothing And Not STATIONS(0) Is Nothing Then 'S'il y a des satellites et des stations

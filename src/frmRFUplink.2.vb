@@ -295,7 +295,7 @@ Partial Friend Class frmRFUplink
                 ' Only parabolic, horn, helix and any unmatched type text get a computed
                 ' beamwidth. The other types show the stored ang3dB unchanged. This must run
                 ' before the depointing loss, which divides by it.
-                Link.transAntenna.ang3dB = Ang3dB(kappa_Ant_T, Link.frequency, D_Ant_T, L_Helix_T, cmbStaAnt.Text)
+                Link.transAntenna.ang3dB = get_Ang3dB(kappa_Ant_T, Link.frequency, D_Ant_T, L_Helix_T, cmbStaAnt.Text)
                 txtPhi_3dB_T.Text = VB.Format(Link.transAntenna.ang3dB, "0.00")
             End If
 
@@ -306,11 +306,11 @@ Partial Friend Class frmRFUplink
 
             ' Gain is computed only for these three types. For dipole, whip, patch and Yagi the
             ' stored gain is shown as is. In every case it must be set before EIRP below.
-            Link.transAntenna.gain = Gain(eta_Ant_T, D_Ant_T, Link.frequency, L_Helix_T, cmbStaAnt.Text)
+            Link.transAntenna.gain = get_Gain(eta_Ant_T, D_Ant_T, Link.frequency, L_Helix_T, cmbStaAnt.Text)
             txtG_T.Text = VB.Format(to_dB(Link.transAntenna.gain), "#0.000")
         ElseIf cmbStaAnt.Text = "Manual" Then
             'use Gain_antman_eta instead - use default depointing error of 0.0 deg.
-            Link.transAntenna.gain = Gain_antman_eta(0.0, "T")
+            Link.transAntenna.gain = get_Gain_antman_eta(0.0, "T")
             txtG_T.Text = VB.Format(to_dB(Link.transAntenna.gain), "#0.000")
         Else
             txtG_T.Text = VB.Format(to_dB(Link.transAntenna.gain), "#0.000")
@@ -346,7 +346,7 @@ Partial Friend Class frmRFUplink
                 ' Manual antennas take the loss from Gain_antman_eta at the given error relative
                 ' to zero error instead of the beamwidth formula.
                 If Link.transAntenna.antennaType = "Manual" Then
-                    txtStaDepError.Text = VB.Format(Gain_antman_eta(Link.transAntenna.depError, "T") - Gain_antman_eta(0, "T"), "#0.00")
+                    txtStaDepError.Text = VB.Format(get_Gain_antman_eta(Link.transAntenna.depError, "T") - get_Gain_antman_eta(0, "T"), "#0.00")
                     lblStaDepError_Units.Text = "dB"
                 Else
                     ' Depointing loss in dB is -12*(error/beamwidth)^2, so 0.5 deg off a 2 deg
@@ -410,7 +410,7 @@ Partial Friend Class frmRFUplink
             Sat_Orbit = Last_Orbit(Link.IDSat, dblSimulationTime)
             'Atmospheric losses at specific frequency
             'due to the gases in the troposphere (O_2, H_2, O_3)
-            Link.atmoLoss = l_Atmo(Link.frequency, Sat_Orbit)
+            Link.atmoLoss = get_l_Atmo(Link.frequency, Sat_Orbit)
             lblL_Atmo.Text = VB.Format(to_dB(Link.atmoLoss), "0.000")
 
             If weather = "Clear Sky" Then
@@ -433,11 +433,11 @@ Partial Friend Class frmRFUplink
 
                 'frequency input parameter in Hz, rain intensity
                 'parameter in mm/h
-                Link.rainGamma = specAtt(Link.frequency, rainRate)
+                Link.rainGamma = get_specAtt(Link.frequency, rainRate)
 
                 ' This runs after rainGamma is stored on Link, and l_Rain receives the whole Link.
                 ' The returned value replaces rainRate as a linear loss factor.
-                Link.rainRate = l_Rain(Link, 90)
+                Link.rainRate = get_l_Rain(Link, 90)
                 lblL_Rain.Text = VB.Format(to_dB(Link.rainRate), "0.000")
 
             End If
@@ -729,7 +729,7 @@ Partial Friend Class frmRFUplink
                 lblSatDepError_Units.Text = "deg"
             ElseIf .Text = "Depointing Loss" Then
                 If Link.recvAntenna.antennaType = "Manual" Then
-                    txtSatDepError.Text = VB.Format(Gain_antman_eta(Link.recvAntenna.depError, "R") - Gain_antman_eta(0, "R"), "#0.000000")
+                    txtSatDepError.Text = VB.Format(get_Gain_antman_eta(Link.recvAntenna.depError, "R") - get_Gain_antman_eta(0, "R"), "#0.000000")
                 Else
                     txtSatDepError.Text = VB.Format(-12 * (Link.recvAntenna.depError / Link.recvAntenna.ang3dB) ^ 2, "#0.000000")
                     lblSatDepError_Units.Text = "dB"
@@ -764,7 +764,7 @@ Partial Friend Class frmRFUplink
 
             ' Only parabolic, horn, helix and any unmatched type text get a computed beamwidth.
             ' The other types keep the stored ang3dB.
-            Link.recvAntenna.ang3dB = Ang3dB(kappa_Ant_R, Link.frequency, D_Ant_R, L_Helix_R, cmbSatAnt.Text)
+            Link.recvAntenna.ang3dB = get_Ang3dB(kappa_Ant_R, Link.frequency, D_Ant_R, L_Helix_R, cmbSatAnt.Text)
 
             txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
         End If
@@ -774,13 +774,13 @@ Partial Friend Class frmRFUplink
 
             ' Gain is recomputed only for these three types. The other non-manual types show the
             ' stored gain.
-            Link.recvAntenna.gain = Gain(eta_Ant_R, D_Ant_R, Link.frequency, L_Helix_R, cmbSatAnt.Text)
+            Link.recvAntenna.gain = get_Gain(eta_Ant_R, D_Ant_R, Link.frequency, L_Helix_R, cmbSatAnt.Text)
             '---eqn 12-15, Spreng---
             txtG_R.Text = VB.Format(to_dB(Link.recvAntenna.gain), "#0.000")
 
         ElseIf cmbSatAnt.Text = "Manual" Then
             'use Gain_antman_eta instead - use default depointing error of 0.0 deg.
-            Link.recvAntenna.gain = Gain_antman_eta(0.0, "R")
+            Link.recvAntenna.gain = get_Gain_antman_eta(0.0, "R")
             txtG_R.Text = VB.Format(to_dB(Link.recvAntenna.gain), "#0.000")
 
         Else

@@ -124,14 +124,14 @@ Partial Friend Class frmRFUplink
         ' For an existing link, the receive antenna is registered on the satellite under the link
         ' id. It has to come off the old satellite before Link.sat is replaced, and then go onto
         ' the new one under the same key.
-        If IsNew = False Then
+        If basLink.IsNew = False Then
             Link.sat.removeAntenna(CStr(Link.id))
         End If
 
         Link.IDSat = SATELLITES(cmbSat.SelectedIndex).satid
         Link.sat = getsat(Link.IDSat)
 
-        If IsNew = False Then
+        If basLink.IsNew = False Then
             Link.sat.addAntenna(Link.recvAntenna, CStr(Link.id))
         End If
 
@@ -338,7 +338,7 @@ Partial Friend Class frmRFUplink
         ' A new link gets its id here, and only then is its receive antenna added to the satellite
         ' under that id. Existing links were already registered, and a satellite change
         ' re-registered them.
-        If IsNew = True Then
+        If basLink.IsNew = True Then
             Link.id = getNewLinkID()
             Link.sat.addAntenna(Link.recvAntenna, CStr(Link.id))
         Else
@@ -412,7 +412,7 @@ Partial Friend Class frmRFUplink
 
         cmbSta.SelectedItem = getSta(intSelectedSta).StaName
 
-        If IsNew = True Then
+        If basLink.IsNew = True Then
             Link = New CLink
             lblLinkName.Text = frmRFLink.txtName.Text & "_UL"
             D_Ant_R = 0.2

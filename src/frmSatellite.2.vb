@@ -59,7 +59,7 @@ Private Sub frmSatellite_Load(ByVal eventSender As System.Object, ByVal eventArg
 
 	updte_windw()
 
-    If Not IsNew Then
+    If Not basSatellite.IsNew Then
         ' Find correct Satellite in global Satellites Collection
         For i = 0 To UBound(SATELLITES)
             If SATELLITES(i).satid = intSelectedSat Then
@@ -304,7 +304,7 @@ Private Sub frmSatellite_Load(ByVal eventSender As System.Object, ByVal eventArg
 
     sText = txtName.Text
 
-    If Not IsNew Then
+    If Not basSatellite.IsNew Then
         'Achsenbezeichnung anzeigen lassen
         cmbPrinAxis.Text = oSat.primaryAxis
         cmbPrinOrient.Text = oSat.primaryDir

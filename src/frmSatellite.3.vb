@@ -257,7 +257,7 @@ Partial Friend Class frmSatellite
         cmbSemiMajor.SelectedIndex = 4
         ' Mean motion in rev/day is 1440 min divided by the period in minutes, e.g. 1440 / 97.14 ≈
         ' 14.824.
-        txtA.Text = Format(1440 / period(Orbit), "#0.00000000")
+        txtA.Text = Format(1440 / get_period(Orbit), "#0.00000000")
         cmbEccentricity.SelectedIndex = 0
         txtE.Text = Format(Orbit.Eccentricity, "#0.000000")
         cmbRAAN.SelectedIndex = 0
@@ -456,9 +456,9 @@ Partial Friend Class frmSatellite
             Case "Mean Anomaly"
                 txtMu.Text = Format(Orbit.Mean_Anomaly, "#0.0000")
             Case "True Anomaly"
-                txtMu.Text = Format(trueAnom(Orbit), "#0.0000")
+                txtMu.Text = Format(get_trueAnom(Orbit), "#0.0000")
             Case "Eccentric Anomaly"
-                txtMu.Text = Format(eccentricAnom(Orbit), "#0.0000")
+                txtMu.Text = Format(get_eccentricAnom(Orbit), "#0.0000")
         End Select
 
     End Sub
@@ -472,17 +472,17 @@ Partial Friend Class frmSatellite
                     ' entries. The paired handler then finds its partner already set and does
                     ' nothing, which stops the two handlers firing each other back and forth.
                     cmbSemiMajor.SelectedIndex = 1
-                    txtA.Text = Format(apogeeRadius(Orbit), "#0.000")
+                    txtA.Text = Format(get_apogeeRadius(Orbit), "#0.000")
                     lblAUnits.Text = "km"
-                    txtE.Text = Format(perigeeRadius(Orbit), "#0.000")
+                    txtE.Text = Format(get_perigeeRadius(Orbit), "#0.000")
                     lblEUnits.Text = "km"
                 End If
             Case "Perigee Altitude"
                 If cmbSemiMajor.Text <> "Apogee Altitude" Then
                     cmbSemiMajor.SelectedIndex = 2
-                    txtA.Text = Format(apogeeAlt(Orbit), "#0.000")
+                    txtA.Text = Format(get_apogeeAlt(Orbit), "#0.000")
                     lblAUnits.Text = "km"
-                    txtE.Text = Format(perigeeAlt(Orbit), "#0.000")
+                    txtE.Text = Format(get_perigeeAlt(Orbit), "#0.000")
                     lblEUnits.Text = "km"
                 End If
             Case Else
@@ -523,17 +523,17 @@ Partial Friend Class frmSatellite
                     ' Same pairing as in cmbEccentricity: apogee and perigee are shown together,
                     ' in the same units.
                     cmbEccentricity.SelectedIndex = 1
-                    txtA.Text = Format(apogeeRadius(Orbit), "#0.000")
+                    txtA.Text = Format(get_apogeeRadius(Orbit), "#0.000")
                     lblAUnits.Text = "km"
-                    txtE.Text = Format(perigeeRadius(Orbit), "#0.000")
+                    txtE.Text = Format(get_perigeeRadius(Orbit), "#0.000")
                     lblEUnits.Text = "km"
                 End If
             Case "Apogee Altitude"
                 If cmbEccentricity.Text <> "Perigee Altitude" Then
                     cmbEccentricity.SelectedIndex = 2
-                    txtA.Text = Format(apogeeAlt(Orbit), "#0.000")
+                    txtA.Text = Format(get_apogeeAlt(Orbit), "#0.000")
                     lblAUnits.Text = "km"
-                    txtE.Text = Format(perigeeAlt(Orbit), "#0.000")
+                    txtE.Text = Format(get_perigeeAlt(Orbit), "#0.000")
                     lblEUnits.Text = "km"
                 End If
             Case "Period"
@@ -543,7 +543,7 @@ Partial Friend Class frmSatellite
                     txtE.Text = Format(Orbit.Eccentricity, "#0.000000")
                     lblEUnits.Text = ""
                 End If
-                txtA.Text = Format(period(Orbit), "#0.00")
+                txtA.Text = Format(get_period(Orbit), "#0.00")
                 lblAUnits.Text = "min"
             Case "Mean Motion"
                 If cmbEccentricity.Text <> "Eccentricity" Then
@@ -551,7 +551,7 @@ Partial Friend Class frmSatellite
                     txtE.Text = Format(Orbit.Eccentricity, "#0.000000")
                     lblEUnits.Text = ""
                 End If
-                txtA.Text = Format(1440 / period(Orbit), "#0.00000000")
+                txtA.Text = Format(1440 / get_period(Orbit), "#0.00000000")
                 lblAUnits.Text = "rev/day"
             Case Else
                 If cmbEccentricity.Text <> "Eccentricity" Then

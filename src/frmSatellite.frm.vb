@@ -284,7 +284,7 @@ Partial Friend Class frmSatellite
 
         ' An existing satellite keeps its constellation, while a new one starts without one. In
         ' both cases the orbit gets a new ID.
-        If IsNew = False Then
+        If basSatellite.IsNew = False Then
             oSat.construct(txtName.Text, oSat.satid, oSat.satCons, cmbPropagator.Text, System.Drawing.ColorTranslator.ToOle(colorSat.Color), fwtracksize, bckwtracksize, CBool(chkFootprint.CheckState))
             oOrb.construct(getNewOrbitID, oSat, Orbit.SemiMajor_Axis, Orbit.Eccentricity, Orbit.Inclination, Orbit.Argument_Perigee, Orbit.RAAN, Orbit.Mean_Anomaly, Orbit.epoch, cmbCoordSystem.Text, Orbit.dec1, Orbit.dec2, Orbit.bstar)
         Else

@@ -1,0 +1,65 @@
+Imports System.Reflection
+
+''' <summary>
+''' Runs every public Sub of the classes named *Tests on this one STA thread, as the program's own
+''' forms need, and closes the message boxes the program shows, keeping their text.
+''' </summary>
+Public Module TestRunner
+    Public Messages As New List(Of String)
+    Private WithEvents boxCloser As New Timer With {.Interval = 100}
+
+    <STAThread()>
+    Public Function Main(ByVal args As String()) As Integer
+        Dim passed, failed As Integer
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+        boxCloser.Start()
+        For Each t As Type In GetType(TestRunner).Assembly.GetTypes()
+            If Not t.IsClass OrElse Not t.Name.EndsWith("Tests") Then Continue For
+            For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+                If args.Length > 0 AndAlso Not (t.Name & "." & m.Name).Contains(args(0)) Then Continue For
+                Messages.Clear()
+                Try
+                    m.Invoke(Activator.CreateInstance(t), Nothing)
+                    passed += 1
+                    Console.WriteLine("PASS " & t.Name & "." & m.Name)
+                Catch ex As TargetInvocationException
+                    failed += 1
+                    Console.WriteLine("FAIL " & t.Name & "." & m.Name & ": " & ex.InnerException.ToString())
+                End Try
+            Next
+        Next
+        Console.WriteLine(passed & " passed, " & failed & " failed")
+        Return If(failed = 0, 0, 1)
+    End Function
+
+    Public Sub Check(ByVal condition As Boolean, ByVal message As String)
+        If Not condition Then Throw New Exception("check failed: " & message)
+    End Sub
+
+    ''' <summary>The start as the program makes it: the splash loads the models and opens the main window.</summary>
+    Public Sub StartProgram()
+        If Not Satorb2012.My.MyProject.Forms.frmMain.Visible Then
+            Satorb2012.My.MyProject.Forms.frmFirst.Show()
+        End If
+        Pump(200)
+    End Sub
+
+    ''' <summary>Lets the forms handle their pending messages for ms milliseconds.</summary>
+    Public Sub Pump(ByVal ms As Integer)
+        Dim watch As Stopwatch = Stopwatch.StartNew()
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop While watch.ElapsedMilliseconds < ms
+    End Sub
+
+    Private Sub boxCloser_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles boxCloser.Tick
+        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & f.Text)
+                f.DialogResult = DialogResult.Cancel
+                f.Close()
+            End If
+        Next
+    End Sub
+End Module
