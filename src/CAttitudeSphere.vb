@@ -104,13 +104,6 @@ Friend Class CAttitudeSphere
 		orientation(7) = "inertial y"
 		orientation(8) = "inertial z"
 		orientation(9) = "ground speed"
-
-		m_prinAxis = ""
-		m_optAxis = ""
-		m_prinOrient = ""
-		m_optOrient = ""
-		m_prinId = ""
-		m_optId = ""
 	End Sub
 
 	Public Function getAxis(ByVal i As Short) As String

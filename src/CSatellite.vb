@@ -275,7 +275,7 @@ Class CSatellite
         satOldOrbit = Last_Orbit(id, time)                                    'Lese letzten Bahndatensatz
         Update_Orbit(Propagator, time, satOldOrbit, satNewOrbit)              'Aktualisiere Bahn
         Kepler_to_PosVel(satNewOrbit, satPos, satVel)                           'Aktualisiere Position
-        gamma50_geodetic(dblSimulationTime, satPos, GeodeticPos)              'Aktualisiere geodätische Position
+        gamma50_geodetic(time, satPos, GeodeticPos)              'Aktualisiere geodätische Position
         calculated1 = True
     End Sub
 

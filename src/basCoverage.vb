@@ -248,6 +248,7 @@ Module basCoverage
 
 		For i = 0 To numberGridPoints - 1
 			With coverGridstat(i)
+				If Lenght(i) > tMaxCoverage(i) Then tMaxCoverage(i) = Lenght(i)
 				' If no gap was ever closed, the gap still open at the end counts as the only one.
 				If tCumul(i) = 0 Then
 					tCumul(i) = Lenght(i)

@@ -353,7 +353,7 @@ Module basManeuver
         If posNeg = -1 Then
             deltaaB = Sqrt(a ^ 3 / 398600.8) * (E0 - deltaaA * Sin(E0))
         Else
-            deltaaB = Sqrt(a ^ 3 / 398600.8) * (E0 - deltaaA * Sin(E0) - 180 / PI)
+            deltaaB = Sqrt(a ^ 3 / 398600.8) * (E0 - deltaaA * Sin(E0) - PI)
         End If
 
         deltaaB /= 86400

@@ -279,68 +279,16 @@ Partial Friend Class frmAttitudeAnalysis
         cmbChange.Text = "Axis"
     End Sub
     Public Sub aktID(ByRef cmbDepend As System.Windows.Forms.ComboBox, ByRef orient As String)
-        'for station'
-        If orient = orientation(3) Then
-            fillWithStas(cmbDepend)
-        End If
-
-        'for satellite'
-        If orient = orientation(4) Then
-            fillWithSats(cmbDepend)
-        End If
+        frmMain.attsph.aktID(cmbDepend, orient)
     End Sub
     Private Sub aktVisibleId(ByRef cmbOrient As System.Windows.Forms.ComboBox, ByRef cmbID As System.Windows.Forms.ComboBox)
-        If (cmbOrient.Text = orientation(3)) Or (cmbOrient.Text = orientation(4)) Then
-            cmbID.Visible = True
-        Else
-            cmbID.Visible = False
-        End If
-
-        cmbID.Text = ""
+        frmMain.attsph.aktVisibleId(cmbOrient, cmbID)
     End Sub
     Private Sub ComboBoxAxisChanges(ByRef cmbDepend As System.Windows.Forms.ComboBox, ByRef cmbChange As System.Windows.Forms.ComboBox)
-        Dim i As Short
-        Dim v As Integer
-        Dim bufText As String
-
-        bIndexChange = False
-
-        bufText = cmbChange.Text
-        cmbChange.Items.Clear()
-
-        For i = 0 To UBound(axis)
-            If cmbDepend.Text = axis(i) Then
-                If i >= 3 Then
-                    v = i - 3
-                Else
-                    v = i
-                End If
-            End If
-        Next i
-
-        For i = 0 To UBound(axis)
-            If (v <> i) And ((v + 3) <> i) Then
-                cmbChange.Items.Add(axis(i))
-            End If
-        Next i
-
-        cmbChange.Text = bufText
+        frmMain.attsph.ComboBoxAxisChanges(cmbDepend, cmbChange)
     End Sub
     Private Sub ComboBoxOrientChanges(ByRef cmbDepend As System.Windows.Forms.ComboBox, ByRef cmbChange As System.Windows.Forms.ComboBox)
-        Dim i As Short
-        Dim bufText As String
-
-        bIndexChange = False
-
-        bufText = cmbChange.Text
-        cmbChange.Items.Clear()
-        For i = 0 To UBound(orientation)
-            If cmbDepend.Text <> orientation(i) Then
-                cmbChange.Items.Add(orientation(i))
-            End If
-        Next i
-
-        cmbChange.Text = bufText
+        frmMain.attsph.ComboBoxOrientChanges(cmbDepend, cmbChange)
     End Sub
 #End Region
     Private Sub cmdSatPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -248,6 +248,7 @@ Partial Friend Class frmCreateManeuver
                 Kepler_to_PosVel(Old_Orbit, ECI_R, ECI_V2)
                 ' Radial goes in X, along-track in Y and cross-track in Z. Val gives 0 for an
                 ' empty or non-numeric box, so a blank field means no change along that axis.
+                maneuver1.deltaV = New CVector
                 maneuver1.deltaV.X = Val(txtRadial.Text)
                 maneuver1.deltaV.Y = Val(txtAlong.Text)
                 maneuver1.deltaV.Z = Val(txtCross.Text)

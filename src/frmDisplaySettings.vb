@@ -146,10 +146,11 @@ Friend Class frmDisplaySettings
             ' list
         Else
             nSatIndex = Me.lstSatVectors.SelectedIndex
-            ' List rows are 0-based and satellite numbers 1-based, so the third row (index 2)
-            ' gives satellite 3.
-            nSat = nSatIndex + 1
-            frmMain.attsph.setdrawtrace("sat", nSat)
+            ' Row s of the list is SATELLITES(s), as for the stations above; -1 when none is picked.
+            If nSatIndex <> -1 Then
+                nSat = SATELLITES(nSatIndex).satid
+                frmMain.attsph.setdrawtrace("sat", nSat)
+            End If
             frmMain.Update_Frame()
         End If
     End Sub

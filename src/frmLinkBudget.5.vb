@@ -17,6 +17,90 @@ Partial Friend Class frmLinkBudget
 
     '--Progress Bar--
 
+    ''' <summary>
+    ''' Appends the link budget to the title and period lines cmdReport_Click wrote. An ISL gets
+    ''' one row per time step; an uplink or downlink gets one table per visibility pass with the
+    ''' pass maxima, which is what the station branch of Update_Report_Prestoplot writes.
+    ''' </summary>
+    Private Sub Update_Report()
+        Dim tmpLinkBudget As tAzEl
+        Dim tmpEclipse As Boolean
+        Dim tmpNextDate As Double
+        Dim tmpFcr As Double
+        Dim ndxLinkBudget As Short
+
+        ' Only an ISL is written here. Update_Report_Prestoplot clears the box for an ISL only,
+        ' so for a station link it keeps the lines above and appends the pass tables.
+        If Link.linkType <> "ISL" Then
+            Call Update_Report_Prestoplot()
+            Exit Sub
+        End If
+
+        On Error GoTo error_handler
+
+        '-- prepare the output string --
+        Dim str As String = ""
+
+        '-- time step --
+        Dim dblTimeStep As Double = txtTimeStep.Text
+
+        '-- header of the table --
+        str = str & "         Time        LinkBudget  LinkMargin  DopplerShift  Sig/Noise Density  R System Temp  Atmos Loss" & vbCrLf
+        str = str & "                        [dB]        [dB]        [kHz]            [dBHz]             [K]          [dB]   " & vbCrLf
+        str = str & "-----------------------------------------------------------------------------------------------------------" & vbCrLf
+
+        '-- reporting each TIMEtick, both ends of the period included --
+        tmpNextDate = dblReportStart
+        Do While tmpNextDate <= dblReportEnd
+            Update_Date(tmpNextDate)
+
+            '-- check the link visibility --
+            tmpEclipse = Link.ISLvisLossCombo(tmpNextDate)
+
+            str = str & GetDate(tmpNextDate) & vbTab
+            If tmpEclipse = True Then
+                '-- calculate Budget --
+                Link.calcBudget(tmpNextDate, tmpLinkBudget)
+
+                tmpFcr = Link.ISLdopplerShift(tmpNextDate)
+
+                '-- link budget --
+                str = str & Space(5 - InStr(Format$(Link.budget_dB, "#0.000"), ".")) & Format$(Link.budget_dB, "#0.000")
+                '-- link margin --
+                str = str & Space(9 - InStr(Format$(Link.margin_dB, "#0.000"), ".")) & Format$(Link.margin_dB, "#0.000")
+                '-- Doppler shift --
+                str = str & Space(9 - InStr(Format$(tmpFcr / 1000, "#0.000"), ".")) & Format$(tmpFcr / 1000, "#0.000")
+                '-- signal to noise density --
+                str = str & Space(15 - InStr(Format$(to_dB(Link.SNR), "#0.000"), ".")) & Format$(to_dB(Link.SNR), "#0.000")
+                '-- receipt system temp --
+                str = str & Space(15 - InStr(Format$(Link.recvSysTemp, "#0.000"), ".")) & Format$(Link.recvSysTemp, "#0.000")
+                '-- Link loss --
+                str = str & Space(11 - InStr(Format$(Link.atmoLoss, "#0.000"), ".")) & Format$(Link.atmoLoss, "#0.000") & vbCrLf
+            Else
+                str = str & "  No visibility" & vbCrLf
+            End If
+
+            '-- set progress bar --
+            ndxLinkBudget = basMath.progress(tmpNextDate - CDbl(dblReportStart), dblReportEnd - dblReportStart)
+            If (ndxLinkBudget Mod 5) = 0 Then
+                ProgressBar1.Value = ndxLinkBudget
+                Application.DoEvents()
+            End If
+
+            '-- if clicked on Stop --
+            If Stop_Calcul = True Then Exit Do
+
+            '-- update date using step --
+            tmpNextDate = tmpNextDate + dblTimeStep / 86400
+        Loop
+
+        Report.txtReport.Text = Report.txtReport.Text & str
+
+        Exit Sub
+error_handler:
+        ShowError()
+    End Sub
+
     Private Sub Update_Report_Prestoplot()
         Dim tmpLinkBudget As tAzEl, tmpNextLinkBudget As tAzEl
         Dim tmpEclipse, tmpNoManeuver As Boolean

@@ -415,7 +415,7 @@ Partial Class frmMain
     End Sub
 
     '------------------------------------------------------------------------------------
-    Private Sub updwTimeStep_SelectedItemChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles updwTimeStep.Click
+    Private Sub updwTimeStep_SelectedItemChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles updwTimeStep.SelectedItemChanged
         Dim strData As String
 
         strData = updwTimeStep.Text

@@ -757,7 +757,7 @@ Partial Friend Class frmRFUplink
 	Private Sub lblBandwidth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBandwidth.Click
 	End Sub
 	
-	Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 		Close()
 	End Sub
 End Class

@@ -1,3 +1,5 @@
+Imports Satorb2012
+
 Public Class SgpTests
     ' A two-line element set as frmSatellite cuts it from its list: the name padded to 24
     ' characters, then the two lines, 166 characters in all.

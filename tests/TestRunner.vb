@@ -6,6 +6,7 @@ Imports System.Reflection
 ''' </summary>
 Public Module TestRunner
     Public Messages As New List(Of String)
+    Private started As Boolean
     Private WithEvents boxCloser As New Timer With {.Interval = 100}
 
     <STAThread()>
@@ -38,7 +39,8 @@ Public Module TestRunner
 
     ''' <summary>The start as the program makes it: the splash loads the models and opens the main window.</summary>
     Public Sub StartProgram()
-        If Not Satorb2012.My.MyProject.Forms.frmMain.Visible Then
+        If Not started Then
+            started = True
             Satorb2012.My.MyProject.Forms.frmFirst.Show()
         End If
         Pump(200)
