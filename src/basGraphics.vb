@@ -394,7 +394,7 @@ LoadGLTextures_Error:
 		Dim bitmapData As System.Drawing.Imaging.BitmapData
         glGenTextures(1, textureid)
 		glBindTexture(GL_TEXTURE_2D, textureid)
-        myBitmap = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(filename)))
+        myBitmap = New System.Drawing.Bitmap(New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(filename))))
         ' Pure black pixels get alpha 0. The flip is needed because bitmap rows start at the top
         ' while GL texture rows start at the bottom.
         myBitmap.MakeTransparent(Color.Black)

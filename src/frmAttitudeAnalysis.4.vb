@@ -291,13 +291,13 @@ Partial Friend Class frmAttitudeAnalysis
         frmMain.attsph.ComboBoxOrientChanges(cmbDepend, cmbChange)
     End Sub
 #End Region
-    Private Sub cmdSatPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSatPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSatPresto.Click
         createReportPrestoPlot(0)
     End Sub
-    Private Sub cmdStaPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdStaPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStaPresto.Click
         createReportPrestoPlot(1)
     End Sub
-    Private Sub cmdOtherPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdOtherPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOtherPresto.Click
         Dim tmpStr As String
 
         tmpStr = Me.cmbOther.Text

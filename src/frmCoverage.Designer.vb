@@ -592,13 +592,13 @@ Partial Class frmCoverage
         Me.txtStats.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtStats.Location = New System.Drawing.Point(16, 430)
         Me.txtStats.Name = "txtStats"
-        Me.txtStats.Size = New System.Drawing.Size(525, 100)
+        Me.txtStats.Size = New System.Drawing.Size(525, 112)
         Me.txtStats.TabIndex = 39
         '
         'ProgressBar1
         '
         Me.ProgressBar1.ForeColor = System.Drawing.Color.LimeGreen
-        Me.ProgressBar1.Location = New System.Drawing.Point(16, 540)
+        Me.ProgressBar1.Location = New System.Drawing.Point(16, 552)
         Me.ProgressBar1.Name = "ProgressBar1"
         Me.ProgressBar1.Size = New System.Drawing.Size(300, 15)
         Me.ProgressBar1.TabIndex = 40
@@ -606,18 +606,18 @@ Partial Class frmCoverage
         'lblProgress
         '
         Me.lblProgress.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblProgress.AutoSize = False
-        Me.lblProgress.Location = New System.Drawing.Point(16, 558)
+        Me.lblProgress.AutoSize = True
+        Me.lblProgress.Location = New System.Drawing.Point(16, 572)
         Me.lblProgress.Name = "lblProgress"
-        Me.lblProgress.Size = New System.Drawing.Size(300, 16)
         Me.lblProgress.TabIndex = 41
         Me.lblProgress.Text = ""
         '
         'cmdCompute
         '
         Me.cmdCompute.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdCompute.AutoSize = True
         Me.cmdCompute.UseVisualStyleBackColor = True
-        Me.cmdCompute.Location = New System.Drawing.Point(390, 540)
+        Me.cmdCompute.Location = New System.Drawing.Point(390, 552)
         Me.cmdCompute.Name = "cmdCompute"
         Me.cmdCompute.Size = New System.Drawing.Size(80, 26)
         Me.cmdCompute.TabIndex = 42
@@ -626,9 +626,10 @@ Partial Class frmCoverage
         'cmdCancel
         '
         Me.cmdCancel.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdCancel.AutoSize = True
         Me.cmdCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.cmdCancel.UseVisualStyleBackColor = True
-        Me.cmdCancel.Location = New System.Drawing.Point(480, 540)
+        Me.cmdCancel.Location = New System.Drawing.Point(480, 552)
         Me.cmdCancel.Name = "cmdCancel"
         Me.cmdCancel.Size = New System.Drawing.Size(61, 26)
         Me.cmdCancel.TabIndex = 43
@@ -641,7 +642,7 @@ Partial Class frmCoverage
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.CancelButton = Me.cmdCancel
-        Me.ClientSize = New System.Drawing.Size(557, 582)
+        Me.ClientSize = New System.Drawing.Size(557, 596)
         Me.Controls.Add(Me.fraSat)
         Me.Controls.Add(Me.fraStatistic)
         Me.Controls.Add(Me.fraParam)

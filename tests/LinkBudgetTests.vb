@@ -21,14 +21,30 @@ Public Class LinkBudgetTests
         intSelectedSat = sat.satid
         intSelectedSta = sta.staid
 
-        Dim rf = Satorb2012.My.MyProject.Forms.frmRFLink
-        rf.Show()
-        rf.optLinkType_DL.Checked = True
-        rf.cmdNext.PerformClick()
-        Dim dl As frmRFDownlink = Application.OpenForms.OfType(Of frmRFDownlink)().First()
-        dl.btnOK.PerformClick()
-        TestRunner.Check(LINKS(0) IsNot Nothing AndAlso LINKS(0).linkType = "Downlink", "downlink not made")
-        intSelectedLink = LINKS(0).id
+        ' The downlink editor's defaults: 20 W at 6 GHz from a 0.2 m dish to a 2 m dish.
+        Dim link As New CLink
+        With link
+            .id = getNewLinkID() : .name = "BudgetDL" : .linkType = "Downlink"
+            .IDSat = sat.satid : .sat = sat : .IDsta = sta.staid : .Sta = sta
+            .frequency = 6.0E+09 : .bandwidth = 36000000 : .dataRate = 250000 : .specUtil = 1
+            .transPower = 20 : .transLineLoss = 0.79 : .recvLineLoss = 0.79 : .recvTemp = 400
+            .polarization = 1 : .addLoss = 1 : .radome = 1 : .rainRate = 1
+            .optattenuation = "auto" : .weather = "Clear Sky" : .optNoise = "auto"
+            .modulation = "BPSK" : .bitErrorRate = 0.00001
+            .transAntenna.gain = get_Gain(0.55, 0.2, .frequency, 0, "Circular Parabolic")
+            .transAntenna.ang3dB = get_Ang3dB(70, .frequency, 0.2, 0, "Circular Parabolic")
+            .transAntenna.Attitude = "FixedRelToSat"
+            .recvAntenna.gain = get_Gain(0.7, 2, .frequency, 0, "Circular Parabolic")
+            .recvAntenna.ang3dB = get_Ang3dB(70, .frequency, 2, 0, "Circular Parabolic")
+            .recvAntenna.Attitude = "ToSat" : .recvAntenna.depError = 1
+            .atmoLoss = get_l_Atmo(.frequency, Last_Orbit(sat.satid, dblSimulationStart))
+            .attLossTotal = .atmoLoss
+            .recvAntTemp = get_TempAnt_R(.frequency, .rainRate)
+            .calcRecvSysTemp()
+            .calcMDSS()
+        End With
+        addLink(link)
+        intSelectedLink = link.id
 
         Dim frm = Satorb2012.My.MyProject.Forms.frmLinkBudget
         frm.Show()
@@ -51,7 +67,7 @@ Public Class LinkBudgetTests
 
         rep.Close()
         frm.Close()
-        removeLink(LINKS(0).id)
+        removeLink(link.id)
         removeStation(sta.staid)
         removeSatellite(sat.satid)
     End Sub

@@ -1,0 +1,27 @@
+Imports Satorb2012
+
+Public Class NoradUpdateTests
+    ''' <summary>frmSatellite's Update fetches the listed catalogues from the element server stand-in, started here.</summary>
+    Public Sub UpdateRewritesCataloguesFromElementServer()
+        TestRunner.StartProgram()
+        Dim serve As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../stubs/norad/serve.py")
+        Dim server As Process = Process.Start(New ProcessStartInfo("python3", """" & serve & """ 8642") With {.UseShellExecute = False})
+        Try
+            Threading.Thread.Sleep(1000)
+            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:8642")
+            Satorb2012.My.MyProject.Forms.frmMain.cmdSat_New.PerformClick()
+            TestRunner.Pump(300)
+            Dim sat As frmSatellite = Application.OpenForms.OfType(Of frmSatellite)().Last()
+            sat.optMain_1.Checked = True
+            sat.cmbType_Sat.SelectedItem = " Geostationary"
+            sat.cmdUpdateNORAD.PerformClick()
+            TestRunner.Check(sat.etat_connex.Text = "Data received !", "status: " & sat.etat_connex.Text)
+            Dim geo As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data/Norad/geo.txt"))
+            TestRunner.Check(geo.Contains("1 24208U 96044A   06177.04061740"), "geo.txt rewritten from the server")
+            TestRunner.Check(sat.lstSatellites.Items.Cast(Of Object)().Any(Function(i) i.ToString().StartsWith("ITALSAT 2")), "catalogue lists the new set")
+            sat.Close()
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+End Class
