@@ -104,42 +104,42 @@ Partial Friend Class frmAttitudeAnalysis
         End If
 
         'getting axis definitions
-        If prinAxis = "J" Then xaxis = vPrinAxis
-        If prinAxis = "K" Then yaxis = vPrinAxis
-        If prinAxis = "I" Then zaxis = vPrinAxis
+        If prinAxis = "x" Then xaxis = vPrinAxis
+        If prinAxis = "y" Then yaxis = vPrinAxis
+        If prinAxis = "z" Then zaxis = vPrinAxis
 
-        If prinAxis = "-J" Then xaxis = vPrinAxis.Inverse
-        If prinAxis = "-K" Then yaxis = vPrinAxis.Inverse
-        If prinAxis = "-I" Then zaxis = vPrinAxis.Inverse
+        If prinAxis = "-x" Then xaxis = vPrinAxis.Inverse
+        If prinAxis = "-y" Then yaxis = vPrinAxis.Inverse
+        If prinAxis = "-z" Then zaxis = vPrinAxis.Inverse
 
-        If optAxis = "J" Then xaxis = vOptAxis
-        If optAxis = "K" Then yaxis = vOptAxis
-        If optAxis = "I" Then zaxis = vOptAxis
+        If optAxis = "x" Then xaxis = vOptAxis
+        If optAxis = "y" Then yaxis = vOptAxis
+        If optAxis = "z" Then zaxis = vOptAxis
 
-        If optAxis = "-J" Then xaxis = vOptAxis.Inverse
-        If optAxis = "-K" Then yaxis = vOptAxis.Inverse
-        If optAxis = "-I" Then zaxis = vOptAxis.Inverse
+        If optAxis = "-x" Then xaxis = vOptAxis.Inverse
+        If optAxis = "-y" Then yaxis = vOptAxis.Inverse
+        If optAxis = "-z" Then zaxis = vOptAxis.Inverse
 
-        If prinAxis <> "J" And prinAxis <> "-J" And optAxis <> "J" And optAxis <> "-J" Then
+        If prinAxis <> "x" And prinAxis <> "-x" And optAxis <> "x" And optAxis <> "-x" Then
             xaxis = othAxis
         End If
-        If prinAxis <> "K" And prinAxis <> "-K" And optAxis <> "K" And optAxis <> "-K" Then
+        If prinAxis <> "y" And prinAxis <> "-y" And optAxis <> "y" And optAxis <> "-y" Then
             yaxis = othAxis
         End If
-        If prinAxis <> "I" And prinAxis <> "-I" And optAxis <> "I" And optAxis <> "-I" Then
+        If prinAxis <> "z" And prinAxis <> "-z" And optAxis <> "z" And optAxis <> "-z" Then
             zaxis = othAxis
         End If
 
         vOrth = xaxis.CrossProduct(yaxis)
         If zaxis.Sum(vOrth).Length < zaxis.Sum(vOrth.Inverse).Length Then
             othAxis = othAxis.Inverse
-            If prinAxis <> "J" And prinAxis <> "-J" And optAxis <> "J" And optAxis <> "-J" Then
+            If prinAxis <> "x" And prinAxis <> "-x" And optAxis <> "x" And optAxis <> "-x" Then
                 xaxis = othAxis
             End If
-            If prinAxis <> "K" And prinAxis <> "-K" And optAxis <> "K" And optAxis <> "-K" Then
+            If prinAxis <> "y" And prinAxis <> "-y" And optAxis <> "y" And optAxis <> "-y" Then
                 yaxis = othAxis
             End If
-            If prinAxis <> "I" And prinAxis <> "-I" And optAxis <> "I" And optAxis <> "-I" Then
+            If prinAxis <> "z" And prinAxis <> "-z" And optAxis <> "z" And optAxis <> "-z" Then
                 zaxis = othAxis
             End If
         End If

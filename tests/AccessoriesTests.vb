@@ -12,8 +12,11 @@ Public Class AccessoriesTests
         Dim model As CSatelliteModel = CType(basSatellite.Models(1), CSatelliteModel)
         Dim sat As New CSatellite
         sat.construct("AccessorySat", getNewSatID(), Nothing, "Kepler", 0, 0, 0, False)
+        Dim orb As New COrbit
+        orb.construct(getNewOrbitID(), sat, 7000, 0, 0, 0, 0, 0, dblSimulationStart, "", 0, 0, 0)
         sat.modelName = model.name
         addSatellite(sat)
+        addOrbit(orb)
 
         Dim frm As New frmAccessories
         frm.init(sat)

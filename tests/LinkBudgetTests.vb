@@ -33,7 +33,9 @@ Public Class LinkBudgetTests
             .modulation = "BPSK" : .bitErrorRate = 0.00001
             .transAntenna.gain = get_Gain(0.55, 0.2, .frequency, 0, "Circular Parabolic")
             .transAntenna.ang3dB = get_Ang3dB(70, .frequency, 0.2, 0, "Circular Parabolic")
-            .transAntenna.Attitude = "FixedRelToSat"
+            ' Mounted on the satellite and free to turn anywhere, it follows the station.
+            .transAntenna.Attitude = "ToSta_readjusted"
+            .transAntenna.mount(Mount())
             .recvAntenna.gain = get_Gain(0.7, 2, .frequency, 0, "Circular Parabolic")
             .recvAntenna.ang3dB = get_Ang3dB(70, .frequency, 2, 0, "Circular Parabolic")
             .recvAntenna.Attitude = "ToSat" : .recvAntenna.depError = 1
@@ -43,6 +45,7 @@ Public Class LinkBudgetTests
             .calcRecvSysTemp()
             .calcMDSS()
         End With
+        sat.addAntenna(link.transAntenna, link.id)
         addLink(link)
         intSelectedLink = link.id
 
@@ -71,6 +74,15 @@ Public Class LinkBudgetTests
         removeStation(sta.staid)
         removeSatellite(sat.satid)
     End Sub
+
+    ''' <summary>A mount point at the satellite's centre, aimed along x, turning 180 degrees both ways.</summary>
+    Private Function Mount() As tMountpoint
+        Dim mp As tMountpoint
+        mp.Pos = New CVector : mp.dir = New CVector : mp.up = New CVector
+        mp.dir.SetCoords(1, 0, 0) : mp.up.SetCoords(0, 0, 1)
+        mp.maxRotHor = 180 : mp.maxRotVert = 180 : mp.maxVisHor = 180 : mp.maxVisVert = 180
+        Return mp
+    End Function
 
     ''' <summary>The first pass's maximum written after the label, in the label's line.</summary>
     Private Function MaxValue(ByVal text As String, ByVal label As String) As Double
