@@ -22,7 +22,7 @@ Friend Class frmDisplayCoverage
 		dlgDisplaySave.FileName = sProjectPath & Me.Text & ".bmp"
 		dlgDisplaySave.InitialDirectory = sProjectPath
 		If dlgDisplaySave.ShowDialog = Windows.Forms.DialogResult.OK Then
-			picDisplay.Image.Save(dlgDisplaySave.FileName)
+			picDisplay.Image.Save(dlgDisplaySave.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
 		End If
 		Exit Sub
 		

@@ -93,19 +93,19 @@ Partial Friend Class frmISLink
 			If CISL.ISLtype = eISLType.ISLMW And Not (.antTypeID = eAntennaType.Ant_A_H_Curve) Then
 				Select Case .antTypeID
 					Case 0 '/// PARABOLIC
-						picTA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")
+						picTA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")))
 					Case 1 '/// HORN
-						picTA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")
+						picTA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")))
 					Case 2 '/// HELIX
-						picTA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")
+						picTA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")))
 					Case 3 '/// DIPOLE
-						picTA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")
+						picTA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")))
 					Case 4 '/// WHIP
-						picTA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")
+						picTA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")))
 					Case 5 '/// patch
-						picTA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")
+						picTA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")))
 					Case 6 '/// YAGI
-						picTA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")
+						picTA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")))
 				End Select
 			End If
 			
@@ -227,19 +227,19 @@ Partial Friend Class frmISLink
 			If Not (.antTypeID = eAntennaType.Ant_A_H_Curve) Then
 				Select Case .antTypeID
 					Case 0 '/// PARABOLIC
-						picRA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")
+						picRA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")))
 					Case 1 '/// HORN
-						picRA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")
+						picRA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")))
 					Case 2 '/// HELIX
-						picRA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")
+						picRA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")))
 					Case 3 '/// DIPOLE
-						picRA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")
+						picRA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")))
 					Case 4 '/// WHIP
-						picRA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")
+						picRA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")))
 					Case 5 '/// patch
-						picRA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")
+						picRA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")))
 					Case 6 '/// YAGI
-						picRA.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")
+						picRA.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")))
 				End Select
 			End If
 			

@@ -49,7 +49,7 @@ Partial Friend Class frmLinkBudget
         str = str & "                        [dB]        [dB]        [kHz]            [dBHz]             [K]          [dB]   " & vbCrLf
         str = str & "-----------------------------------------------------------------------------------------------------------" & vbCrLf
 
-        '-- reporting each TIMEtick, both ends of the period included --
+        '-- reporting each TIMEtick from the start of the period --
         tmpNextDate = dblReportStart
         Do While tmpNextDate <= dblReportEnd
             Update_Date(tmpNextDate)

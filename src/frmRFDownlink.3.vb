@@ -120,7 +120,7 @@ Partial Friend Class frmRFDownlink
 					Me.imgSatAntType.Visible = True
 					' The image is loaded from Data\Images under the application folder. The
 					' Bitmap constructor throws if the file is missing.
-					Me.imgSatAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")
+					Me.imgSatAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")))
 					
 					
 				Case "Horn"
@@ -152,7 +152,7 @@ Partial Friend Class frmRFDownlink
 					Me.cmdSatAntPattern.Visible = False
 					
 					Me.imgSatAntType.Visible = True
-					Me.imgSatAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")
+					Me.imgSatAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")))
 					
 				Case "Helix"
 					Me.lblSatDia.Visible = True
@@ -184,7 +184,7 @@ Partial Friend Class frmRFDownlink
 					Me.cmdSatAntPattern.Visible = False
 					
 					Me.imgSatAntType.Visible = True
-					Me.imgSatAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")
+					Me.imgSatAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")))
 					
 				Case "Dipole 1/2 Wave", "Vertical Whip 1/4 Wave"
 					Me.lblSatDia.Visible = False
@@ -215,11 +215,11 @@ Partial Friend Class frmRFDownlink
 					Me.imgSatAntType.SizeMode = PictureBoxSizeMode.Normal
 					
 					If Me.cmbSatAnt.Text = "Dipole 1/2 Wave" Then
-						Me.imgSatAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")
+						Me.imgSatAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")))
 					End If
 					
 					If Me.cmbSatAnt.Text = "Vertical Whip 1/4 Wave" Then
-						Me.imgSatAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")
+						Me.imgSatAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")))
 					End If
 					
 					Me.cmdMount.Visible = True
@@ -257,7 +257,7 @@ Partial Friend Class frmRFDownlink
 					Me.cmdSatAntPattern.Visible = False
 					Me.imgSatAntType.Visible = True
 					Me.imgSatAntType.SizeMode = PictureBoxSizeMode.Normal
-					Me.imgSatAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")
+					Me.imgSatAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")))
 
 				
 				Case "Yagi"
@@ -284,7 +284,7 @@ Partial Friend Class frmRFDownlink
 					
 					Me.imgSatAntType.Visible = True
 					Me.imgSatAntType.SizeMode = PictureBoxSizeMode.Normal
-					Me.imgSatAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")
+					Me.imgSatAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")))
 					
 				Case "Manual"
 					Me.lblSatDia.Visible = False
@@ -581,7 +581,7 @@ Partial Friend Class frmRFDownlink
 					
 					Me.imgStaAntType.Visible = True
 					Me.imgStaAntType.SizeMode = PictureBoxSizeMode.StretchImage
-					Me.imgStaAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")
+					Me.imgStaAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")))
 					
 				Case "Horn"
 					Me.lblStaDia.Visible = True
@@ -612,7 +612,7 @@ Partial Friend Class frmRFDownlink
 					
 					Me.imgStaAntType.Visible = True
 					Me.imgStaAntType.SizeMode = PictureBoxSizeMode.StretchImage
-					Me.imgStaAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")
+					Me.imgStaAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")))
 				Case "Helix"
 					Me.lblStaDia.Visible = True
 					Me.lblStaDia.Text = "Diameter"
@@ -641,7 +641,7 @@ Partial Friend Class frmRFDownlink
 					Me.cmdStaAntPattern.Visible = False
 					
 					Me.imgStaAntType.Visible = True
-					Me.imgStaAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")
+					Me.imgStaAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")))
 					
 				Case "Patch"
 					Me.lblStaDia.Visible = False
@@ -664,7 +664,7 @@ Partial Friend Class frmRFDownlink
 				
 					Me.imgStaAntType.Visible = True
 					Me.imgStaAntType.SizeMode = PictureBoxSizeMode.StretchImage
-					Me.imgStaAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")
+					Me.imgStaAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")))
 					
 					
 				Case "Yagi"
@@ -689,7 +689,7 @@ Partial Friend Class frmRFDownlink
 					
 					Me.imgStaAntType.Visible = True
 					Me.imgStaAntType.SizeMode = PictureBoxSizeMode.StretchImage
-					Me.imgStaAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")
+					Me.imgStaAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")))
 					
 				Case "Manual"
 					Me.lblStaDia.Visible = False
@@ -741,11 +741,11 @@ Partial Friend Class frmRFDownlink
 					
 					
 					If Me.cmbStaAnt.Text = "Dipole 1/2 Wave" Then
-						Me.imgStaAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")
+						Me.imgStaAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")))
 					End If
 					
 					If Me.cmbStaAnt.Text = "Vertical Whip 1/4 Wave" Then
-						Me.imgStaAntType.Image = New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")
+						Me.imgStaAntType.Image = New System.Drawing.Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")))
 					End If
 					
 					Me.optStaAntAttitude_0.Text = "Yaxis ortho. to equator plane"

@@ -101,7 +101,7 @@ Partial Friend Class frmRFUplink
                 imgStaAntType.Visible = True
                 ' A missing image file makes the Bitmap constructor throw, which ends this refresh
                 ' before the later fields are updated.
-                imgStaAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")
+                imgStaAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")))
 
             ElseIf .Text = "Horn" Then
                 lblStaDia.Text = "Diameter"
@@ -113,7 +113,7 @@ Partial Friend Class frmRFUplink
                 cmdStaAntPattern.Visible = False
 
                 imgStaAntType.Visible = True
-                imgStaAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")
+                imgStaAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")))
 
             ElseIf .Text = "Helix" Then
                 lblStaDia.Text = "Diameter"
@@ -125,7 +125,7 @@ Partial Friend Class frmRFUplink
                 cmdStaAntPattern.Visible = False
 
                 imgStaAntType.Visible = True
-                imgStaAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")
+                imgStaAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")))
             End If
 
 
@@ -150,10 +150,10 @@ Partial Friend Class frmRFUplink
                 imgStaAntType.Visible = True
                 imgStaAntType.SizeMode = PictureBoxSizeMode.Normal 'shows original image size     (default)
                 If .Text = "Dipole 1/2 Wave" Then
-                    imgStaAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")
+                    imgStaAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")))
                 End If
                 If .Text = "Vertical Whip 1/4 Wave" Then
-                    imgStaAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")
+                    imgStaAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")))
                 End If
 
                 optStaAntAttitude_0.Text = "y-Axis orthogonal Equator Plane"
@@ -214,7 +214,7 @@ Partial Friend Class frmRFUplink
                 imgStaAntType.Visible = True
                 imgStaAntType.SizeMode = PictureBoxSizeMode.Normal 'shows original image size     (default)
 
-                imgStaAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")
+                imgStaAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")))
             End If
 
 
@@ -234,7 +234,7 @@ Partial Friend Class frmRFUplink
                 imgStaAntType.Visible = True
                 imgStaAntType.SizeMode = PictureBoxSizeMode.Normal 'shows original image size     (default)
 
-                imgStaAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")
+                imgStaAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")))
             End If
 
 
@@ -548,7 +548,7 @@ Partial Friend Class frmRFUplink
 
                 imgSatAntType.Visible = True
                 imgSatAntType.SizeMode = PictureBoxSizeMode.StretchImage
-                imgSatAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")
+                imgSatAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_parabolic.bmp")))
             ElseIf .Text = "Horn" Then
                 lblSatDia.Text = "Diameter"
                 txtD_Ant_R.Text = VB.Format(D_Ant_R, "#0.000")
@@ -560,7 +560,7 @@ Partial Friend Class frmRFUplink
 
                 imgSatAntType.Visible = True
                 imgSatAntType.SizeMode = PictureBoxSizeMode.StretchImage
-                imgSatAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")
+                imgSatAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_horn.bmp")))
             ElseIf .Text = "Helix" Then
                 lblSatDia.Text = "Diameter"
                 txtD_Ant_R.Text = VB.Format(D_Ant_R, "#0.000")
@@ -571,7 +571,7 @@ Partial Friend Class frmRFUplink
                 cmdSatAntPattern.Visible = False
 
                 imgSatAntType.Visible = True
-                imgSatAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")
+                imgSatAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_helix.bmp")))
             End If
 
             If .Text = "Dipole 1/2 Wave" Or .Text = "Vertical Whip 1/4 Wave" Then
@@ -596,10 +596,10 @@ Partial Friend Class frmRFUplink
                 imgSatAntType.SizeMode = PictureBoxSizeMode.StretchImage
 
                 If .Text = "Dipole 1/2 Wave" Then
-                    imgSatAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")
+                    imgSatAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_dipole.bmp")))
                 End If
                 If .Text = "Vertical Whip 1/4 Wave" Then
-                    imgSatAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")
+                    imgSatAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_whip.bmp")))
                 End If
 
                 cmdMount.Visible = True
@@ -660,7 +660,7 @@ Partial Friend Class frmRFUplink
 
                 imgSatAntType.SizeMode = PictureBoxSizeMode.StretchImage
 
-                imgSatAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")
+                imgSatAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_patch.bmp")))
             End If
 
 
@@ -679,7 +679,7 @@ Partial Friend Class frmRFUplink
 
                 imgSatAntType.Visible = True
                 imgSatAntType.SizeMode = PictureBoxSizeMode.StretchImage
-                imgSatAntType.Image = New Bitmap(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")
+                imgSatAntType.Image = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Application.Info.DirectoryPath & "\Data\Images\ant_yagi.bmp")))
             End If
 
 

@@ -3,8 +3,8 @@ Imports Satorb2012
 Public Class LinkBudgetTests
     ''' <summary>
     ''' A satellite on a circular equatorial orbit at 700 km and a station on the equator, linked
-    ''' by a downlink made with the link forms' defaults: the one-day report keeps the title and
-    ''' period lines and adds one table per pass, each closed by its maxima.
+    ''' by a downlink with the downlink editor's radio defaults: the one-day report keeps the title
+    ''' and period lines and adds one table per pass, each closed by its maxima.
     ''' </summary>
     Public Sub DownlinkReportGivesPassTablesWithMaxima()
         TestRunner.StartProgram()
@@ -57,7 +57,7 @@ Public Class LinkBudgetTests
         TestRunner.Check(TestRunner.Messages.Count = 0, "message shown: " & String.Join(" | ", TestRunner.Messages))
         TestRunner.Check(text.StartsWith("BudgetSat satellite to BudgetSta station: Link Budget Summary Report") And text.Contains("From: "), "title lost: " & text)
 
-        ' About 13 passes a day: the orbit takes 99 minutes, the station turns once a day.
+        ' About 14 passes a day: the satellite comes back over the turning station every 106 minutes.
         Dim passes As Integer = (text.Length - text.Replace("Max Link Margin:", "").Length) \ "Max Link Margin:".Length
         TestRunner.Check(passes >= 10 And passes <= 16, passes & " passes")
         TestRunner.Check(text.Contains("LinkBudget  LinkMargin  DopplerShift"), "no table header")

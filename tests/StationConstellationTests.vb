@@ -93,10 +93,11 @@ Public Class StationConstellationTests
         Dim frm = Satorb2012.My.MyProject.Forms.frmNewConstellation
         frm.Show()
         frm.txtConsName.Text = "TestCons"
-        For i As Integer = 0 To frm.lstSat.Items.Count - 1
-            frm.lstSat.SetSelected(i, frm.lstSat.Items(i).ToString().StartsWith("ConsSat"))
+        For Each sat As CSatellite In sats
+            frm.lstSat.ClearSelected()
+            frm.lstSat.SelectedIndex = frm.lstSat.Items.IndexOf(sat.SatName)
+            frm.cmdAdd.PerformClick()
         Next
-        frm.cmdAdd.PerformClick()
         frm.colorCons.Color = Color.Lime
         frm.cmdOk.PerformClick()
         TestRunner.Check(TestRunner.Messages.Count = 0, "message shown: " & String.Join(" | ", TestRunner.Messages))

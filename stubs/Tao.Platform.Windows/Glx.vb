@@ -61,7 +61,7 @@ Namespace Tao.Platform.Windows
         ''' <summary>
         ''' Fixes the visual of the window's contexts, and stops Windows Forms painting the control
         ''' over the GL image: Mono copies a double-buffered control's buffer onto the window after
-        ''' its Paint handlers, and fills the background of an opaque-less control before them.
+        ''' its Paint handlers, and fills the background of a control that is not opaque before them.
         ''' </summary>
         Friend Shared Sub SetWindowVisual(ByVal window As IntPtr, ByVal visual As Integer)
             WindowVisuals(window) = visual
