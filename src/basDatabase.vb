@@ -491,25 +491,6 @@ OpenErr:
                     tempCons = getCon(CShort(conID))
                     Call tempCons.addSat(tempSat)
                 End If
-                tempSat.primaryAxis = node(0).ChildNodes(index).ChildNodes(0).ChildNodes(0).Attributes("Axis").Value
-                tempSat.primaryDir = node(0).ChildNodes(index).ChildNodes(0).ChildNodes(0).Attributes("Dir").Value
-                If tempSat.primaryDir = "satellite" Then
-                    ' The ID attribute is passed as a string and converted implicitly. It is used
-                    ' only when Dir is "satellite" or "station", matching the -1 saved for any
-                    ' other direction.
-                    tempSat.primarySat = getsat(node(0).ChildNodes(index).ChildNodes(0).ChildNodes(0).Attributes("ID").Value)
-                End If
-                If tempSat.primaryDir = "station" Then
-                    tempSat.primarySta = getSta(node(0).ChildNodes(index).ChildNodes(0).ChildNodes(0).Attributes("ID").Value)
-                End If
-                tempSat.secondaryAxis = node(0).ChildNodes(index).ChildNodes(0).ChildNodes(1).Attributes("Axis").Value
-                tempSat.secondaryDir = node(0).ChildNodes(index).ChildNodes(0).ChildNodes(1).Attributes("Dir").Value
-                If tempSat.secondaryDir = "satellite" Then
-                    tempSat.secondarySat = getsat(node(0).ChildNodes(index).ChildNodes(0).ChildNodes(1).Attributes("ID").Value)
-                End If
-                If tempSat.secondaryDir = "station" Then
-                    tempSat.secondarySta = getSta(node(0).ChildNodes(index).ChildNodes(0).ChildNodes(1).Attributes("ID").Value)
-                End If
                 Call addSatellite(tempSat)
 
             Next
@@ -579,6 +560,31 @@ OpenErr:
                 staPlot = CBool(node(0).ChildNodes(index).ChildNodes(2).Attributes("blnPlot").Value)
                 Call tempStation.construct(staName, staID, location, staMinElevation, staMaxElevation, staColor, staMaxRange, staPlot)
                 Call addStation(tempStation)
+            Next
+
+            ' Attitude targets are read once every satellite and station is loaded.
+            node = xmlFile.DocumentElement.GetElementsByTagName("Satellites")
+            For index = 0 To CInt(node(0).ChildNodes.Count - 1)
+                tempSat = getsat(CShort(node(0).ChildNodes(index).Attributes("IDSat").Value))
+                tempSat.primaryAxis = node(0).ChildNodes(index).ChildNodes(0).ChildNodes(0).Attributes("Axis").Value
+                tempSat.primaryDir = node(0).ChildNodes(index).ChildNodes(0).ChildNodes(0).Attributes("Dir").Value
+                If tempSat.primaryDir = "satellite" Then
+                    ' The ID attribute is passed as a string and converted implicitly. It is used
+                    ' only when Dir is "satellite" or "station", matching the -1 saved for any
+                    ' other direction.
+                    tempSat.primarySat = getsat(node(0).ChildNodes(index).ChildNodes(0).ChildNodes(0).Attributes("ID").Value)
+                End If
+                If tempSat.primaryDir = "station" Then
+                    tempSat.primarySta = getSta(node(0).ChildNodes(index).ChildNodes(0).ChildNodes(0).Attributes("ID").Value)
+                End If
+                tempSat.secondaryAxis = node(0).ChildNodes(index).ChildNodes(0).ChildNodes(1).Attributes("Axis").Value
+                tempSat.secondaryDir = node(0).ChildNodes(index).ChildNodes(0).ChildNodes(1).Attributes("Dir").Value
+                If tempSat.secondaryDir = "satellite" Then
+                    tempSat.secondarySat = getsat(node(0).ChildNodes(index).ChildNodes(0).ChildNodes(1).Attributes("ID").Value)
+                End If
+                If tempSat.secondaryDir = "station" Then
+                    tempSat.secondarySta = getSta(node(0).ChildNodes(index).ChildNodes(0).ChildNodes(1).Attributes("ID").Value)
+                End If
             Next
 
             i = 6

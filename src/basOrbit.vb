@@ -429,8 +429,8 @@ Module basOrbit
         Orbit.dec1 = Val(Mid(tle, 60, 10))
         ' Mantissa and exponent fields are joined into "0.<digits>e<exp>" for Val. Val yields 0
         ' for text it cannot read, so blank fields become 0.
-        Orbit.dec2 = Val("0." & Mid(tle, 71, 6) & "e" & Mid(tle, 77, 2))
-        Orbit.bstar = Val("0." & Mid(tle, 80, 6) & "e" & Mid(tle, 86, 2))
+        Orbit.dec2 = Val(Mid(tle, 71, 1) & "0." & Mid(tle, 72, 5) & "e" & Mid(tle, 77, 2))
+        Orbit.bstar = Val(Mid(tle, 80, 1) & "0." & Mid(tle, 81, 5) & "e" & Mid(tle, 86, 2))
         ' The factor is 2*pi/86400.
         rtgeo = Val(Mid(tle, 150, 11)) * 0.00007272205216643033 ' rev/day to rad/s
         ' The eccentricity field has an implied leading decimal point, so "0012345" reads as

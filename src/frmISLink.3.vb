@@ -527,9 +527,8 @@ Getout:
         Dim X As CAntenna = CISL.recvAntenna
         If CISL.ISLtype = "0" Then
             X.antTypeID = cmbRAtype.SelectedIndex
-            ' The receive list has one more entry than the transmit list. Index 6 leaves the
-            ' antenna unchanged, and index 7 carries the values that index 6 has for transmit. The
-            ' dish defaults also differ: 1.0 and 0.1 here against 1.2 and 0.4 for transmit.
+            ' The receive list holds the same types as the transmit list, so Yagi is index 6 here
+            ' too. The dish defaults differ: 1.0 and 0.1 here against 1.2 and 0.4 for transmit.
             Select Case X.antTypeID
                 Case 0
                     X.diameter = 1.0#
@@ -551,8 +550,6 @@ Getout:
                     X.ang3dB = 80
                     X.gain = from_dB(6)
                 Case 6
-                ' do nothing
-                Case 7
                     X.ang3dB = 50
                     X.gain = from_dB(10.0#)
             End Select

@@ -422,7 +422,7 @@ Partial Friend Class frmSatellite
                     inter = (Emov) * 0.017453292519943278 ' Phip
                     ' Uses the eccentricity held at this moment, so eccentricity must be set
                     ' before a true anomaly is entered.
-                    Etmp = trueAnom_to_eccentricAnom(inter, Orbit.Eccentricity) ' E0 phase shift
+                    Etmp = trueAnom_to_eccentricAnom(inter, Orbit.Eccentricity) * Deg_to_Rad ' E0 phase shift
                     Ee = Etmp - (Orbit.Eccentricity) * Math.Sin(Etmp)
                     ' Radians back to degrees. Orbit always stores the mean anomaly, while the box
                     ' keeps the value in the form chosen. For e = 0.1 and E = 90°: M = 1.5708 −

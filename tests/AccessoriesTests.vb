@@ -51,5 +51,8 @@ Public Class AccessoriesTests
         TestRunner.Check(reopened.getAccessoryCount = 2 AndAlso reopened.getAccessory(2).Pos.Equals_Renamed(model(1).Pos) AndAlso reopened.getAccessory(2).dirOriginal.Equals_Renamed(model(1).dir), "reopened accessories")
         removeSatellite(sat.satid)
         IO.File.Delete(file)
+        bInitialization = True
+        refreshLists()
+        bInitialization = False
     End Sub
 End Class
