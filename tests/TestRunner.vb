@@ -58,7 +58,7 @@ Public Module TestRunner
     Private Sub boxCloser_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles boxCloser.Tick
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
             If f.GetType().Name = "MessageBoxForm" Then
-                Messages.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & f.Text)
+                Messages.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))) & " " & f.Text)
                 f.DialogResult = DialogResult.Cancel
                 f.Close()
             End If
