@@ -360,20 +360,21 @@ Friend Class CAttitudeSphere
 	''' Leaves in cmbChange every orientation but the one chosen in cmbDepend. "station" needs a
 	''' station and "satellite" a satellite besides the selected one.
 	''' </summary>
-	Public Sub ComboBoxOrientChanges(ByRef cmbDepend As System.Windows.Forms.ComboBox, ByRef cmbChange As System.Windows.Forms.ComboBox)
+	Public Sub ComboBoxOrientChanges(ByRef cmbDepend As System.Windows.Forms.ComboBox, ByRef cmbChange As System.Windows.Forms.ComboBox, Optional ByVal orientations() As String = Nothing)
 		Dim i As Short
 		Dim bufText As String
 
 		bIndexChange = False
+		If orientations Is Nothing Then orientations = orientation
 
 		bufText = cmbChange.Text
 		cmbChange.Items.Clear()
-		For i = 0 To UBound(orientation)
-			If cmbDepend.Text = orientation(i) Then
+		For i = 0 To UBound(orientations)
+			If cmbDepend.Text = orientations(i) Then
 			ElseIf i = 3 And STATIONS(0) Is Nothing Then
 			ElseIf i = 4 And (SATELLITES(0) Is Nothing OrElse UBound(SATELLITES) < 1) Then
 			Else
-				cmbChange.Items.Add(orientation(i))
+				cmbChange.Items.Add(orientations(i))
 			End If
 		Next i
 

@@ -288,7 +288,7 @@ Partial Friend Class frmAttitudeAnalysis
         frmMain.attsph.ComboBoxAxisChanges(cmbDepend, cmbChange)
     End Sub
     Private Sub ComboBoxOrientChanges(ByRef cmbDepend As System.Windows.Forms.ComboBox, ByRef cmbChange As System.Windows.Forms.ComboBox)
-        frmMain.attsph.ComboBoxOrientChanges(cmbDepend, cmbChange)
+        frmMain.attsph.ComboBoxOrientChanges(cmbDepend, cmbChange, orientation)
     End Sub
 #End Region
     Private Sub cmdSatPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSatPresto.Click
