@@ -6,6 +6,8 @@ Imports System.Reflection
 ''' </summary>
 Public Module TestRunner
     Public Messages As New List(Of String)
+    ''' <summary>The button the closed message boxes answer with.</summary>
+    Public Answer As DialogResult = DialogResult.Cancel
     Private started As Boolean
     Private WithEvents boxCloser As New Timer With {.Interval = 100}
 
@@ -19,6 +21,7 @@ Public Module TestRunner
             For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
                 If args.Length > 0 AndAlso Not (t.Name & "." & m.Name).Contains(args(0)) Then Continue For
                 Messages.Clear()
+                Answer = DialogResult.Cancel
                 Try
                     m.Invoke(Activator.CreateInstance(t), Nothing)
                     passed += 1
@@ -59,8 +62,7 @@ Public Module TestRunner
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))) & " " & f.Text)
-                f.DialogResult = DialogResult.Cancel
-                f.Close()
+                f.DialogResult = Answer
             End If
         Next
     End Sub
