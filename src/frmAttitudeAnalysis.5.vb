@@ -87,23 +87,13 @@ Partial Friend Class frmAttitudeAnalysis
         ' While bInitialization is set, the list handlers leave the selections alone.
         bInitialization = True
 
-        axis(0) = "x"
-        axis(1) = "y"
-        axis(2) = "z"
-        axis(3) = "-x"
-        axis(4) = "-y"
-        axis(5) = "-z"
-
-        orientation(0) = "nadir"
-        orientation(1) = "sun-pointing"
-        orientation(2) = "moon-pointing"
-        orientation(3) = "station"
-        orientation(4) = "satellite"
-        orientation(5) = "velocity"
-        orientation(6) = "inertial x"
-        orientation(7) = "inertial y"
-        orientation(8) = "inertial z"
-        orientation(9) = "ground speed"
+        ' The same axis and orientation lists as the "From satellite" view.
+        For i = 0 To frmMain.attsph.getAxisUbound
+            axis(i) = frmMain.attsph.getAxis(i)
+        Next
+        For i = 0 To frmMain.attsph.getOrientationUbound
+            orientation(i) = frmMain.attsph.getOrientation(i)
+        Next
         ' The last three are the analysed satellite's own axes, which CalculateAxis reads.
         orientation(10) = "satellite x"
         orientation(11) = "satellite y"
