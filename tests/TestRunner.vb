@@ -16,8 +16,9 @@ Public Module TestRunner
         Dim passed, failed As Integer
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
         boxCloser.Start()
-        For Each t As Type In GetType(TestRunner).Assembly.GetTypes()
-            If Not t.IsClass OrElse Not t.Name.EndsWith("Tests") Then Continue For
+        ' The start is tested first; every later class begins with a new project, as the New button makes it.
+        For Each t As Type In GetType(TestRunner).Assembly.GetTypes().Where(Function(x) x.IsClass AndAlso x.Name.EndsWith("Tests")).OrderBy(Function(x) If(x.Name = "StartTests", "", x.Name))
+            If started Then Satorb2012.My.MyProject.Forms.frmMain.NewProject()
             For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
                 If args.Length > 0 AndAlso Not (t.Name & "." & m.Name).Contains(args(0)) Then Continue For
                 Messages.Clear()
