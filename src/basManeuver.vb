@@ -214,7 +214,7 @@ Module basManeuver
         ' tof is in seconds; epochs are in days.
         maneuver2.time = Initial.epoch + (tof / 86400)
 
-        deltaV1 = ECI_to_NTW(deltaV1, r1, v1)
+        maneuver1.deltaV = ECI_to_NTW(deltaV1, r1, v1)
         v1.Add(deltaV1)
         Call PosVel_to_Kepler(r1, v1, transfer)
 
@@ -222,7 +222,7 @@ Module basManeuver
         Call Update_Orbit("Kepler", maneuver2.time, transfer, NewOrbit)
         Call Kepler_to_PosVel(NewOrbit, r2, v2)
 
-        deltaV2 = ECI_to_NTW(deltaV2, r2, v2)
+        maneuver2.deltaV = ECI_to_NTW(deltaV2, r2, v2)
         v2.Add(deltaV2)
         Call PosVel_to_Kepler(r2, v2, Final)
         Final.epoch = maneuver2.time
@@ -389,7 +389,7 @@ Module basManeuver
         new_deltaV.X = 0.0
         ' Rotates the velocity by deltaI out of the plane at the node while keeping its magnitude.
         new_deltaV.Y = v.Length() * (Cos(deltaI) - 1)
-        new_deltaV.Z = v.Length() * Sin(deltaI)
+        new_deltaV.Z = v.Length() * Sin(deltaI) * Sign(v.Z)
 
         maneuver.deltaV = new_deltaV
         maneuver.time = NewOrbit.epoch
@@ -422,6 +422,7 @@ Module basManeuver
         End If
 
         gamma = Acos(beta)
+        If deltaOmega < 0 Then gamma = 2 * PI - gamma
 
         time_step = 1 / 1440
         time = Old_Orbit.epoch

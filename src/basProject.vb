@@ -438,6 +438,10 @@ Module basProject
                 For i = 0 To UBound(sats)
                     Call removeSatellite(sats(i).satid)
                 Next
+            Else
+                For i = 0 To UBound(sats)
+                    sats(i).satCons = Nothing
+                Next
             End If
         End If
 

@@ -259,6 +259,7 @@ Partial Friend Class frmCreateManeuver
                 ECI_V = NTW_to_ECI(maneuver1.deltaV, ECI_R, ECI_V2)
                 ECI_V2.Add(ECI_V)
                 PosVel_to_Kepler(ECI_R, ECI_V2, NewOrbit)
+                NewOrbit.epoch = maneuver1.time
 
                 ' The old orbit is shown with fixed precision. No anomaly is shown for the new
                 ' orbit.

@@ -139,8 +139,8 @@ Friend Class frmEphemeris
                 .Series("Serie5").LegendText = "Mean anomaly"
                 .Series("Serie5").Color = Color.Fuchsia
 
-                .ChartAreas("ChartArea1").AxisY.Title = "Distance [km]"
-                .ChartAreas("ChartArea1").AxisY2.Title = "Angle [deg]"
+                .ChartAreas("ChartArea1").AxisY.Title = "Angle [deg]"
+                .ChartAreas("ChartArea1").AxisY2.Title = "Distance [km]"
 
             ElseIf optTypeReport_2.Checked Then
                 strTypeReport = "Longitude_Latitude_Altitude Ephemeris"
@@ -161,8 +161,8 @@ Friend Class frmEphemeris
                 .Series("Serie3").Color = Color.Blue
                 .Series("Serie3").YAxisType = DataVisualization.Charting.AxisType.Secondary
 
-                .ChartAreas("ChartArea1").AxisY.Title = "Distance [km]"
-                .ChartAreas("ChartArea1").AxisY2.Title = "Angle [deg]"
+                .ChartAreas("ChartArea1").AxisY.Title = "Angle [deg]"
+                .ChartAreas("ChartArea1").AxisY2.Title = "Distance [km]"
             End If
 
             .Titles("Title1").Text = strTypeReport & " for " & strSatName & " satellite"

@@ -131,7 +131,7 @@ Friend Class frmModifyConstellation
             blnDifferentColor = False
             ' Color by plane is shown as on only when members are found with different colors. An
             ' empty constellation leaves it off.
-            Do While (Count < UBound(constRef.getSats)) And (blnDifferentColor = False)
+            Do While (Count <= UBound(constRef.getSats)) And (blnDifferentColor = False)
                 If Not constRef.getSats(Count).satColor = intIndex Then blnDifferentColor = True
                 Count = Count + 1
             Loop

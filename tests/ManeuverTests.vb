@@ -1,0 +1,152 @@
+Imports Satorb2012
+Imports System.Reflection
+
+Public Class ManeuverTests
+    Private Const MU As Double = 398600.8
+
+    Private Sub Raise(ByVal frm As Object, ByVal handler As String)
+        frm.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {frm, EventArgs.Empty})
+    End Sub
+
+    Private Function Field(ByVal frm As Object, ByVal name As String) As Object
+        Return frm.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
+    End Function
+
+    Private Function NewSat(ByVal name As String, ByVal a As Double, ByVal i As Double, ByVal m As Double) As CSatellite
+        Dim sat As New CSatellite
+        Dim orb As New COrbit
+        sat.construct(name, getNewSatID(), Nothing, "Kepler", 0, 0, 0, False)
+        orb.construct(getNewOrbitID(), sat, a, 0, i, 0, 0, m, dblSimulationTime, "", 0, 0, 0)
+        addSatellite(sat)
+        addOrbit(orb)
+        intSelectedSat = sat.satid
+        bInitialization = True
+        refreshLists()
+        bInitialization = False
+        Return sat
+    End Function
+
+    Private Function Circular(ByVal a As Double, ByVal i As Double, ByVal raan As Double, ByVal m As Double) As tOrbit
+        Dim orb As tOrbit
+        orb.SemiMajor_Axis = a : orb.Inclination = i : orb.RAAN = raan : orb.Mean_Anomaly = m
+        orb.epoch = dblSimulationTime
+        Return orb
+    End Function
+
+    Private Function SatOrbits(ByVal sat As CSatellite) As List(Of COrbit)
+        Return ORBITS.Where(Function(o) o IsNot Nothing AndAlso o.satid = sat.satid).ToList()
+    End Function
+
+    ''' <summary>
+    ''' From the main window: a Hohmann transfer from 7000 km to 42164 km gives the textbook burns
+    ''' (2.337 + 1.434 = 3.771 km/s, 5.33 h apart); Ok lists both burns with their total and adds
+    ''' the transfer and the circular final orbit; Remove takes away the chosen burn.
+    ''' </summary>
+    Public Sub HohmannAddedThroughOkAndRemoved()
+        TestRunner.StartProgram()
+        Dim sat As CSatellite = NewSat("ManSatH", 7000, 28.5, 0)
+        Dim main = Satorb2012.My.MyProject.Forms.frmMain
+        main.cmdAnalyseMan.PerformClick()
+        Dim list = Satorb2012.My.MyProject.Forms.frmManeuver
+        TestRunner.Check(list.Visible And list.DataManeuver.RowCount = 0 And list.lblManeuvers.Text.StartsWith("No maneuvers"), "list " & list.lblManeuvers.Text)
+        list.cmdNew_Maneuver.PerformClick()
+        Dim frm = Satorb2012.My.MyProject.Forms.frmCreateManeuver
+        frm.cmdNext.PerformClick()
+        frm.txtNewA.Text = "42164"
+        Raise(frm, "txtNewA_Leave")
+        frm.cmdCompute.PerformClick()
+        Dim m1 As tManeuver = Field(frm, "maneuver1"), m2 As tManeuver = Field(frm, "maneuver2")
+        TestRunner.Check(Math.Abs(m1.deltaV.Length - 2.337) < 0.002 And Math.Abs(m2.deltaV.Length - 1.434) < 0.002, "burns " & m1.deltaV.Length & " " & m2.deltaV.Length)
+        TestRunner.Check(Math.Abs((m2.time - m1.time) * 86400 - 19178) < 5, "transfer time")
+        TestRunner.Check(frm.lblDescription.Text.Contains("Total DeltaV = 3.77"), frm.lblDescription.Text)
+        Dim orbitCount As Integer = SatOrbits(sat).Count
+        frm.cmdOk.PerformClick()
+        TestRunner.Check(TestRunner.Messages.Count = 0, "message shown: " & String.Join(" | ", TestRunner.Messages))
+        Dim final As COrbit = SatOrbits(sat).First(Function(o) Math.Abs(o.orbEpoch - m2.time) < 0.000001 And o.orbSemiMajorAxis > 30000)
+        TestRunner.Check(SatOrbits(sat).Count = orbitCount + 2, "orbits added")
+        TestRunner.Check(Math.Abs(final.orbSemiMajorAxis - 42164) < 1 And final.orbEccentricity < 0.0001 And Math.Abs(final.orbInclination - 28.5) < 0.0001, "final orbit")
+        TestRunner.Check(list.DataManeuver.RowCount = 2 And Math.Abs(CDbl(list.txtTotal.Text) - 3.771) < 0.002, "total " & list.txtTotal.Text)
+        list.DataManeuver.ClearSelection()
+        list.DataManeuver.Rows(1).Selected = True
+        list.cmdRemove_Maneuver.PerformClick()
+        TestRunner.Check(list.DataManeuver.RowCount = 1 AndAlso MANEUVERS.Count(Function(m) m IsNot Nothing AndAlso m.satid = sat.satid) = 1, "removed")
+        TestRunner.Check(Math.Abs(CDbl(list.DataManeuver.Rows(0).Cells(3).Value) - 2.337) < 0.002, "kept the first burn")
+        list.Close()
+        removeSatellite(sat.satid)
+    End Sub
+
+    ''' <summary>
+    ''' One-tangent burn, raising (7000 to 14000 km, arrival at 160 deg) and lowering (14000 to
+    ''' 10000 km, arrival at 250 deg): the second burn falls within the first transfer revolution
+    ''' and leaves the circular target orbit.
+    ''' </summary>
+    Public Sub OneTangentSecondBurnWithinTransfer()
+        TestRunner.StartProgram()
+        For Each c As Double() In {New Double() {7000, 14000, 160, 4362}, New Double() {14000, 10000, 250, 3228}}
+            Dim old As tOrbit = Circular(c(0), 28.5, 0, 0), target As tOrbit = Circular(c(1), 28.5, 0, 0), transfer As tOrbit
+            Dim m1, m2 As tManeuver
+            OneTangent_Burn(old, target, transfer, c(2), m1, m2)
+            Dim tof As Double = (m2.time - m1.time) * 86400
+            TestRunner.Check(Math.Abs(tof - c(3)) < 10, c(0) & ": time of flight " & tof)
+            TestRunner.Check(Math.Abs(target.SemiMajor_Axis - c(1)) < 5 And target.Eccentricity < 0.001, c(0) & ": final orbit")
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Plane changes on a 7000 km orbit: 28.5 to 30 deg inclination costs 2v sin(0.75 deg), at
+    ''' either node; plus or minus 10 deg of RAAN at 28.5 deg costs 2v sin(theta/2), with the
+    ''' rotation theta = 4.77 deg.
+    ''' </summary>
+    Public Sub PlaneChangesReachTheNewPlane()
+        TestRunner.StartProgram()
+        Dim v As Double = Math.Sqrt(MU / 7000)
+        For Each m As Double In {200, 100}
+            Dim old As tOrbit = Circular(7000, 28.5, 0, m), target As tOrbit = Circular(7000, 30, 0, m), man As tManeuver
+            inclination_only(old, target, man)
+            TestRunner.Check(Math.Abs(man.deltaV.Length - 2 * v * Math.Sin(0.75 * Math.PI / 180)) < 0.0001, "inclination burn")
+            TestRunner.Check(Math.Abs(target.Inclination - 30) < 0.01 And Math.Abs(target.SemiMajor_Axis - 7000) < 1, m & ": inclination " & target.Inclination)
+        Next
+        For Each d As Double In {10, -10}
+            Dim old As tOrbit = Circular(7000, 28.5, 20, 0), target As tOrbit = Circular(7000, 28.5, 20 + d, 0), man As tManeuver
+            RAAN_only(old, target, man)
+            TestRunner.Check(Math.Abs(man.deltaV.Length - 2 * v * Math.Sin(4.767 / 2 * Math.PI / 180)) < 0.0001, d & ": node burn")
+            TestRunner.Check(Math.Abs(target.RAAN - (20 + d)) < 0.1 And Math.Abs(target.Inclination - 28.5) < 0.1, d & ": plane " & target.RAAN & " " & target.Inclination)
+        Next
+    End Sub
+
+    ''' <summary>Lambert from 7000 km (30 deg past the node) to 8000 km ends on the target orbit.</summary>
+    Public Sub LambertEndsOnTarget()
+        TestRunner.StartProgram()
+        Dim old As tOrbit = Circular(7000, 28.5, 0, 30), target As tOrbit = Circular(8000, 28.5, 0, 0), transfer As tOrbit
+        Dim m1, m2 As tManeuver
+        Lambert(old, target, transfer, m1, m2)
+        TestRunner.Check(Math.Abs(target.SemiMajor_Axis - 8000) < 5 And target.Eccentricity < 0.001, "final orbit")
+    End Sub
+
+    ''' <summary>
+    ''' Delta-V mode: 0.1 km/s along track at 7000 km raises the semi-major axis by vis-viva to
+    ''' 7191.9 km; Ok adds the one burn and the one orbit, at the burn's epoch.
+    ''' </summary>
+    Public Sub DeltaVModeAddsOneBurn()
+        TestRunner.StartProgram()
+        Dim sat As CSatellite = NewSat("ManSatV", 7000, 28.5, 0)
+        Dim list = Satorb2012.My.MyProject.Forms.frmManeuver
+        list.Show()
+        list.cmdNew_Maneuver.PerformClick()
+        Dim frm = Satorb2012.My.MyProject.Forms.frmCreateManeuver
+        frm.optOrbitvsV_1.Checked = True
+        frm.txtAlong.Text = "0.1"
+        frm.cmdNext.PerformClick()
+        Dim orbitCount As Integer = SatOrbits(sat).Count
+        Dim v As Double = Math.Sqrt(MU / 7000) + 0.1
+        Dim a As Double = 1 / (2 / 7000 - v * v / MU)
+        frm.cmdOk.PerformClick()
+        TestRunner.Check(TestRunner.Messages.Count = 0, "message shown: " & String.Join(" | ", TestRunner.Messages))
+        TestRunner.Check(SatOrbits(sat).Count = orbitCount + 1 And list.DataManeuver.RowCount = 1, "one burn, one orbit")
+        TestRunner.Check(Math.Abs(SatOrbits(sat).Last.orbSemiMajorAxis - a) < 0.5, "new orbit " & SatOrbits(sat).Last.orbSemiMajorAxis)
+        TestRunner.Check(SatOrbits(sat).Last.orbEpoch = MANEUVERS.Last.ManEpoch, "new orbit epoch " & SatOrbits(sat).Last.orbEpoch)
+        TestRunner.Check(list.txtTotal.Text = Format(0.1, "#0.00000"), "total " & list.txtTotal.Text)
+        list.Close()
+        removeSatellite(sat.satid)
+    End Sub
+End Class
