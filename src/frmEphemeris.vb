@@ -180,6 +180,7 @@ Friend Class frmEphemeris
             .ChartAreas("ChartArea1").AxisX.Interval = numberRows / 24
 
         End With
+        NewGraph.dblStep = dblTimeInterval
 
         NewGraph.Text = strSatName & " - " & strTypeReport
 

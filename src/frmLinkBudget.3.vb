@@ -220,6 +220,7 @@ Partial Friend Class frmLinkBudget
 
             ' Gives roughly 24 labelled intervals along the x axis whatever the row count.
             .ChartAreas("ChartArea1").AxisX.Interval = numberRows / 24
+            NewGraph.dblStep = CDbl(txtGRes.Text) / 86400
             ' With a time step below 10, the major grid and tick marks are hidden.
             If CDbl(txtTimeStep.Text) < 10 Then
                 .ChartAreas("ChartArea1").AxisX.MajorGrid.Enabled = False

@@ -4,6 +4,8 @@ Public Class frmNewGraph
     Private m_nNumSerie As Integer = -1
     Private m_blnFirstClik As Boolean = True
     Private m_zoom As Integer = 0
+    ' The time between two X values, in days; the callers whose rows are not 10 seconds apart set it.
+    Public dblStep As Double = 10 / 86400
 
     Public Event chart_Resize(ByVal sender)
     Declare Function BitBlt% Lib "gdi32" (ByVal hDestDC%, ByVal x%, ByVal y%, ByVal nWidth%, ByVal nHeight%, ByVal hSrcDC%, ByVal xSrc%, ByVal ySrc%, ByVal dwRop%)
@@ -56,9 +58,9 @@ Public Class frmNewGraph
             ' The start time comes from the second custom label's ToolTip, where CreateAxesLabels
             ' stores it as text.
             sngValue = CDbl(chrGraph.ChartAreas("ChartArea1").AxisX.CustomLabels(1).ToolTip)
-            ' X values count 10-second steps from 1, so the offset in days is (X*10 - 10)/86400.
-            ' Example: X = 4 gives 30/86400 day, i.e. 30 s after the start time.
-            sngValue = sngValue + ((chrGraph.Series(strSerie).Points(nPoint).XValue * 10 / 86400) - (10 / 86400))
+            ' X values count steps of dblStep from 1. Example: X = 4 with 10-second steps gives
+            ' 30/86400 day, i.e. 30 s after the start time.
+            sngValue = sngValue + (chrGraph.Series(strSerie).Points(nPoint).XValue - 1) * dblStep
             ' A negative Y, or a report type other than optTypeReport_0, shows the number.
             ' Otherwise the point only says whether the satellite is visible, and an empty point
             ' means not visible.

@@ -59,39 +59,40 @@ Public Class ReportGraphTests
     End Sub
 
     ''' <summary>
-    ''' A click on a curve of a graph of 10-second rows shows the callout and the value box with the
-    ''' point's value and time; a click beside the curves hides them.
+    ''' A click on a curve of the ephemeris graph (10-minute rows) shows the callout and the value box
+    ''' with the point's value and time; a click beside the curves hides them.
     ''' </summary>
     Public Sub GraphClickShowsValueAndTime()
         TestRunner.StartProgram()
-        Dim g As New frmNewGraph
+        Dim sat As New CSatellite
+        Dim orb As New COrbit
+        sat.construct("GraphClickSat", getNewSatID(), Nothing, "Kepler", 0, 0, 0, False)
+        orb.construct(getNewOrbitID(), sat, 7078.137, 0, 0, 0, 0, 0, dblSimulationStart, "", 0, 0, 0)
+        addSatellite(sat)
+        addOrbit(orb)
+        intSelectedSat = sat.satid
+        refreshLists()
         Dim start As Double = dblSimulationStart
-        With g.chrGraph
-            .Series.Add("Serie1")
-            .Series("Serie1").ChartType = DataVisualization.Charting.SeriesChartType.Line
-            .Series("Serie1").BorderWidth = 2
-            ' One hour at 10 s, with X counting rows from 1.
-            For row As Integer = 1 To 361
-                .Series("Serie1").Points.AddXY(row, row * 0.25)
-            Next
-            .ChartAreas("ChartArea1").AxisX.Interval = 361 / 24
-        End With
-        g.CreateAxesLabels(start, start + 1 / 24, g.chrGraph)
-        g.Show()
+        Satorb2012.My.MyProject.Forms.frmMain.cmdAnalyseEph.PerformClick()
+        Dim eph = Satorb2012.My.MyProject.Forms.frmEphemeris
+        eph.cmdGraph.PerformClick()
+        Dim g As frmNewGraph = Application.OpenForms.OfType(Of frmNewGraph)().Last()
         TestRunner.Pump(200)
 
-        ' Down the middle of the chart until the click falls on the line.
+        ' Down the middle of the chart until the click falls on a curve.
         Dim x As Integer = g.chrGraph.Width \ 2
         Dim y As Integer = Enumerable.Range(0, g.chrGraph.Height).First(Function(py) g.chrGraph.HitTest(x, py).ChartElementType = DataVisualization.Charting.ChartElementType.DataPoint)
-        Dim n As Integer = g.chrGraph.HitTest(x, y).PointIndex
+        Dim hit = g.chrGraph.HitTest(x, y)
+        Dim n As Integer = hit.PointIndex
         Click(g.chrGraph, x, y)
-        Dim expected As String = "Y : " & ((n + 1) * 0.25).ToString(".####") & vbNewLine & "X : " & GetDate(start + n * 10 / 86400)
+        Dim expected As String = "Y : " & hit.Series.Points(n).YValues(0).ToString(".####") & vbNewLine & "X : " & GetDate(start + n * 10 / 1440)
         TestRunner.Check(g.lblValue.Text = expected And g.frmValue.Visible, "value box: " & g.lblValue.Text & " not " & expected)
         Dim callout = g.chrGraph.Annotations("annData")
-        TestRunner.Check(callout.Visible And callout.Text = expected.Replace(vbNewLine, "\n") And callout.AnchorDataPoint Is g.chrGraph.Series("Serie1").Points(n), "callout: " & callout.Text)
+        TestRunner.Check(callout.Visible And callout.Text = expected.Replace(vbNewLine, "\n") And callout.AnchorDataPoint Is hit.Series.Points(n), "callout: " & callout.Text)
 
         Click(g.chrGraph, 2, 2)
         TestRunner.Check(Not g.frmValue.Visible And Not callout.Visible, "still shown")
         g.Close()
+        eph.Close()
     End Sub
 End Class
