@@ -7,7 +7,16 @@ Public Class NoradUpdateTests
         Dim serve As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../stubs/norad/serve.py")
         Dim server As Process = Process.Start(New ProcessStartInfo("python3", """" & serve & """ 8642") With {.UseShellExecute = False})
         Try
-            Threading.Thread.Sleep(1000)
+            ' Waits until the server answers, at most 10 s.
+            For tries As Integer = 1 To 100
+                Try
+                    Using probe As New Net.Sockets.TcpClient("127.0.0.1", 8642)
+                    End Using
+                    Exit For
+                Catch ex As Net.Sockets.SocketException
+                    Threading.Thread.Sleep(100)
+                End Try
+            Next
             Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:8642")
             Satorb2012.My.MyProject.Forms.frmMain.cmdSat_New.PerformClick()
             TestRunner.Pump(300)

@@ -40,10 +40,12 @@ Public Class SimulationTests
         NewProjectWithSatellite()
         Dim start As Double = dblSimulationStart
         Dim label As String = main.lblDate.Text
+        Dim watch As Stopwatch = Stopwatch.StartNew()
         RunFor("cmdFwd_Click", 600)
         Dim t As Double = dblSimulationTime
-        ' 1 min of simulated time per second: 600 ms of running is about 36 s, 0.00042 day
-        TestRunner.Check(t - start > 0.0003 And t - start < 0.0015, "forward moved " & (t - start))
+        ' 1 min of simulated time per real second of running.
+        Dim expected As Double = watch.ElapsedMilliseconds / 1000 * 60 / 86400
+        TestRunner.Check(t - start > 0.5 * expected And t - start < 1.5 * expected, "forward moved " & (t - start) & " not about " & expected)
         TestRunner.Check(main.lblDate.Text <> label, "date shown did not move")
         TestRunner.Pump(300)
         TestRunner.Check(dblSimulationTime = t, "pause did not hold")
