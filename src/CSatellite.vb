@@ -166,7 +166,7 @@ Class CSatellite
         vec.X = SatPos1.X - SatPos0.X
         vec.Y = SatPos1.Y - SatPos0.Y
         vec.Z = SatPos1.Z - SatPos0.Z
-        vec.vNormalized()
+        vec = vec.vNormalized()
 
         Return vec
     End Function

@@ -115,9 +115,9 @@ Module basDatabase
         intSelectedSat = -1
         intSelectedLink = -1
 
-        ' sProjectPath keeps the trailing backslash, so dir\a.mdb gives dir\. A bare file name
-        ' gives "".
-        pos = InStrRev(filename, "\")
+        ' sProjectPath keeps the trailing backslash or slash, so dir\a.mdb gives dir\. A bare file
+        ' name gives "".
+        pos = Math.Max(InStrRev(filename, "\"), InStrRev(filename, "/"))
         If pos <> 0 Then
             sProjectPath = Left(filename, pos)
         Else
@@ -421,7 +421,7 @@ OpenErr:
         intSelectedSat = -1
         intSelectedLink = -1
 
-        pos = InStrRev(filename, "\")
+        pos = Math.Max(InStrRev(filename, "\"), InStrRev(filename, "/"))
         If Not pos = 0 Then
             sProjectPath = Left(filename, pos)
         Else

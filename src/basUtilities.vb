@@ -26,11 +26,11 @@ Module basUtilities
             Exit Function
         End If
 
-        ' Drops everything up to each backslash in turn, so only the last path segment remains.
-        ' The last character is never tested, so a trailing backslash stays.
+        ' Drops everything up to each backslash or slash in turn, so only the last path segment
+        ' remains. The last character is never tested, so a trailing separator stays.
         i = 1
         Do
-            If Mid(Z, i, 1) = "\" Then
+            If Mid(Z, i, 1) = "\" Or Mid(Z, i, 1) = "/" Then
                 Z = Right(Z, Len(Z) - i)
                 i = 1
             Else

@@ -81,13 +81,14 @@ Partial Friend Class frmCreateManeuver
             addManeuver(Old_maneuverB)
         End If
         ' The resulting orbit keeps the old orbit's bstar drag term, and each orbit gets its own
-        ' ID from getNewOrbitID.
-        Old_orbitA.construct(getNewOrbitID, sat, NewOrbit.SemiMajor_Axis, NewOrbit.Eccentricity, NewOrbit.Inclination, NewOrbit.Argument_Perigee, NewOrbit.RAAN, NewOrbit.Mean_Anomaly, NewOrbit.epoch, "", 0, 0, Old_Orbit.bstar)
-        addOrbit(Old_orbitA)
+        ' ID from getNewOrbitID. The transfer orbit is added before the final one, because
+        ' Last_Orbit takes the last added orbit whose epoch has passed.
         If optOrbitvsV_0.Checked And Not (optNoncoplanar_0.Checked Or optNoncoplanar_1.Checked Or optNoncoplanar_2.Checked) Then
             Old_orbitB.construct(getNewOrbitID, sat, Transfer_Orbit.SemiMajor_Axis, Transfer_Orbit.Eccentricity, Transfer_Orbit.Inclination, Transfer_Orbit.Argument_Perigee, Transfer_Orbit.RAAN, Transfer_Orbit.Mean_Anomaly, Transfer_Orbit.epoch, "", 0, 0, Old_Orbit.bstar)
             addOrbit(Old_orbitB)
         End If
+        Old_orbitA.construct(getNewOrbitID, sat, NewOrbit.SemiMajor_Axis, NewOrbit.Eccentricity, NewOrbit.Inclination, NewOrbit.Argument_Perigee, NewOrbit.RAAN, NewOrbit.Mean_Anomaly, NewOrbit.epoch, "", 0, 0, Old_Orbit.bstar)
+        addOrbit(Old_orbitA)
         ' The maneuver list is refreshed before this window closes, so the new entries show at
         ' once.
         frmManeuver.ShowManeuvers(intSelectedSat)

@@ -347,9 +347,11 @@ Friend Class frmEphemeris
 		dblSun = New CVector
 		dblTime = dblReportStart
 		
+		Dim dblChosenInterval As Double = dblTimeInterval
 		If optTypeReport_3.Checked Then
 			' Eclipse reports always step 1/8640 day, which is 10 seconds, whatever interval is
-			' chosen. This keeps the midpoint estimate of entry and exit within 5 seconds.
+			' chosen, which is given back after the run. This keeps the midpoint estimate of
+			' entry and exit within 5 seconds.
 			dblTimeInterval = 1 / 8640
 		End If
 		
@@ -474,6 +476,7 @@ Friend Class frmEphemeris
 			End If
 			
 		Loop While dblTime <= dblReportEnd
+		dblTimeInterval = dblChosenInterval
 		
 		'Calculate the max percentage of eclipse time in the orbit period
 		If optTypeReport_3.Checked Then

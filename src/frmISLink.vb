@@ -411,8 +411,9 @@ Partial Friend Class frmISLink
         With CISL
             cmbLPtype.SelectedIndex = .ISLtype
             cmbLPmethod.SelectedIndex = .method
-            ' tmpModulationID indexes the list just built, so the preset value must fit the
-            ' current type and method.
+            ' tmpModulationID indexes the list just built: the link's own modulation where the list
+            ' holds it, else the preset value, which must fit the current type and method.
+            If cmbLPmod.Items.IndexOf(.modulation) >= 0 Then tmpModulationID = cmbLPmod.Items.IndexOf(.modulation)
             cmbLPmod.SelectedIndex = tmpModulationID
             .modulation = modTypes(tmpModulationID)
             ' The optical type has only entry 0, so antTypeID must be 0 there or the lookup fails.

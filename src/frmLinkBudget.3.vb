@@ -294,12 +294,12 @@ Partial Friend Class frmLinkBudget
                                     Case "Signal/Noise Density"
                                         NewGraph.chrGraph.Series("Serie" & CStr(j)).Points.AddXY(n, to_dB(Link.SNR))
                                     Case "Doppler Shift"
-                                        NewGraph.chrGraph.Series("Serie" & CStr(j)).Points.AddXY(n, Link.ISLdopplerShift(curTime))
+                                        NewGraph.chrGraph.Series("Serie" & CStr(j)).Points.AddXY(n, dopplerShift / 1000)
                                     Case "Atmospheric Loss"
                                         NewGraph.chrGraph.Series("Serie" & CStr(j)).Points.AddXY(n, Link.atmoLoss)
                                     Case "R System Temp."
                                         NewGraph.chrGraph.Series("Serie" & CStr(j)).Points.AddXY(n, Link.recvSysTemp)
-                                    Case "Depointment Error(s)"
+                                    Case "Depointment Error"
                                         NewGraph.chrGraph.Series("Serie" & CStr(j)).Points.AddXY(n, Link.transAntenna.depError)
                                     Case "Lead-Ahead Angle"
                                         NewGraph.chrGraph.Series("Serie" & CStr(j)).Points.AddXY(n, Link.ISLopticLeadAhead(curTime) * 1000000000.0)

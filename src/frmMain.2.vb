@@ -737,9 +737,10 @@ frmMain_Load_Error:
 
         basProject.sEarthImage = "Earth from space"
         basProject.sProjectName = "Project1"
-        basProject.sProjectPath = My.Application.Info.DirectoryPath
+        basProject.sProjectPath = My.Application.Info.DirectoryPath & "\"
         Me.Text = "SatOrb -  " & basProject.sProjectName
         dblTimeStep = (1 / 1440)
+        updwTimeStep.SelectedIndex = 3
 
         basSettings.SunTrace = True
         basSettings.Clouds = False

@@ -28,6 +28,8 @@ Partial Friend Class frmMain
         ' The MsgBox result is kept in a Short and compared with MsgBoxResult values.
         blnSaveProject = MsgBox("You will loose your current data file." & vbCr & "Do you want to save it first?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Attention!")
         If blnSaveProject = MsgBoxResult.Yes Then
+            ' A project never saved nor opened has no file yet: the Save dialog asks for one.
+            If FileName = "" Then cmdSave_Click(cmdSave, New System.EventArgs()) : Exit Sub
             blnSaveProject = MsgBox("Save the current data file and overwrite the old version" & vbCr & "of " & FileName & " ?", vbOKCancel + MsgBoxStyle.Exclamation, "Save project?")
             Select Case blnSaveProject
                 'save changes
@@ -86,6 +88,7 @@ Partial Friend Class frmMain
         Dim ConsSatsAdded As Short
 
         Dim strOrbit As tOrbit
+        Dim NewOrbit As tOrbit
         Dim strVelReal As CVector
         Dim strPosReal As CVector
         Dim strSolarisReal As tLonLat
@@ -145,9 +148,9 @@ Partial Friend Class frmMain
 
                     'satellite 
                     strOrbit = SATELLITES(varLeft).getOldOrbit(dblSimulationTime)
-                    ' NewOrbit is shared, not local. The track loops below overwrite it, so after
-                    ' this iteration it holds the last sampled point, not the orbit at
-                    ' dblSimulationTime.
+                    ' NewOrbit is local, so the maneuver form's shared orbit is left alone. The
+                    ' track loops below overwrite it, so after this iteration it holds the last
+                    ' sampled point, not the orbit at dblSimulationTime.
                     NewOrbit = SATELLITES(varLeft).getNewOrbit(dblSimulationTime)
                     strVelReal = SATELLITES(varLeft).getVel(dblSimulationTime)
                     strPosReal = SATELLITES(varLeft).getPos(dblSimulationTime)
@@ -572,7 +575,8 @@ Err_Renamed:
             .InitialDirectory = sProjectPath
 
             If .ShowDialog = DialogResult.OK Then
-                ' The project name follows the chosen file. FileName itself is not updated here.
+                ' The project name and the file saved to on New or Open follow the chosen file.
+                FileName = .FileName
                 sProjectName = extractProjectName(.FileName)
                 Text = "SatOrb 2012 -  " & sProjectName
                 saveDatabase(.FileName)

@@ -307,9 +307,9 @@ Partial Friend Class frmMain
                 Gl.glBindTexture(Gl.GL_TEXTURE_2D, 0)
 
                 ' Minimum elevation in degrees from the display settings box, converted to
-                ' radians. With Option Strict Off the text is converted implicitly, and
-                ' non-numeric text raises an InvalidCastException here.
-                elWinkel = frmDisplaySettings.txtFtpElevation.Text * pi / 180
+                ' radians. Val reads text being typed as far as it is a number ("" gives 0), so
+                ' the redraw goes on until the box's own check on Leave resets bad text.
+                elWinkel = Val(frmDisplaySettings.txtFtpElevation.Text) * pi / 180
 
                 ' SubRadius ends up as the cosine of the Earth-central half-angle of the footprint
                 ' for minimum elevation elWinkel. With k = Re/(Re+alt) it is k*cos²(e) +

@@ -12,11 +12,11 @@ Public Class ManeuverTests
         Return frm.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
     End Function
 
-    Private Function NewSat(ByVal name As String, ByVal a As Double, ByVal i As Double, ByVal m As Double) As CSatellite
+    Private Function NewSat(ByVal name As String, ByVal a As Double, ByVal i As Double, ByVal m As Double, Optional ByVal raan As Double = 0) As CSatellite
         Dim sat As New CSatellite
         Dim orb As New COrbit
         sat.construct(name, getNewSatID(), Nothing, "Kepler", 0, 0, 0, False)
-        orb.construct(getNewOrbitID(), sat, a, 0, i, 0, 0, m, dblSimulationTime, "", 0, 0, 0)
+        orb.construct(getNewOrbitID(), sat, a, 0, i, 0, raan, m, dblSimulationTime, "", 0, 0, 0)
         addSatellite(sat)
         addOrbit(orb)
         intSelectedSat = sat.satid
@@ -33,18 +33,39 @@ Public Class ManeuverTests
         Return orb
     End Function
 
+    ''' <summary>
+    ''' ALPHA, the satellite to maneuver, and BETA beside it, whose track the display refresh draws last;
+    ''' ALPHA is selected, so the side panel shows it.
+    ''' </summary>
+    Private Function AlphaBesideBeta(ByVal a As Double, ByVal i As Double) As CSatellite
+        Dim alpha As CSatellite = NewSat("ALPHA", a, i, 0)
+        NewSat("BETA", 7500, 60, 0, 30)
+        intSelectedSat = alpha.satid
+        Return alpha
+    End Function
+
+    ''' <summary>The orbital elements the side panel shows for the selected satellite at time t.</summary>
+    Private Function SidePanel(ByVal t As Double) As String
+        Dim main = Satorb2012.My.MyProject.Forms.frmMain
+        dblSimulationTime = t
+        main.optSatDisplay_1.Checked = True
+        main.Update_Frame()
+        Return main.txtDynDisplSat.Text
+    End Function
+
     Private Function SatOrbits(ByVal sat As CSatellite) As List(Of COrbit)
         Return ORBITS.Where(Function(o) o IsNot Nothing AndAlso o.satid = sat.satid).ToList()
     End Function
 
     ''' <summary>
-    ''' From the main window: a Hohmann transfer from 7000 km to 42164 km gives the textbook burns
-    ''' (2.337 + 1.434 = 3.771 km/s, 5.33 h apart); Ok lists both burns with their total and adds
-    ''' the transfer and the circular final orbit; Remove takes away the chosen burn.
+    ''' From the main window, with the display refresh ticking between Next, Compute and Ok: a
+    ''' Hohmann transfer from 7000 to 8000 km gives 0.247476 + 0.239347 km/s, 3232 s apart; Ok lists
+    ''' both burns and adds both orbits; the side panel shows the transfer orbit (7500 km, e 0.067)
+    ''' between the burns and the circular 8000 km orbit after burn B; Remove takes away the chosen burn.
     ''' </summary>
     Public Sub HohmannAddedThroughOkAndRemoved()
         TestRunner.StartProgram()
-        Dim sat As CSatellite = NewSat("ManSatH", 7000, 28.5, 0)
+        Dim sat As CSatellite = AlphaBesideBeta(7000, 50)
         Dim main = Satorb2012.My.MyProject.Forms.frmMain
         main.cmdAnalyseMan.PerformClick()
         Dim list = Satorb2012.My.MyProject.Forms.frmManeuver
@@ -52,27 +73,30 @@ Public Class ManeuverTests
         list.cmdNew_Maneuver.PerformClick()
         Dim frm = Satorb2012.My.MyProject.Forms.frmCreateManeuver
         frm.cmdNext.PerformClick()
-        frm.txtNewA.Text = "42164"
+        TestRunner.Pump(1200)
+        frm.txtNewA.Text = "8000"
         Raise(frm, "txtNewA_Leave")
+        TestRunner.Pump(1200)
         frm.cmdCompute.PerformClick()
         Dim m1 As tManeuver = Field(frm, "maneuver1"), m2 As tManeuver = Field(frm, "maneuver2")
-        TestRunner.Check(Math.Abs(m1.deltaV.Length - 2.337) < 0.002 And Math.Abs(m2.deltaV.Length - 1.434) < 0.002, "burns " & m1.deltaV.Length & " " & m2.deltaV.Length)
-        TestRunner.Check(Math.Abs((m2.time - m1.time) * 86400 - 19178) < 5, "transfer time")
-        TestRunner.Check(frm.lblDescription.Text.Contains("Total DeltaV = 3.77"), frm.lblDescription.Text)
+        TestRunner.Check(frm.lblDescription.Text.Contains("DeltaV A = 0.24747") And frm.lblDescription.Text.Contains("DeltaV B = 0.23934") And frm.lblDescription.Text.Contains("Total time = 3232.0 s"), frm.lblDescription.Text)
+        TestRunner.Pump(1200)
         Dim orbitCount As Integer = SatOrbits(sat).Count
         frm.cmdOk.PerformClick()
         TestRunner.Check(TestRunner.Messages.Count = 0, "message shown: " & String.Join(" | ", TestRunner.Messages))
-        Dim final As COrbit = SatOrbits(sat).First(Function(o) Math.Abs(o.orbEpoch - m2.time) < 0.000001 And o.orbSemiMajorAxis > 30000)
         TestRunner.Check(SatOrbits(sat).Count = orbitCount + 2, "orbits added")
-        TestRunner.Check(Math.Abs(final.orbSemiMajorAxis - 42164) < 1 And final.orbEccentricity < 0.0001 And Math.Abs(final.orbInclination - 28.5) < 0.0001, "final orbit")
-        TestRunner.Check(list.DataManeuver.RowCount = 2 And Math.Abs(CDbl(list.txtTotal.Text) - 3.771) < 0.002, "total " & list.txtTotal.Text)
+        TestRunner.Check(list.DataManeuver.RowCount = 2 And Math.Abs(CDbl(list.txtTotal.Text) - 0.486823) < 0.00001, "total " & list.txtTotal.Text)
+        Dim panel As String = SidePanel((m1.time + m2.time) / 2)
+        TestRunner.Check(panel.Contains("S-major Axis 7500.0 km") And panel.Contains("Eccentricity 0.067") And panel.Contains("Inclination  50.0"), "between the burns: " & panel)
+        panel = SidePanel(m2.time + 1 / 24)
+        TestRunner.Check(panel.Contains("S-major Axis 8000.0 km") And panel.Contains("Eccentricity 0.000") And panel.Contains("Inclination  50.0"), "after burn B: " & panel)
         list.DataManeuver.ClearSelection()
         list.DataManeuver.Rows(1).Selected = True
         list.cmdRemove_Maneuver.PerformClick()
         TestRunner.Check(list.DataManeuver.RowCount = 1 AndAlso MANEUVERS.Count(Function(m) m IsNot Nothing AndAlso m.satid = sat.satid) = 1, "removed")
-        TestRunner.Check(Math.Abs(CDbl(list.DataManeuver.Rows(0).Cells(3).Value) - 2.337) < 0.002, "kept the first burn")
+        TestRunner.Check(Math.Abs(CDbl(list.DataManeuver.Rows(0).Cells(3).Value) - 0.247476) < 0.000001, "kept the first burn")
         list.Close()
-        removeSatellite(sat.satid)
+        main.NewProject()
     End Sub
 
     ''' <summary>
@@ -124,12 +148,15 @@ Public Class ManeuverTests
     End Sub
 
     ''' <summary>
-    ''' Delta-V mode: 0.1 km/s along track at 7000 km raises the semi-major axis by vis-viva to
-    ''' 7191.9 km; Ok adds the one burn and the one orbit, at the burn's epoch.
+    ''' With the display refresh ticking between the steps: 0.1 km/s along track at 7000 km raises
+    ''' the semi-major axis by vis-viva to 7191.876 km, and Ok adds the one burn and the one orbit,
+    ''' at the burn's epoch; a plane change from 50 to 55 deg adds an orbit at 55 deg. The side
+    ''' panel shows each orbit after its burn.
     ''' </summary>
-    Public Sub DeltaVModeAddsOneBurn()
+    Public Sub OneBurnOrbitsReachTheSidePanel()
         TestRunner.StartProgram()
-        Dim sat As CSatellite = NewSat("ManSatV", 7000, 28.5, 0)
+        Dim main = Satorb2012.My.MyProject.Forms.frmMain
+        Dim sat As CSatellite = AlphaBesideBeta(7000, 50)
         Dim list = Satorb2012.My.MyProject.Forms.frmManeuver
         list.Show()
         list.cmdNew_Maneuver.PerformClick()
@@ -137,16 +164,33 @@ Public Class ManeuverTests
         frm.optOrbitvsV_1.Checked = True
         frm.txtAlong.Text = "0.1"
         frm.cmdNext.PerformClick()
+        TestRunner.Pump(1200)
         Dim orbitCount As Integer = SatOrbits(sat).Count
         Dim v As Double = Math.Sqrt(MU / 7000) + 0.1
         Dim a As Double = 1 / (2 / 7000 - v * v / MU)
         frm.cmdOk.PerformClick()
         TestRunner.Check(TestRunner.Messages.Count = 0, "message shown: " & String.Join(" | ", TestRunner.Messages))
-        TestRunner.Check(SatOrbits(sat).Count = orbitCount + 1 And list.DataManeuver.RowCount = 1, "one burn, one orbit")
-        TestRunner.Check(Math.Abs(SatOrbits(sat).Last.orbSemiMajorAxis - a) < 0.5, "new orbit " & SatOrbits(sat).Last.orbSemiMajorAxis)
+        TestRunner.Check(SatOrbits(sat).Count = orbitCount + 1 And list.DataManeuver.RowCount = 1, "one burn, one orbit: " & (SatOrbits(sat).Count - orbitCount) & " " & list.DataManeuver.RowCount)
+        TestRunner.Check(Math.Abs(SatOrbits(sat).Last.orbSemiMajorAxis - a) < 0.001, "new orbit " & SatOrbits(sat).Last.orbSemiMajorAxis)
         TestRunner.Check(SatOrbits(sat).Last.orbEpoch = MANEUVERS.Last.ManEpoch, "new orbit epoch " & SatOrbits(sat).Last.orbEpoch)
         TestRunner.Check(list.txtTotal.Text = Format(0.1, "#0.00000"), "total " & list.txtTotal.Text)
+        Dim panel As String = SidePanel(MANEUVERS.Last.ManEpoch + 1 / 24)
+        TestRunner.Check(panel.Contains("S-major Axis 7191.9 km") And panel.Contains("Inclination  50.0"), "after the burn: " & panel)
+
+        list.cmdNew_Maneuver.PerformClick()
+        frm = Satorb2012.My.MyProject.Forms.frmCreateManeuver
+        frm.optTypeManeuver_1.Checked = True
+        frm.cmdNext.PerformClick()
+        TestRunner.Pump(1200)
+        frm.txtNewI.Text = "55"
+        Raise(frm, "txtNewI_Leave")
+        TestRunner.Pump(1200)
+        frm.cmdCompute.PerformClick()
+        TestRunner.Pump(1200)
+        frm.cmdOk.PerformClick()
+        panel = SidePanel(MANEUVERS.Last.ManEpoch + 1 / 24)
+        TestRunner.Check(panel.Contains("Inclination  55.0") And panel.Contains("S-major Axis 7191.9 km"), "after the plane change: " & panel)
         list.Close()
-        removeSatellite(sat.satid)
+        main.NewProject()
     End Sub
 End Class
