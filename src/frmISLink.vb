@@ -123,7 +123,10 @@ Partial Friend Class frmISLink
 
             CISL = getLink(intSelectedLink)
 
-            CISL.calcBER()
+            ' The bit error rate is derived from the strength only where the link has none, as
+            ' after opening a project file, which keeps the strength alone: deriving it again
+            ' through the fitted curves would shift the strength the link was made with.
+            If CISL.bitErrorRate = 0 Then CISL.calcBER()
             CISL.ISLcalcBaseAtmoLoss()
         Else
             With CISL
@@ -413,7 +416,7 @@ Partial Friend Class frmISLink
             cmbLPmethod.SelectedIndex = .method
             ' tmpModulationID indexes the list just built: the link's own modulation where the list
             ' holds it, else the preset value, which must fit the current type and method.
-            If cmbLPmod.Items.IndexOf(.modulation) >= 0 Then tmpModulationID = cmbLPmod.Items.IndexOf(.modulation)
+            If cmbLPmod.FindStringExact(.modulation) >= 0 Then tmpModulationID = cmbLPmod.FindStringExact(.modulation)
             cmbLPmod.SelectedIndex = tmpModulationID
             .modulation = modTypes(tmpModulationID)
             ' The optical type has only entry 0, so antTypeID must be 0 there or the lookup fails.

@@ -164,6 +164,73 @@ Public Class LinkTests
     End Sub
 
     ''' <summary>
+    ''' An RF ISL from a 7000 km satellite to a geostationary one, horn to Yagi with FSK: Modify
+    ''' shows FSK and OK keeps the link's minimum Eb/N0. Its budget report gives the two-body
+    ''' Doppler shift, -range rate / c * f, in kHz; the graph's Doppler series gives the same, and
+    ''' its depointing series draws a curve.
+    ''' </summary>
+    Public Sub IntersatelliteModulationKeptAndDopplerFromRangeRate()
+        TestRunner.StartProgram()
+        Dim main = Satorb2012.My.MyProject.Forms.frmMain
+        main.NewProject()
+        For Each a As Double In {7000, 42164}
+            Dim sat As New CSatellite
+            Dim orb As New COrbit
+            sat.construct(If(a = 7000, "SATA", "GEO1"), getNewSatID(), Nothing, "Kepler", 0, 0, 0, False)
+            orb.construct(getNewOrbitID(), sat, a, 0, 0, 0, 0, 0, dblSimulationStart, "", 0, 0, 0)
+            addSatellite(sat)
+            addOrbit(orb)
+        Next
+        intSelectedSat = SATELLITES(0).satid
+        MainActivated()
+        Dim isl As frmISLink = OpenEditor(Of frmISLink)("DopISL", Function(rf) rf.optLinkType_ISL)
+        isl.cmbTAtype.SelectedItem = "Horn"
+        isl.cmbRAtype.SelectedItem = "Yagi"
+        isl.cmbLPmod.SelectedItem = "FSK"
+        ' The horn on SATA's top faces the Yagi on GEO1's bottom while SATA passes below GEO1.
+        isl.cmbRattMount.SelectedIndex = 1
+        Answering(DialogResult.Yes, Sub() isl.cmbOK.PerformClick())
+        Dim link As CLink = getLink(intSelectedLink)
+        Dim ebn0 As Double = link.minDigSigStrength
+        TestRunner.Check(link.Sat2.SatName = "GEO1" And link.modulation = "FSK", "link " & link.Sat2.SatName & " " & link.modulation)
+        MainActivated()
+        main.lstLink.SelectedItem = "DopISL_ISL"
+        main.cmdModify_Link.PerformClick()
+        isl = Application.OpenForms.OfType(Of frmISLink)().Last()
+        TestRunner.Check(isl.cmbLPmod.Text = "FSK", "Modify shows " & isl.cmbLPmod.Text)
+        Answering(DialogResult.Yes, Sub() isl.cmbOK.PerformClick())
+        link = getLink(intSelectedLink)
+        TestRunner.Check(link.modulation = "FSK" And link.minDigSigStrength = ebn0, "after Modify: " & link.modulation & " " & link.minDigSigStrength & " for " & ebn0)
+
+        Dim budget = Satorb2012.My.MyProject.Forms.frmLinkBudget
+        main.cmdAnalyseLink.PerformClick()
+        budget.cmdReport.PerformClick()
+        Dim rep As frmReport = Application.OpenForms.OfType(Of frmReport)().Last()
+        Dim t As Double = dblSimulationStart + 2 / 24
+        Dim row As String = rep.txtReport.Lines.First(Function(l) l.StartsWith(GetDate(t)))
+        ' The two-body shift in kHz: the range rate over c, times the frequency, with the sign of a closing range.
+        Dim twoBody As Func(Of Double, Double) = Function(x) -link.Sat2.getPos(x).Difference(link.sat.getPos(x)).vNormalized().DotProduct(link.Sat2.getVel(x).Difference(link.sat.getVel(x))) * 1000 / C * link.frequency / 1000
+        Dim expected As Double = twoBody(t)
+        Dim shown As Double = CDbl(row.Substring(GetDate(t).Length).Split(New Char() {" "c, vbTab}, StringSplitOptions.RemoveEmptyEntries)(2))
+        TestRunner.Check(Math.Abs(shown - expected) < 0.01 * Math.Abs(expected), "report Doppler " & shown & " kHz against " & expected)
+        rep.Close()
+
+        budget.chkDigSigStrength.Checked = False
+        budget.chkDoppler.Checked = True
+        budget.chkDepointingError.Checked = True
+        budget.cmdGraph.PerformClick()
+        Dim graph As frmNewGraph = Application.OpenForms.OfType(Of frmNewGraph)().Last()
+        Dim dop = graph.chrGraph.Series("Serie1").Points, dep = graph.chrGraph.Series("Serie2").Points
+        TestRunner.Check(dop.Count > 0 And dep.Count = dop.Count, "points " & dop.Count & " and " & dep.Count)
+        ' Point n of the 1441 in the day lies n / 1441 day after the start.
+        expected = twoBody(dblSimulationStart + dop(0).XValue / (86400 / 60 + 1))
+        TestRunner.Check(Math.Abs(dop(0).YValues(0) - expected) < 0.01 * Math.Abs(expected), "graph Doppler " & dop(0).YValues(0) & " kHz against " & expected)
+        graph.Close()
+        budget.Close()
+        main.NewProject()
+    End Sub
+
+    ''' <summary>
     ''' Modify opens the selected link in its editor and OK keeps it in place with the new power;
     ''' Remove asks first: Cancel keeps the link, OK removes it with its antenna on the satellite.
     ''' </summary>
