@@ -27,7 +27,7 @@ Public Class CoverageTests
 
     ''' <summary>
     ''' Six hours on a 10-degree grid: every equator cell is covered, cells 40 degrees and more
-    ''' from it never are, and their longest gap is the whole period.
+    ''' from it never are, and their longest gap is the whole period; the map is saved in the project folder.
     ''' </summary>
     Public Sub ComputeCoversCellsUnderGroundTrackOnly()
         Dim sat As CSatellite = Nothing
@@ -45,7 +45,15 @@ Public Class CoverageTests
             If frm.Grid(i).lat = 0 Then TestRunner.Check(frm.coverGridstat(i).PercentCoverage > 0, "equator cell not covered " & cell)
             If Math.Abs(frm.Grid(i).lat) >= 40 Then TestRunner.Check(frm.coverGridstat(i).PercentCoverage = 0 And frm.coverGridstat(i).MaxGapLength = 360, "far cell " & cell)
         Next
-        TestRunner.Check(displaycover IsNot Nothing AndAlso Satorb2012.My.MyProject.Forms.frmDisplayCoverage.Visible, "map not shown")
+        Dim map = Satorb2012.My.MyProject.Forms.frmDisplayCoverage
+        TestRunner.Check(displaycover IsNot Nothing AndAlso map.Visible, "map not shown")
+        ' Save as proposes the map's name inside the new project's folder, the program's own.
+        Dim image As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, map.Text & ".bmp")
+        IO.File.Delete(image)
+        TestRunner.Pump(1200)
+        TestRunner.FileAnswer = ""
+        map.mnuSave_Click(map.mnuSave, EventArgs.Empty)
+        TestRunner.Check(IO.File.Exists(image), "map not saved as " & image & ": " & String.Join(" | ", TestRunner.Messages))
 
         Satorb2012.My.MyProject.Forms.frmDisplayCoverage.Close()
         frm.Close()

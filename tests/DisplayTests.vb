@@ -89,7 +89,7 @@ Public Class DisplayTests
         TestRunner.Check(Not ds.Visible, "OK did not hide")
     End Sub
 
-    ''' <summary>A satellite's footprint on the planisphere shrinks as the footprint elevation grows.</summary>
+    ''' <summary>A satellite's footprint on the planisphere shrinks as the footprint elevation grows; a wrong character typed in the box doesn't stop the redraw.</summary>
     Public Sub FootprintFollowsElevation()
         TestRunner.StartProgram()
         Dim main = Satorb2012.My.MyProject.Forms.frmMain
@@ -109,6 +109,11 @@ Public Class DisplayTests
         ds.txtFtpElevation.Text = "40"
         Dim narrow As Integer = CountDiff(plain, Frame())
         TestRunner.Check(narrow > 0 And wide > narrow * 2, "footprint pixels at 0°: " & wide & ", at 40°: " & narrow)
+        ' Text being typed is drawn as far as it is a number; leaving the box puts 0 for it.
+        ds.txtFtpElevation.Text = "1O"
+        TestRunner.Check(CountDiff(plain, Frame()) > narrow, "footprint at 1O")
+        ds.GetType().GetMethod("txtFtpElevation_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ds, New Object() {ds.txtFtpElevation, EventArgs.Empty})
+        TestRunner.Check(ds.txtFtpElevation.Text = "0", "left as " & ds.txtFtpElevation.Text)
         ds.Hide()
         main.NewProject()
     End Sub

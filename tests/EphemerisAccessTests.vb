@@ -51,7 +51,8 @@ Public Class EphemerisAccessTests
     ''' <summary>
     ''' The longitude/latitude/altitude report over a day follows the ground track: each row is the
     ''' geodetic position at its time, and 10 min move the equatorial satellite 36.45 - 2.51 =
-    ''' 33.94 degrees east. The eclipse report then finds one shadow of about 34 min per 98.8 min orbit.
+    ''' 33.94 degrees east. The eclipse report then finds one shadow of about 34 min per 98.8 min orbit,
+    ''' at its own 10 s step: the next report steps as the box says again.
     ''' </summary>
     Public Sub EphemerisReportsFollowGroundTrackAndEclipses()
         TestRunner.StartProgram()
@@ -82,6 +83,12 @@ Public Class EphemerisAccessTests
             TestRunner.Check(Math.Abs(CDbl(l.Substring(50)) - 34) < 0.5, "eclipse " & l)
         Next
         TestRunner.Check(rep.txtReport.Text.Contains("Maximum Eclipse Duration = 34.0 min"), "no summary")
+        rep.Close()
+
+        eph.optTypeReport_2.Checked = True
+        eph.cmdReport.PerformClick()
+        rep = Application.OpenForms.OfType(Of frmReport)().Last()
+        TestRunner.Check(rep.txtReport.Lines.Skip(5).Count(Function(l) l <> "") = rows.Length, "after the eclipse report the interval in the box is not used")
         rep.Close()
         eph.Close()
         removeSatellite(sat.satid)

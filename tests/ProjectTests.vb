@@ -96,16 +96,56 @@ Public Class ProjectTests
         main.NewProject()
     End Sub
 
-    ''' <summary>New asks to save a project that is not new, then starts an empty one.</summary>
+    ''' <summary>New asks to save a project that is not new, then starts an empty one, stepping 60 s as its step box shows.</summary>
     Public Sub NewAsksToSaveThenEmptiesTheProject()
         TestRunner.StartProgram()
         Dim main = Satorb2012.My.MyProject.Forms.frmMain
         BuildProject()
         basProject.IsNew = False
+        main.updwTimeStep.SelectedIndex = 0
         Invoke("cmdNew_Click")
+        Dim t As Double = dblSimulationTime
+        main.cmdOneFwd.PerformClick()
+        TestRunner.Check(main.updwTimeStep.Text = "60 s" And Math.Abs((dblSimulationTime - t) * 86400 - 60) < 0.001, "step box " & main.updwTimeStep.Text)
         TestRunner.Check(TestRunner.Messages.Count = 1 AndAlso TestRunner.Messages(0).Contains("Do you want to save it first?"), "prompt: " & String.Join(" | ", TestRunner.Messages))
         TestRunner.Check(SATELLITES(0) Is Nothing And STATIONS(0) Is Nothing And LINKS(0) Is Nothing And main.lstSat.Items.Count = 0, "project not emptied")
         TestRunner.Check(main.Text = "SatOrb -  Project1", "title " & main.Text)
+    End Sub
+
+    ''' <summary>
+    ''' New's "save it first?" Yes on a project never saved nor opened asks for a file through
+    ''' the Save dialog; the name and folder come from the file's path, as the title shows after
+    ''' Open; after Save as another file, Yes, then OK, saves to that one without asking for one.
+    ''' </summary>
+    Public Sub YesSavesToTheLastFileOrThroughTheSaveDialog()
+        TestRunner.StartProgram()
+        Dim main = Satorb2012.My.MyProject.Forms.frmMain
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "SaveDir") & "/"
+        Directory.CreateDirectory(dir)
+        For Each f As String In Directory.GetFiles(dir)
+            IO.File.Delete(f)
+        Next
+        main.filename = Nothing
+        BuildProject()
+        basProject.IsNew = False
+        TestRunner.Answers.Enqueue(DialogResult.Yes)
+        TestRunner.FileAnswer = dir & "proj1.xml"
+        Invoke("cmdNew_Click")
+        TestRunner.Check(TestRunner.Messages.Contains("Save Satorb project as") AndAlso IO.File.Exists(dir & "proj1.xml"), "not saved through the dialog: " & String.Join(" | ", TestRunner.Messages))
+        TestRunner.Check(SATELLITES(0) Is Nothing, "project not emptied")
+        TestRunner.FileAnswer = dir & "proj1.xml"
+        main.cmdOpen_Click(main.cmdOpen, EventArgs.Empty)
+        TestRunner.Check(main.Text = "SatOrb 2012 -  proj1" And sProjectPath = dir And SATELLITES.Length = 2, "opened as " & main.Text & " in " & sProjectPath)
+
+        TestRunner.FileAnswer = dir & "proj2.xml"
+        main.cmdSave_Click(main.cmdSave, EventArgs.Empty)
+        removeSatellite(SATELLITES(1).satid)
+        TestRunner.Messages.Clear()
+        TestRunner.Answers.Enqueue(DialogResult.Yes)
+        TestRunner.Answers.Enqueue(DialogResult.OK)
+        Invoke("cmdNew_Click")
+        TestRunner.Check(TestRunner.Messages.Count = 2 AndAlso TestRunner.Messages(1).Contains(dir & "proj2.xml"), "prompts: " & String.Join(" | ", TestRunner.Messages))
+        TestRunner.Check(Not IO.File.ReadAllText(dir & "proj2.xml").Contains("RoundSat1"), "not saved to the last file")
     End Sub
 
     ''' <summary>Quit asks to save first; Cancel keeps the main window open.</summary>

@@ -2,27 +2,6 @@ Imports Satorb2012
 Imports System.Reflection
 
 Public Class ReportGraphTests
-    Private saveAs As String
-    Private WithEvents dialogFiller As New Timer With {.Interval = 100}
-
-    ''' <summary>Types saveAs into the open save dialog's file name box and presses Save.</summary>
-    Private Sub dialogFiller_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles dialogFiller.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Text = "Save the report").ToList()
-            Dim all As List(Of Control) = Descendants(f)
-            all.OfType(Of ComboBox)().First(Function(c) c.Text.EndsWith(".txt")).Text = saveAs
-            all.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
-        Next
-    End Sub
-
-    Private Function Descendants(ByVal c As Control) As List(Of Control)
-        Dim list As New List(Of Control)
-        For Each child As Control In c.Controls
-            list.Add(child)
-            list.AddRange(Descendants(child))
-        Next
-        Return list
-    End Function
-
     ''' <summary>A left click at (x, y) on the control, as the window system delivers it.</summary>
     Private Sub Click(ByVal c As Control, ByVal x As Integer, ByVal y As Integer)
         Dim wndProc As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -39,11 +18,10 @@ Public Class ReportGraphTests
         rep.Text = "Test report"
         rep.txtReport.Text = "Position Velocity Ephemeris" & vbLf & "14/12/2026  00:00:00" & vbTab & "7078.136"
         rep.Show()
-        saveAs = IO.Path.Combine(IO.Path.GetTempPath(), "SatorbReportTest.txt")
+        Dim saveAs As String = IO.Path.Combine(IO.Path.GetTempPath(), "SatorbReportTest.txt")
         IO.File.Delete(saveAs)
-        dialogFiller.Start()
+        TestRunner.FileAnswer = saveAs
         rep.mnuSave_as.PerformClick()
-        dialogFiller.Stop()
         TestRunner.Check(IO.File.Exists(saveAs), "not saved")
         TestRunner.Check(IO.File.ReadAllText(saveAs).TrimEnd() = rep.txtReport.Text.Replace(vbLf, Environment.NewLine), "saved: " & IO.File.ReadAllText(saveAs))
         IO.File.Delete(saveAs)

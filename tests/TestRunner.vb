@@ -8,6 +8,10 @@ Public Module TestRunner
     Public Messages As New List(Of String)
     ''' <summary>The button the closed message boxes answer with.</summary>
     Public Answer As DialogResult = DialogResult.Cancel
+    ''' <summary>The buttons the next message boxes answer with, in turn, before Answer.</summary>
+    Public Answers As New Queue(Of DialogResult)
+    ''' <summary>The file name typed into the next file dialog ("" keeps the one it proposes); Nothing cancels it.</summary>
+    Public FileAnswer As String
     Private started As Boolean
     Private WithEvents boxCloser As New Timer With {.Interval = 100}
 
@@ -23,6 +27,8 @@ Public Module TestRunner
                 If args.Length > 0 AndAlso Not (t.Name & "." & m.Name).Contains(args(0)) Then Continue For
                 Messages.Clear()
                 Answer = DialogResult.Cancel
+                Answers.Clear()
+                FileAnswer = Nothing
                 Try
                     m.Invoke(Activator.CreateInstance(t), Nothing)
                     passed += 1
@@ -63,7 +69,19 @@ Public Module TestRunner
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))) & " " & f.Text)
-                f.DialogResult = Answer
+                If f.DialogResult = DialogResult.None Then f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), Answer)
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso TypeOf f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f) Is FileDialog Then
+                ' A file dialog: its title is kept; the name is typed and its Open/Save button pressed.
+                Dim dialog As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                Messages.Add(f.Text)
+                Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+                If FileAnswer Is Nothing Then
+                    CType(field("cancelButton"), Button).PerformClick()
+                Else
+                    If FileAnswer <> "" Then CType(field("fileNameComboBox"), ComboBox).Text = FileAnswer
+                    FileAnswer = Nothing
+                    CType(field("openSaveButton"), Button).PerformClick()
+                End If
             End If
         Next
     End Sub
