@@ -210,7 +210,7 @@ Partial Friend Class frmMain
             'we connect the points of the table
             For NbFace = 0 To 100
 
-                'reminder: in the table we find the position in J2000 and in km.
+                'reminder: in the table we find the position in J2000 and in Earth radii.
                 'in OpenGL, z is the pole so the other coordinates are inverted in y,z,x
                 Gl.glVertex3f(dblOrbitTable(SatName, NbFace).Y, _
                                            dblOrbitTable(SatName, NbFace).Z, _
@@ -316,7 +316,7 @@ Partial Friend Class frmMain
 
             ' screen lines for complete links
 
-            If Link.linkType = "ISL" And blnISLvis Then
+            If Link IsNot Nothing AndAlso Link.linkType = "ISL" And blnISLvis Then
                 ' Pour que les voisins directs apparaissent comme tels lors de la représentation à l'écran
                 Dim vector1 As CVector, vector2 As CVector
                 Gl.glEnable(Gl.GL_TEXTURE_2D)
@@ -345,6 +345,8 @@ Partial Friend Class frmMain
             End If
 
         End If
+
+        Glu.gluDeleteQuadric(myquad)
 
         'we change the buffers so that the snapshot is definitely visible
         Gdi.SwapBuffers(m_intptrHandler)
