@@ -130,6 +130,7 @@ Friend Class CAntenna
             Case "zortho"
                 sat_r = sat.getPos(time)
                 sat_v = sat.getVel(time)
+                gs_r = Sta.getPos(time)
                 antenna_r.X = 0
                 antenna_r.Y = 0
                 antenna_r.Z = 1
@@ -227,7 +228,7 @@ Friend Class CAntenna
         ' becomes hor -10 and vert 170 degrees. The pair that overshoots the limits less is kept.
         If Math.Abs(horizontalAngle) > Math.PI / 2 And maxVert > Math.PI / 2 Then
             Dim alternative1 As Double = Math.PI - verticalAngle
-            Dim alternative2 As Double = -(Math.PI - horizontalAngle)
+            Dim alternative2 As Double = horizontalAngle - Math.Sign(horizontalAngle) * Math.PI
             If angleChopOff(alternative2, alternative1, maxHor, maxVert) < angleChopOff(horizontalAngle, verticalAngle, maxHor, maxVert) Then
                 horizontalAngle = alternative2
                 verticalAngle = alternative1
@@ -322,6 +323,7 @@ Friend Class CAntenna
         depError = ant.depError
         helixLen = ant.helixLen
         temperature = ant.temperature
+        baseTemperature = ant.baseTemperature
         kappa = ant.kappa
         Attitude = ant.Attitude
         Pos.Copy(ant.Pos)
