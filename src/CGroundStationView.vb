@@ -396,6 +396,7 @@ Friend Class CGroundStationView
 		Gl.glTranslated(-30, -30, 6)
 		Gl.glRotated(90.0#, 0.0#, 0.0#, 1.0#)
 		Gl.glColor3f(1.0#, 1.0#, 1.0#)
+		Station.Draw3DSModel()
 		Station.setScale(1.0#, 1.0#, 1.0#)
 
 		Gl.glColor3f(1.0#, 1.0#, 1.0#)
@@ -992,6 +993,7 @@ Friend Class CGroundStationView
 		
 		Gl.glEnable(Gl.GL_BLEND)
 		Gl.glBlendFunc(Gl.GL_SRC_COLOR, Gl.GL_ONE)
+		Gl.glEnable(Gl.GL_TEXTURE_2D)
 		Gl.glBindTexture(Gl.GL_TEXTURE_2D, texture)
         Gl.glColor4f(1.0#, 1.0#, 1.0#, 1.0#)
 
@@ -1019,6 +1021,7 @@ Friend Class CGroundStationView
         Gl.glDisable(Gl.GL_BLEND)
 		
         Gl.glPopMatrix()
+        Gl.glDisable(Gl.GL_TEXTURE_2D)
         Gl.glEnable(Gl.GL_LIGHTING)
 
     End Sub
@@ -1098,6 +1101,7 @@ Friend Class CGroundStationView
 		
 		Gl.glPushMatrix()
 		Gl.glLoadIdentity()
+		Gl.glEnable(Gl.GL_TEXTURE_2D)
 
 		vec1 = New CVector()
 		vRes = New CVector()
@@ -1149,6 +1153,7 @@ Friend Class CGroundStationView
 				
 			Next y
 		Next x
+		Gl.glDisable(Gl.GL_TEXTURE_2D)
 		
 		Gl.glPopMatrix()
 		
