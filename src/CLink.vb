@@ -498,7 +498,7 @@ Class CLink
                             End Select
                             '
                             Me.minDigSigStrength = 0.0
-                            Me.minDigSigStrength = -fac(1) / Math.Log(Me.bitErrorRate / fac(0))
+                            Me.minDigSigStrength = -Math.Log(Me.bitErrorRate / fac(0)) / fac(1)
                      End If
               End If
        End Sub
@@ -621,7 +621,7 @@ Class CLink
               Dim beta_1, theta_1, distTangent_1 As Double
               Dim beta_2, theta_2, distTangent_2 As Double
               Dim r1, r2 As Double
-              Dim h_perp As Double
+              Dim h_perp, hPerpKm As Double
               Dim sameSide As Boolean
               Dim distTangenthigher As Double
               Dim bending_min As Double
@@ -721,6 +721,7 @@ Class CLink
                             Exit Function
                      End If
                      vektor = New CVector
+                     hPerpKm = h_perp
                      'calculate AtmoAtt
                      If Me.recvAntenna.Attitude = "ToSat_readjusted" Then
                             ' When Sat2 is lower than the sender, recvLobeCoverage keeps its
@@ -768,8 +769,8 @@ Class CLink
                             ' receiver's depointing toward Sat2, overwrites h_perp, and beta is
                             ' half of ang3dB with no radian conversion. bending_min is the Earth's
                             ' angular radius seen from Sat2, asin(6378.137 / radius); a 7000 km
-                            ' radius gives about 65.7°. From here on h_perp holds this angle, also
-                            ' in temp2 after optOut.
+                            ' radius gives about 65.7°. Until optOut h_perp holds this angle; the
+                            ' km distance is restored there.
                             Call recvAntenna.calcDepError_SatToPos_AntAttitude(Sat2, vektor, time)
                             'note: we assume, that receiver can only calculate his depoint error from the sender.
                             '      Therefore, he doesn't use the sender antenna attitude.
@@ -805,6 +806,7 @@ Class CLink
                             End Select
                      End If
 optOut:
+                     h_perp = hPerpKm
                      With Me.recvAntenna
                             ' A beam fully filled by the Earth adds 290 K to baseTemperature; a
                             ' coverage of 0.25 adds 72.5 K.
@@ -1042,7 +1044,8 @@ optOut:
        '
        Public Function ISLopticLeadAhead(ByRef time As Double) As Double
               Const k1 As Double = 2.0
-              ' Twice the satellites' relative speed over the speed of light.
+              ' Twice the satellites' relative speed over the speed of light, the speed in km/s and c in
+              ' m/s: the link budget graph's factor of 1e9 makes the angle microradians.
               ISLopticLeadAhead = k1 * sat.getVel(time).Difference(Sat2.getVel(time)).Length / 299792458.0
        End Function
 
@@ -1094,7 +1097,7 @@ optOut:
               Dim linkIdx As Short
               For linkIdx = 0 To CShort(UBound(LINKS))
                      ' Returns the last index whose name matches, or -1.
-                     If LINKS(linkIdx).name = Me.name Then getFMlstLinkIdx = linkIdx
+                     If Not LINKS(linkIdx) Is Nothing AndAlso LINKS(linkIdx).name = Me.name Then getFMlstLinkIdx = linkIdx
               Next linkIdx
        End Function
        '
