@@ -159,6 +159,7 @@ DefaultTexture:
 			Exit Function
 		End If
 		
+		Try
 		If UCase(ext) = "BMP" Then
 			Call FileOpen(file, Scene.directory & texture.filename, OpenMode.Binary)
 			offset = 1
@@ -206,7 +207,9 @@ DefaultTexture:
             errorMsg = "Error occured while reading the 3DS-File: " & Scene.filename & "   Error loading " & Scene.directory & texture.filename & " : Only uncompressed RGB24 Windowsbitmaps can be loaded as Textures by this 3DS-Loader."
             Call writeToTextureLog(errorMsg)
         End If
+        Finally
         Call FileClose(file)
+        End Try
     End Function
 
     Private Function getTextureNumberCollection(ByRef name As String) As Collection
@@ -387,7 +390,7 @@ DefaultTexture:
 
         acht = StrConv(InputString(nFile, 1), VbStrConv.None)
         line = ""
-        Do While acht <> ""
+        Do While acht <> "" And acht <> vbNullChar
             line = line & acht
             acht = StrConv(InputString(nFile, 1), VbStrConv.None)
         Loop
@@ -643,6 +646,7 @@ DefaultTexture:
 
         Call FileOpen(nFile, filename, OpenMode.Binary)
         Call ZeroVars()
+        Call Modellists.Clear()
 
         fpos = 1
 
@@ -686,6 +690,7 @@ DefaultTexture:
         Return True
 
 ErrHandler:
+        Call FileClose(nFile)
         Call MsgBox("Unknown error occured while reading the 3DS-File: " & filename, MsgBoxStyle.OkOnly, "Error")
         Call GetOpenGLError()
         Return False
@@ -889,7 +894,12 @@ ErrHandler:
     End Function
 
     Private Sub ZeroVars()
-        Scene.MaxX = Scene.MaxY = Scene.MaxZ = Scene.MinX = Scene.MinY = Scene.MinZ = 0
+        Scene.MaxX = 0
+        Scene.MaxY = 0
+        Scene.MaxZ = 0
+        Scene.MinX = 0
+        Scene.MinY = 0
+        Scene.MinZ = 0
         Scene.MinMaxInitialized = False
         ReDim Scene.Solids(0)
         Scene.nSolids = 0
@@ -967,6 +977,7 @@ modelnotyetdefined:
             Next segi
         Next si
         Gl.glEndList()
+        Gl.glPopMatrix() 'Restore saved matrix
 modeldefined:
 
         'Translation, scalierung, rotationsmatrix anwenden
