@@ -35,7 +35,7 @@ Public Class CStar
             ' the degrees field. For example, "-12", "30", "0" gives 12.5 degrees, later negated.
             Me.Dec = Abs(CSng(sDecd)) + CSng(sDecm) / 60 + CSng(sDecs) / 3600
             Me.Dec = Me.Dec * PI / 180
-            If CSng(sDecd) < 0 Then Me.Dec = -Me.Dec
+            If InStr(sDecd, "-") > 0 Then Me.Dec = -Me.Dec
 
 
             ' 15 degrees per hour, 0.25 per minute and 15/3600 per second. For example, 2h 30m 0s
@@ -458,7 +458,7 @@ Friend Class CVector
     Function AngleTo(ByRef v As CVector) As Double
 
         ' Result lies between 0 and pi. A zero-length vector makes the quotient NaN.
-        AngleTo = System.Math.Acos(DotProduct(v) / Length() / v.Length())
+        AngleTo = System.Math.Acos(Max(-1.0#, Min(1.0#, DotProduct(v) / Length() / v.Length())))
 
     End Function
 
