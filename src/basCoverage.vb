@@ -34,7 +34,7 @@ Module basCoverage
 			_lambdaMax = Math.Acos(_cosLambdaMax)
 			If _lambdaMax > 3.14159265358979 Then _lambdaMax = Math.Abs(_lambdaMax - 6.28318530717958)
 			_sinLambdaMax = Math.Sin(_lambdaMax)
-			_tanEta = _cosLambdaMax * _sinLambdaMax / (1 - _cosLambdaMax * _cosLambda)
+			_tanEta = _Re / (_Re + SSP.alt) * Math.Sqrt(1 - _cosLambda * _cosLambda) / (1 - _Re / (_Re + SSP.alt) * _cosLambda)
 			_eta = Math.Atan(_tanEta) * 57.29577951308238
 			If _eta > etaMax Then SimpleCoverage = 0
 		End If
@@ -119,7 +119,7 @@ Module basCoverage
 
 		dblJDNow = StartTime	'Start without epsilon for decimales decay
 
-		Dim numSat As Short
+		Dim numSat As Integer
 
 		'Compute with all the constellation or one sat only
 		If intIDSat = -1 Then
