@@ -235,7 +235,7 @@ Module basDeclaration
 		Dim wHour As Short
 		Dim wMinute As Short
 		Dim wSecond As Short
-		Dim wMillisecond As Integer
+		Dim wMillisecond As Short
 	End Structure
 	' ================================================================================
 	' Retrieves the number of milliseconds that have elapsed since Windows was started.
