@@ -50,13 +50,14 @@ Module basGraphics
 		pfd.iLayerType = Tao.Platform.Windows.Gdi.PFD_MAIN_PLANE
 
 		' generate a pixel format number for the GL neeeds
-		pixelFormatNumber = ChoosePixelFormat(GetDC(PictureBox.Handle), pfd)
+		m_intptrHandler = GetDC(PictureBox.Handle)
+		pixelFormatNumber = ChoosePixelFormat(m_intptrHandler, pfd)
 		If pixelFormatNumber = 0 Then
 			MsgBox("ChoosePixelFormat failed")
+			ReleaseDC(PictureBox.Handle, m_intptrHandler)
 			gl_InitializeWindow = False
 			Exit Function
 		End If
-		m_intptrHandler = GetDC(PictureBox.Handle)
 		' A window's pixel format can be set only once, and it must be set before
 		' wglCreateContext. Calling this again on the same picture box keeps the first format.
 		lVal = SetPixelFormat(m_intptrHandler, pixelFormatNumber, pfd)
@@ -109,18 +110,23 @@ Module basGraphics
 	''' </summary>
 	Sub gl_BuildFont2D(ByRef PictureBox As System.Windows.Forms.PictureBox, ByRef fontListBase1 As Integer, ByRef fontListBase2 As Integer)
 		Dim hFont As Integer
+		Dim hOldFont As System.IntPtr
 
 		fontListBase1 = glGenLists(256)
 		fontListBase2 = glGenLists(256)
 
 		hFont = CreateFont(-11, 0, 0, 0, 400, False, False, False, 0, 0, 0, 0, 0, "Arial")
-		SelectObject(m_intptrHandler, hFont)
-		' A count of 255 starting at 0 gives glyphs only to codes 0 to 254.
-		wglUseFontBitmapsA(m_intptrHandler, 0, 255, fontListBase1)
+		hOldFont = SelectObject(m_intptrHandler, hFont)
+		' A count of 256 starting at 0 gives glyphs to codes 0 to 255.
+		wglUseFontBitmapsA(m_intptrHandler, 0, 256, fontListBase1)
+		SelectObject(m_intptrHandler, hOldFont)
+		DeleteObject(hFont)
 
 		hFont = CreateFont(-11, 0, 0, 0, 700, False, True, False, 0, 0, 0, 0, 0, "Arial")
 		SelectObject(m_intptrHandler, hFont)
-		wglUseFontBitmapsA(m_intptrHandler, 0, 255, fontListBase2)
+		wglUseFontBitmapsA(m_intptrHandler, 0, 256, fontListBase2)
+		SelectObject(m_intptrHandler, hOldFont)
+		DeleteObject(hFont)
 
 	End Sub
 
@@ -307,9 +313,10 @@ Module basGraphics
 		bitmapsize = bitmapInfoHead.biWidth * bitmapInfoHead.biHeight * ipByte
 		' Read in and store the bitmap image data
 		ReDim bitmapData(bitmapsize)
-		FileGet(Inc1, bitmapData)
+		FileGet(Inc1, bitmapData, bitmapFileHead.bfOffBits + 1)
 		'...Close the bitmap file now that we have all the image data
 		FileClose(Inc1)
+		Inc1 = 0
 
 		ReDim arg(1)
 
@@ -369,6 +376,7 @@ LoadGLTextures_Exit:
 ' Any error shows its message and returns False, and the buffer is still erased.
 LoadGLTextures_Error:
 		MsgBox(Err.Description)
+		If Inc1 <> 0 Then FileClose(Inc1)
 		LoadGLTextures = False
 		Resume LoadGLTextures_Exit
 	End Function
@@ -405,6 +413,7 @@ LoadGLTextures_Error:
         bitmapData = myBitmap.LockBits(New System.Drawing.Rectangle(0, 0, myBitmap.Width, myBitmap.Height), System.Drawing.Imaging.ImageLockMode.ReadOnly, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
 		glTexImage2D(GL_TEXTURE_2D, 0, GL_RGBA, bitmapData.Width, bitmapData.Height, 0, GL_BGRA_EXT, GL_UNSIGNED_BYTE, bitmapData.Scan0)
 		myBitmap.UnlockBits(bitmapData)
+		myBitmap.Dispose()
 		glTexParameteri(GL_TEXTURE_2D, GL_TEXTURE_MIN_FILTER, GL_LINEAR)
 		glTexParameteri(GL_TEXTURE_2D, GL_TEXTURE_MAG_FILTER, GL_LINEAR)
 	End Sub

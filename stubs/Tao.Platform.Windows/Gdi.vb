@@ -70,6 +70,11 @@ Namespace Tao.Platform.Windows
             Return previous
         End Function
 
+        ''' <summary>Forgets a font of CreateFont; the lists already built from it stay.</summary>
+        Public Shared Function DeleteObject(ByVal objectHandle As IntPtr) As Boolean
+            Return Glx.Fonts.Remove(objectHandle.ToInt32())
+        End Function
+
     End Class
 
 End Namespace

@@ -11,6 +11,11 @@ Namespace Tao.Platform.Windows
             Return windowHandle
         End Function
 
+        ''' <summary>A window's device context is the window itself: nothing is held to release.</summary>
+        Public Shared Function ReleaseDC(ByVal windowHandle As IntPtr, ByVal deviceContext As IntPtr) As Integer
+            Return 1
+        End Function
+
     End Class
 
 End Namespace
