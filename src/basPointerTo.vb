@@ -13,7 +13,7 @@ Module basPointerTo
 
             If lngBytes Then
                 strString = Space(lngBytes)
-                CopyMemoryS(strString, lngPtr, lngBytes)
+                strString = System.Runtime.InteropServices.Marshal.PtrToStringUni(New IntPtr(lngPtr), lngBytes \ 2)
                 ret = Replace(strString, Chr(0), "")
             End If
         End If
