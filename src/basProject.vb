@@ -296,10 +296,10 @@ Module basProject
         Else
             ReDim Preserve MANEUVERS(UBound(MANEUVERS) + 1)
             MANEUVERS(UBound(MANEUVERS)) = man
-            ' The manid passed in is overwritten with the slot position. Example: with maneuvers
+            ' The manid passed in is overwritten with one past the previous last manid. Example: with maneuvers
             ' in slots 0 to 2, the new one gets manid 3. After a removal, ids and positions no
             ' longer match, which is why removeManeuver searches by manid.
-            MANEUVERS(UBound(MANEUVERS)).manid = UBound(MANEUVERS)
+            MANEUVERS(UBound(MANEUVERS)).manid = MANEUVERS(UBound(MANEUVERS) - 1).manid + 1
         End If
     End Sub
 
@@ -429,7 +429,7 @@ Module basProject
         Dim index As Short
         ' The member list is read before any satellite is removed, so it is not changed by the
         ' cascade.
-        Dim sats() As CSatellite = getCon(intSelectedCons).getSats
+        Dim sats() As CSatellite = getCon(conID).getSats
         Dim count As Short
         ' Member satellites, with all their dependent items, are removed only when bRemoveSats is
         ' True. Otherwise they stay in SATELLITES after the constellation is gone.
