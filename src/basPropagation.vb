@@ -106,6 +106,9 @@ Module basPropagation
         NewOrbit.Mean_Anomaly = mNew
         ' The epoch becomes the requested date, so a later call propagates from here.
         NewOrbit.epoch = dblCNESJulianNow
+        NewOrbit.dec1 = Old_Orbit.dec1
+        NewOrbit.dec2 = Old_Orbit.dec2
+        NewOrbit.bstar = Old_Orbit.bstar
         NewOrbit = NewOrbit
 
     End Sub
