@@ -193,7 +193,7 @@ Error_Time:
 		Dim intArdiFormulaTimeConst As Integer
 		Dim udtGregorian As tUniversalTime
 		
-		Convert_CNESJulian_Gregorian(dblSimulationTime, udtGregorian)
+		Convert_CNESJulian_Gregorian(dblCNESJulianNow, udtGregorian)
 		
 		d = DateSerial(udtGregorian.wYear, udtGregorian.wMonth, udtGregorian.wDay)
 		t = TimeSerial(udtGregorian.wHour, udtGregorian.wMinute, udtGregorian.wSecond)
