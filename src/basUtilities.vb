@@ -247,9 +247,10 @@ Module basUtilities
 		Dim i As Short
 
         If nod Then
-            If value < 0 Then nod = nod - 1
+            Dim d As Short = nod
+            If value < 0 Then d = d - 1
             TmpStr = "###0."
-            For i = 1 To nod Step 1
+            For i = 1 To d Step 1
                 TmpStr = TmpStr & "0"
             Next i
             Y = Format(value, TmpStr)
@@ -292,7 +293,7 @@ Module basUtilities
         ' An empty name returns False. &H10 is the directory attribute, so a folder gives False.
         If Len(file) > 0 Then
             tmpVal = GetAttr(file) 'Test existance of the file
-            FileExists = (tmpVal And &H10) = 0
+            FileExists = (Err.Number = 0) And ((tmpVal And &H10) = 0)
             Err.Clear()
         End If
     End Function
