@@ -83,7 +83,7 @@ Module basVisibility
         ' range grows. It is not converted to degrees below.
         AzelRate.range = Sat_Station.DotProduct(Sat_Station_rate) / Sat_Station.Length
         AzelRate.azimuth = (Sat_Topo_rate.X * Sat_Topo.Y - Sat_Topo_rate.Y * Sat_Topo.X) / (Sat_Topo.X * Sat_Topo.X + Sat_Topo.Y * Sat_Topo.Y)
-        AzelRate.elevation = (Sat_Topo_rate.Z - Sat_Station_rate.Length * Math.Sin(Azel.elevation)) / Math.Sqrt(Sat_Topo.X * Sat_Topo.X + Sat_Topo.Y * Sat_Topo.Y)
+        AzelRate.elevation = (Sat_Topo_rate.Z - AzelRate.range * Math.Sin(Azel.elevation)) / Math.Sqrt(Sat_Topo.X * Sat_Topo.X + Sat_Topo.Y * Sat_Topo.Y)
         Azel.azimuth = Azel.azimuth * rad2deg
         Azel.elevation = Azel.elevation * rad2deg
         AzelRate.azimuth = AzelRate.azimuth * rad2deg
@@ -244,7 +244,7 @@ Module basVisibility
         Dim Dppl As Single
         Dim Station_x, Station_y, Station_z As Double
 
-        Call geodetic_gamma50(djules_1950, (deg2rad * Station.lon), (deg2rad * Station.lat), Station.alt, Station_x, Station_y, Station_z)
+        Call geodetic_gamma50(djules_1950, (deg2rad * Station.lon), (deg2rad * Station.lat), Station.alt * 0.001, Station_x, Station_y, Station_z)
         rho = Math.Sqrt(Station_x * Station_x + Station_y * Station_y)
         ' lon + pi/2 is due east in the equatorial plane, so (r2, v2, 0) is an eastward velocity
         ' proportional to rho, the station's distance from the rotation axis.
