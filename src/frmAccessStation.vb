@@ -102,7 +102,7 @@ Friend Class frmAccessStation
                 numberSats = 1
                 intIDSatCons(0) = intIDSat
             End If
-            strPropagator = getsat(intIDSat).satPropagator
+            strPropagator = getsat(intIDSatCons(0)).satPropagator
             ' One chart row per 10 seconds of report time, with times in CNES Julian days. A
             ' one-day span gives 1 * 86400 / 10 + 1 = 8641 rows. The 300000-row prompt therefore
             ' triggers on spans longer than about 34.7 days.
@@ -120,7 +120,7 @@ Friend Class frmAccessStation
                     .ChartAreas("ChartArea1").AxisX.Interval = dblNumberRows / 24
                     .ChartAreas("ChartArea1").AxisX2.Enabled = AxisEnabled.False
                     .ChartAreas("ChartArea1").AxisY.Minimum = 0
-                    .ChartAreas("ChartArea1").AxisY.Maximum = 2
+                    .ChartAreas("ChartArea1").AxisY.Maximum = numberSats + 1
                     ' Series are named "Serie1".."SerieN". Update_Graph looks them up by the same
                     ' "Serie" & index names, so the two must stay in step.
                     For i = 1 To numberSats
@@ -535,7 +535,7 @@ Friend Class frmAccessStation
             numberSats = 1
             intIDSatCons(0) = intIDSat
         End If
-        strPropagator = getsat(intIDSat).satPropagator
+        strPropagator = getsat(intIDSatCons(0)).satPropagator
 
         If optTypeReport_0.Checked Then
 
