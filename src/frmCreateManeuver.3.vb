@@ -123,7 +123,7 @@ Partial Class frmCreateManeuver
                     ' cube-rooted.
                     NewOrbit.SemiMajor_Axis = (MYEARTH * ((Value * 60 / twoPi) ^ 2)) ^ (1 / 3)
                 Case "Mean Motion"
-                    If Not WithinLimits(.Text, Value, 0, 16.93) Then txtNewA.Focus()
+                    If Not WithinLimits(.Text, Value, 0.00000001, 16.93) Then txtNewA.Focus() : Exit Sub
                     ' Same inversion, with 86400/Value giving the seconds per revolution; 16
                     ' rev/day gives 5400 s. The 16.93 cap matches the 85-minute floor on Period,
                     ' since 1440/16.93 ≈ 85.06 min.
@@ -142,7 +142,7 @@ Partial Class frmCreateManeuver
             Select Case .Text
                 Case "Eccentricity"
                     'The eccentricity should be within 0 and 1
-                    If Not WithinLimits(.Text, Value, 0.0, 1.0) Then txtNewE.Focus()
+                    If Not WithinLimits(.Text, Value, 0.0, 0.99999999) Then txtNewE.Focus() : Exit Sub
                     txtNewE.Text = Format(Value, "#0.000000")
                     NewOrbit.Eccentricity = Value
 
@@ -429,7 +429,8 @@ Partial Class frmCreateManeuver
                 ToolTip1.SetToolTip(optNoncoplanar_2, "For elliptical orbits, a change in the node also affects the argument of perigee")
             Else
                 optNoncoplanar_1.Enabled = True
-
+                ToolTip1.SetToolTip(optNoncoplanar_1, "")
+                ToolTip1.SetToolTip(optNoncoplanar_2, "")
             End If
         End If
     End Sub
