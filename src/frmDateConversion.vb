@@ -61,6 +61,7 @@ Friend Class frmDateConversion
                         ' year start, which gives "00032.2500000".
                         txtNORADEpoch.Text = VB.Right(date_courante.wYear, 2) + Format(signed_cnes_jd - Convert_Gregorian_CNESJulian(date_courante) + 1, "000.0000000")
                     Case julien_vers_date
+                        If Not IsNumeric(txtJD.Text) Then Beep() : MsgBox("Please enter a correct Julian day", MsgBoxStyle.Exclamation, "Error") : Exit Sub
                         Dim signed_cnes_jd As Double = CDbl(txtJD.Text) - 2433282.5
                         Convert_CNESJulian_Gregorian(signed_cnes_jd, date_courante)
                         txtDate.Text = Format(date_courante.wDay, "00") + "-" + Format(date_courante.wMonth, "00") + "-" + Format(date_courante.wYear, "0000")
@@ -76,6 +77,7 @@ Friend Class frmDateConversion
 
                         txtNORADEpoch.Text = VB.Right(date_courante.wYear, 2) + Format(signed_cnes_jd - Convert_Gregorian_CNESJulian(date_courante) + 1, "000.0000000")
                     Case julien50_vers_date
+                        If Not IsNumeric(txtCNESJD.Text) Then Beep() : MsgBox("Please enter a correct CNES Julian day", MsgBoxStyle.Exclamation, "Error") : Exit Sub
                         Dim signed_cnes_jd As Double = CDbl(txtCNESJD.Text)
                         Convert_CNESJulian_Gregorian(signed_cnes_jd, date_courante)
                         txtDate.Text = Format(date_courante.wDay, "00") + "-" + Format(date_courante.wMonth, "00") + "-" + Format(date_courante.wYear, "0000")
@@ -91,6 +93,7 @@ Friend Class frmDateConversion
 
                         txtMJD.Text = Format(signed_cnes_jd - 18262.5, "#0.0000000")
                     Case mjd_vers_date
+                        If Not IsNumeric(txtMJD.Text) Then Beep() : MsgBox("Please enter a correct modified Julian day", MsgBoxStyle.Exclamation, "Error") : Exit Sub
                         Dim mjd As Double = CDbl(txtMJD.Text)
                         txtJD.Text = Format(mjd + 2451545, "#0.0000000")
                         txtCNESJD.Text = Format(mjd + 18262.5, "#0.0000000")
@@ -110,6 +113,7 @@ Friend Class frmDateConversion
 
                         txtNORADEpoch.Text = VB.Right(date_courante.wYear, 2) + Format(signed_cnes_jd - Convert_Gregorian_CNESJulian(date_courante) + 1, "000.0000000")
                     Case epoch_vers_date
+                        If Not (txtNORADEpoch.Text Like "##?*" AndAlso IsNumeric(Mid(txtNORADEpoch.Text, 3))) Then Beep() : MsgBox("Please enter a correct NORAD epoch", MsgBoxStyle.Exclamation, "Error") : Exit Sub
                         date_courante.wDay = "01"
                         date_courante.wMonth = "01"
                         Dim temp_date As String
