@@ -191,11 +191,11 @@ Friend Class frmFirst
             sExistingAttributes = 0
             bLowDetailAttribute = False
             'Read the tag's attributes
-            If Not IsDBNull(xmlElement.GetAttribute("name")) Then
+            If xmlElement.HasAttribute("name") Then
                 sName = xmlElement.GetAttribute("name")
                 sExistingAttributes = sExistingAttributes Or &H1S
             End If
-            If Not IsDBNull(xmlElement.GetAttribute("file_highdetail")) Then
+            If xmlElement.HasAttribute("file_highdetail") Then
                 sHighDetail = xmlElement.GetAttribute("file_highdetail")
                 sExistingAttributes = sExistingAttributes Or &H2S
             End If
@@ -285,12 +285,12 @@ Friend Class frmFirst
             bLowDetailAttribute = False
 
             'Read the tag's attributes
-            If Not IsDBNull(xmlElement.GetAttribute("name")) Then
+            If xmlElement.HasAttribute("name") Then
                 sName = xmlElement.GetAttribute("name")
                 Names(i).name = sName
                 sExistingAttributes = sExistingAttributes Or &H1S
             End If
-            If Not IsDBNull(xmlElement.GetAttribute("file_highdetail")) Then
+            If xmlElement.HasAttribute("file_highdetail") Then
                 sHighDetail = xmlElement.GetAttribute("file_highdetail")
                 sExistingAttributes = sExistingAttributes Or &H2S
             End If
@@ -302,7 +302,7 @@ Friend Class frmFirst
             If bLowDetailAttribute Then
                 sLowDetail = xmlElement.GetAttribute("file_lowdetail")
             End If
-            If Not IsDBNull(xmlElement.GetAttribute("selectable")) Then
+            If xmlElement.HasAttribute("selectable") Then
                 ' CBool accepts "True"/"False" in any case or a numeric string such as "0"; any
                 ' other text throws InvalidCastException.
                 Names(i).selectable = CBool(xmlElement.GetAttribute("selectable"))
