@@ -35,7 +35,7 @@ Partial Friend Class frmISLink
         ' inside the Else block below.
         On Error GoTo Getout
         If IsNumeric(txtLPCspec.Text) Then
-            If nice(CISL.bandwidth / CISL.dataRate, 2) = txtLPCspec.Text Then
+            If nice(CISL.dataRate / CISL.bandwidth, 2) = txtLPCspec.Text Then
 				'refinement did not alter value
 			ElseIf CDbl(txtLPCspec.Text) = CISL.specUtil Then 
 				'nothing changed
@@ -324,7 +324,7 @@ Getout:
 			' for the radome and additional losses.
 			CISL.polarization = from_dB(CDbl(Text1.Text))
 		Else
-			Text1.Text = CStr(CISL.polarization)
+			Text1.Text = nice(to_dB(CISL.polarization), 6)
 		End If
 		
 		Text1 = Nothing
@@ -362,7 +362,7 @@ Getout:
 		If (IsNumeric(Text1.Text)) Then
 			CISL.radome = from_dB(CDbl(Text1.Text))
 		Else
-			Text1.Text = CStr(CISL.radome)
+			Text1.Text = nice(to_dB(CISL.radome), 6)
 		End If
 		
 		Text1 = Nothing
@@ -400,7 +400,7 @@ Getout:
 		If (IsNumeric(Text1.Text)) Then
 			CISL.addLoss = from_dB(CDbl(Text1.Text))
 		Else
-			Text1.Text = CStr(CISL.addLoss)
+			Text1.Text = nice(to_dB(CISL.addLoss), 6)
 		End If
 		
 		Text1 = Nothing
