@@ -137,10 +137,10 @@ Partial Friend Class frmISLink
             ' Typing in dB rewrites the percent box from the stored value, so the last edited box
             ' of the pair decides the loss.
             CISL.transLineLoss = from_dB(CDbl(Me.txtTLline_dB.Text))
-            If CISL.transLineLoss > 100 Then
-                CISL.transLineLoss = 100
+            If CISL.transLineLoss > 1 Then
+                CISL.transLineLoss = 1
             End If
-            Me.txtTLline_perc.Text = CStr(CISL.transLineLoss)
+            Me.txtTLline_perc.Text = CStr(CISL.transLineLoss * 100)
         Else
             Me.txtTLline_dB.Text = ""
         End If
@@ -203,10 +203,10 @@ Partial Friend Class frmISLink
         Dim Cancel As Boolean = eventArgs.Cancel
         If IsNumeric(Me.txtRLline_dB.Text) Then
             CISL.recvLineLoss = from_dB(CDbl(Me.txtRLline_dB.Text))
-            If CISL.recvLineLoss > 100 Then
-                CISL.recvLineLoss = 100
+            If CISL.recvLineLoss > 1 Then
+                CISL.recvLineLoss = 1
             End If
-            Me.txtRLline_perc.Text = CStr(CISL.recvLineLoss)
+            Me.txtRLline_perc.Text = CStr(CISL.recvLineLoss * 100)
         Else
             Me.txtRLline_dB.Text = ""
         End If
@@ -465,6 +465,7 @@ Partial Friend Class frmISLink
         bInitialization = False
         F.init(CISL.Sat2, CISL.recvAntenna, False, "Mount Antenna")
         F.ShowDialog()
+        F.Dispose()
         ' The antenna is flagged as user-mounted once the dialog closes, whatever way it was
         ' closed.
         Me.blnRAmountedByUser = True
@@ -479,6 +480,7 @@ Partial Friend Class frmISLink
         F.init(CISL.sat, CISL.transAntenna, False, "Mount Antenna")
 
         F.ShowDialog()
+        F.Dispose()
         Me.blnTAmountedByUser = True
     End Sub
 
