@@ -102,6 +102,8 @@ Partial Friend Class frmISLink
                 End If
             Next
 
+            If .Sat2 Is Nothing Then .Sat2 = .sat
+
             If .sat Is Nothing Then
                 MsgBox("intSelectedSat made me crash! -> " & intSelectedSat)
             Else
@@ -485,13 +487,11 @@ Partial Friend Class frmISLink
 
         Dim i As Int16
 
-        ' Both mount combos list the first satellite's named mount points followed by the
-        ' second's.
+        ' Each mount combo lists the named mount points of its own satellite.
         For i = 0 To CISL.sat.getModel().numMountpoints - 1
             With CISL.sat.getModel()(i)
                 If .name <> "" Then
                     cmbTattMount.Items.Add(.name)
-                    cmbRattMount.Items.Add(.name)
                 End If
                 ' Exact match of all three coordinates; otherwise mpID keeps its earlier value.
                 If CISL.transAntenna.Pos.X = .Pos.X And CISL.transAntenna.Pos.Y = .Pos.Y And CISL.transAntenna.Pos.Z = .Pos.Z Then mpID1 = i
@@ -501,7 +501,6 @@ Partial Friend Class frmISLink
         For i = 0 To CISL.Sat2.getModel().numMountpoints - 1
             With CISL.Sat2.getModel()(i)
                 If .name <> "" Then
-                    cmbTattMount.Items.Add(.name)
                     cmbRattMount.Items.Add(.name)
                 End If
                 If CISL.recvAntenna.Pos.X = .Pos.X And CISL.recvAntenna.Pos.Y = .Pos.Y And CISL.recvAntenna.Pos.Z = .Pos.Z Then mpID2 = i
