@@ -56,10 +56,15 @@ Partial Class frmLinkBudget
             'checkBoxes management for different link types
 			If Link.linkType = "ISL" Then
 				If Link.satsSharePosition Then
-					' Exits before refreshing anything, so the check boxes, info panels, combos
-					' and buttons keep the previous link's state although Link already points to
-					' the new one.
+					' Refreshes the info panels, combos and buttons for the new link, then exits
+					' before the check boxes, which keep the previous link's state.
 					Call notify("The satellites in the link you selected ('" & Link.name & "') have the same position." & vbCrLf & "Any link budget calculations are senseless with this setup!" & vbCrLf & "Please change the link setup.", "Message...", 0, MsgBoxStyle.Exclamation, False)
+					getInfosFromLink(Link)
+					IHM_refreshTransmitterInfos(EMETTEUR_NAME, EMETTEUR_TYPE, EMETTEUR_CONSTEL)
+					IHM_refreshReceiverInfos(RECEPTEUR_NAME, RECEPTEUR_TYPE, RECEPTEUR_CONSTEL)
+					IHM_majComboConstTrans(EMETTEUR_CONSTEL)
+					IHM_majComboConstRecv(RECEPTEUR_CONSTEL)
+					IHM_refreshBtnsConstFromTo(Link)
 					Exit Sub
 				End If
 				' Earth warmth loss keeps its check state here, while the other ISL options are
@@ -241,7 +246,7 @@ Partial Class frmLinkBudget
         Dim nIndex As Integer
 
 
-        Me.cmbConstTrans.SelectedText = ""
+        Me.cmbConstTrans.SelectedIndex = -1
 
         If Me.cmbConstTrans.Items.Count > 0 Then
             ' nIndex runs from 1, so nIndex - 1 is the zero-based combo index.
@@ -260,7 +265,7 @@ Partial Class frmLinkBudget
     Sub IHM_majComboConstRecv(ByRef sConstelName As String)
         Dim nIndex As Integer
 
-        Me.cmbConstRecv.SelectedText = ""
+        Me.cmbConstRecv.SelectedIndex = -1
 
         If Me.cmbConstRecv.Items.Count > 0 Then
             For nIndex = 1 To Me.cmbConstRecv.Items.Count
