@@ -393,7 +393,7 @@ Partial Friend Class frmLinkBudget
             If endVis = -1 Then endVis = dblReportEnd
             Do While endVis > nextManTime And Not noManeuver
                 orbit = Last_Orbit(satId, nextManTime)
-                endVis = Next_visibility(orbit, strPropagator, Station, minElevation, maxElevation, maxRange, dblReportEnd)
+                endVis = End_visibility(orbit, strPropagator, Station, minElevation, maxElevation, maxRange, dblReportEnd)
                 If endVis = -1 Then endVis = dblReportEnd
                 Call Next_Maneuver_Time(satId, nextManTime, nextManTime, noManeuver)
             Loop
@@ -403,7 +403,7 @@ Partial Friend Class frmLinkBudget
             curTime = startVis
             lastOrbit = Last_Orbit(satId, curTime)
             Do While curTime < endVis
-                Call Next_Maneuver_Time(satId, nextManTime, nextManTime, noManeuver)
+                Call Next_Maneuver_Time(satId, curTime, nextManTime, noManeuver)
                 Call Update_Orbit(strPropagator, curTime, lastOrbit, orbit)
                 Call Kepler_to_PosVel(orbit, pos, vel)
                 Call Razel(Station, pos, vel, curTime, isVisible, azel, azelRate)
