@@ -298,7 +298,7 @@ error_handler:
 
                 Do While tmpVisibilityEnd > tmpNextManeuver And Not tmpNoManeuver
                     tmpCoords = Last_Orbit(nSatId, tmpNextManeuver)
-                    tmpVisibilityEnd = Next_visibility(tmpCoords, strPropagator, Station, minElevation, maxElevation, maxRange, dblReportEnd)
+                    tmpVisibilityEnd = End_visibility(tmpCoords, strPropagator, Station, minElevation, maxElevation, maxRange, dblReportEnd)
                     If tmpVisibilityEnd = -1 Then tmpVisibilityEnd = dblReportEnd
                     Next_Maneuver_Time(nSatId, tmpNextManeuver, tmpNextManeuver, tmpNoManeuver)
                 Loop
@@ -335,7 +335,7 @@ error_handler:
                 Do While tmpNextDate < tmpVisibilityEnd
 
                     '-- compute next maneuver --
-                    Next_Maneuver_Time(nSatId, tmpNextManeuver, tmpNextManeuver, tmpNoManeuver)
+                    Next_Maneuver_Time(nSatId, tmpNextDate, tmpNextManeuver, tmpNoManeuver)
 
                     '-- compute orbit parameters in tmpNextDate --
                     Update_Orbit(strPropagator, tmpNextDate, tmpLastOrbit, tmpCoords)
