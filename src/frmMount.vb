@@ -107,6 +107,11 @@ Friend Class frmMount
         'Stop the camera transition
         tmrTransition.Enabled = False
 
+        'Restore the original mountpoint and aiming of the antenna, if one was saved:
+        If Not backupAntenna.dirAntenna.IsNull Then
+            antenna.Copy(backupAntenna)
+        End If
+
         'Close the form without executing the drawModel() function:
         Me.Close()
         bArret = True
@@ -395,6 +400,7 @@ Friend Class frmMount
 
         'Exchange buffers to show the drawn image on the screen:
         Gdi.SwapBuffers(m_intptrHandler)
+        User.ReleaseDC(Frame.Handle, m_intptrHandler)
     End Sub
 
     Private Sub Frame_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Frame.Paint
@@ -611,7 +617,7 @@ Friend Class frmMount
         drawModel()
 
         'Update the roll aiming slider:
-        sldRoll.Value = -newRollAngle / PI * sldRoll.Maximum
+        sldRoll.Value = -normalizeAngle(newRollAngle) / PI * sldRoll.Maximum
     End Sub
 
     Public Sub init(ByRef sat As CSatellite, ByRef ant As CAntenna, ByRef noPole As Boolean, Optional ByRef title As String = "Mount Antenna")
