@@ -24,7 +24,7 @@ Public Class frmNewGraph
         Dim Bmp As Bitmap, g As Graphics
         Dim iPtr As IntPtr
 
-        hwnd = System.Diagnostics.Process.GetCurrentProcess.MainWindowHandle.ToInt32
+        hwnd = Me.Handle.ToInt32
         ' The bitmap is 20 px narrower and 65 px shorter than the form. The -15, -60 source offset
         ' skips the border and the button strip. The caller owns the returned Bitmap.
         Bmp = New Bitmap((Me.Width - 20), (Me.Height - 65))
@@ -33,6 +33,7 @@ Public Class frmNewGraph
         iPtr = g.GetHdc
         x% = BitBlt(iPtr.ToInt32, -15, -60, Width, Height, hSrcDC%, 0, 0, SRCCOPY)
         g.ReleaseHdc(iPtr)
+        g.Dispose()
         ReleaseDC(hwnd, hSrcDC)
         CreateBitmap = Bmp
 
@@ -166,11 +167,13 @@ Public Class frmNewGraph
         If Me.dlgGraphSave.ShowDialog = Windows.Forms.DialogResult.OK Then
             bmp.Save(Me.dlgGraphSave.FileName)
         End If
+        bmp.Dispose()
 
         Exit Sub
 errHandler:
         If Err.Number = 2 Then Resume Next
         MsgBox(Err.Description)
+        If bmp IsNot Nothing Then bmp.Dispose()
 
     End Sub
 
@@ -230,11 +233,12 @@ errHandler:
             ' label nMinorGridNum before to the start of the label nMinorGridNum after. Example:
             ' 200 intervals gives 20 and 10, so label 19 spans label 9's end to label 29's start
             ' and labels 0 to 18 are blanked. With 5 or fewer intervals, CInt rounds nMajorGridNum
-            ' to 0 and the Mod below raises DivideByZeroException.
+            ' to 0 and all labels are kept as they are.
             nMajorGridNum = CInt((nChartPoints / 10.0))
             nMinorGridNum = CInt((nMajorGridNum / 2.0))
 
             ' The loop stops nMinorGridNum short of the end, so i + nMinorGridNum stays in range.
+            If nMajorGridNum > 0 Then
             For i = 0 To graph.ChartAreas("ChartArea1").AxisX.CustomLabels.Count - 1 - nMinorGridNum
                 If (i Mod nMajorGridNum) = (nMajorGridNum - 1) Then
                     graph.ChartAreas("ChartArea1").AxisX.CustomLabels(i).FromPosition = graph.ChartAreas("ChartArea1").AxisX.CustomLabels(i - nMinorGridNum).ToPosition
@@ -242,6 +246,7 @@ errHandler:
                 Else : graph.ChartAreas("ChartArea1").AxisX.CustomLabels(i).Text = ""
                 End If
             Next i
+            End If
 
         End If
     End Sub
@@ -249,14 +254,15 @@ errHandler:
     Public Function FindFirstAbscissa() As Integer
         Dim minAbsc As Integer = -1
         Dim i As Integer
+        Dim blnFound As Boolean = False
 
         If chrGraph.Series.Count > 0 Then
             ' Only each series' first point is read, so points are taken as ordered by X. The
             ' result is rounded to Integer.
-            If chrGraph.Series(0).Points.Count > 0 Then minAbsc = chrGraph.Series(0).Points(0).XValue
+            If chrGraph.Series(0).Points.Count > 0 Then minAbsc = chrGraph.Series(0).Points(0).XValue : blnFound = True
             For i = 1 To chrGraph.Series.Count - 1
                 If chrGraph.Series(i).Points.Count > 0 Then
-                    If chrGraph.Series(i).Points(0).XValue < minAbsc Then minAbsc = chrGraph.Series(i).Points(0).XValue
+                    If Not blnFound OrElse chrGraph.Series(i).Points(0).XValue < minAbsc Then minAbsc = chrGraph.Series(i).Points(0).XValue : blnFound = True
                 End If
             Next i
         End If
