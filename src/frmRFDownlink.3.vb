@@ -69,7 +69,7 @@ Partial Friend Class frmRFDownlink
 		With Me.cmbSatLineLossFactor
 			Select Case .Text
 				Case "Line Loss Factor"
-					Me.txt_l_line_T.Text = Format(Link.transLineLoss, "#0.00")
+					Me.txt_l_line_T.Text = Format(100 * Link.transLineLoss, "#0.00")
 					Me.lbl_l_line_T_Units.Text = "%"
 					
 				Case "Line Loss (dB)"
@@ -83,6 +83,8 @@ Partial Friend Class frmRFDownlink
 		' 2 and no other branch shows it again.
 		Me.optSatAntAttitude_1.Visible = False
 		Me.optSatAntAttitude_2.Visible = True
+		
+		Me.cmbSatDepError.Enabled = True
 		
 		With Me.cmbSatAnt
 			Select Case .Text
@@ -789,7 +791,7 @@ Partial Friend Class frmRFDownlink
 					Case "Depointing Error"
 						Me.txtStaDepError.Text = Format(Link.recvAntenna.depError, "#0.00")
 						Me.lblStaDepError_Units.Text = "deg"
-					Case "Depoinitng Loss"
+					Case "Depointing Loss"
 						If Link.recvAntenna.antennaType = "Manual" Then
 							Me.txtStaDepError.Text = Format(get_Gain_antman_eta(Link.recvAntenna.depError, "R") - get_Gain_antman_eta(0, "R"), "#0.000000")
 						Else
