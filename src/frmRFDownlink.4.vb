@@ -177,6 +177,7 @@ Partial Friend Class frmRFDownlink
 							' Manual antennas take the loss as the gain at depError minus the gain
 							' at boresight.
 							txtSatDepError.Text = Format(get_Gain_antman_eta((Link.transAntenna.depError), "T") - get_Gain_antman_eta(0, "T"), "#0.000000")
+							lblSatDepError_Units.Text = "dB"
 						Else
 							' Example: depError 5 deg with ang3dB 50 deg gives -12*(0.1)^2 = -0.12
 							' dB.
@@ -264,6 +265,7 @@ Partial Friend Class frmRFDownlink
 					Case "Depointing Loss"
 						If Link.recvAntenna.antennaType = "Manual" Then
 							txtStaDepError.Text = Format(get_Gain_antman_eta((Link.recvAntenna.depError), "R") - get_Gain_antman_eta(0, "R"), "#0.00000")
+							lblStaDepError_Units.Text = "dB"
 						Else
 							txtStaDepError.Text = Format(-12 * (Link.recvAntenna.depError / Link.recvAntenna.ang3dB) ^ 2, "#0.000000")
 							lblStaDepError_Units.Text = "dB"
