@@ -82,6 +82,8 @@ Friend Class frmRFLink
         ' two.
         If UBound(SATELLITES) < 1 Then 'S'il y a moins de 2 satellites alors
             optLinkType_ISL.Enabled = False 'desactiver le bouton radio interliaison
+            optLinkType_ISL.Checked = False
+            cmdNext.Enabled = optLinkType_UL.Enabled
         Else
             optLinkType_ISL.Enabled = True 'sinon, l'activer
         End If
