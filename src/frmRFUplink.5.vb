@@ -105,7 +105,7 @@ Partial Friend Class frmRFUplink
 				End If
 				Link.transPower = transmitterPower_val
 			ElseIf .Text = "Transmitter Power (dBW)" Then
-				ret = basUtilities.WithinLimits(.Text, transmitterPower_val, -100, 100000)
+				ret = basUtilities.WithinLimits(.Text, transmitterPower_val, -100000, 100000)
 				If Not ret Then
 					txtP_T.Focus()
 					transmitterPower_val = basMath.to_dB(Link.transPower)
@@ -436,6 +436,7 @@ Partial Friend Class frmRFUplink
 				specUtil_val = Link.specUtil
 			End If
 			Link.specUtil = specUtil_val
+			Update_window()
 		End If
 		
 		eventArgs.KeyChar = Chr(KeyAscii)
