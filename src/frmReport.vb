@@ -90,9 +90,9 @@ Friend Class frmReport
             If iPageIndex < linesPerPage Then line = streamToPrint.ReadLine
         Loop
 
-        ' A line still in hand means the stream is not exhausted, so another page is requested
+        ' A line still in hand with more left in the stream means another page is requested
         ' with the next page number.
-        If Not line Is Nothing Then                    'Vérifie si pas la dernière ligne, qui étaint déjà imprimée
+        If Not line Is Nothing AndAlso streamToPrint.Peek() >= 0 Then                    'Vérifie si pas la dernière ligne, qui étaint déjà imprimée
             ev.HasMorePages = True
             nbPage += 1
         Else
@@ -132,12 +132,13 @@ Friend Class frmReport
         End If
 
 NotFound:
-        ' Error 2 resumes after the failing statement; any other error is only written to debug
-        ' output.
+        ' Error 2 resumes after the failing statement; any other error is written to debug
+        ' output and shown to the user.
         If Err.Number = 2 Then
             Resume Next
         End If
         Debug.Print(Err.Description)
+        If Err.Number <> 0 Then MessageBox.Show(Err.Description)
     End Sub
 
     Private Sub ContextMenuStrip1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContextMenuStrip1.Click
