@@ -135,6 +135,11 @@ Partial Friend Class frmSatellite
         Dim sYear As String
         Dim iYear As Short
         sYear = Trim(txtNoradEpoch.Text)
+        If Len(sYear) < 3 OrElse Not IsNumeric(VB.Left(sYear, 2)) OrElse Not IsNumeric(VB.Right(sYear, Len(sYear) - 2)) Then
+            Err.Number = MsgBox("Please enter a number", MsgBoxStyle.Exclamation, "Error")
+            SetFocusEnd(txtNoradEpoch)
+            Exit Sub
+        End If
         ' The first two characters are the year; the rest is the day of year with its fraction,
         ' added at the end.
         iYear = CShort(VB.Left(sYear, 2))
@@ -152,6 +157,11 @@ Partial Friend Class frmSatellite
     Private Sub txtSSAltitude_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSSAltitude.Leave
         ' Calculate the a Sun Synchronous Orbit altitude to get an inclination
         ' ********************************************************************
+        If Not IsNumeric(txtSSAltitude.Text) Then
+            Err.Number = MsgBox("Please enter a number", MsgBoxStyle.Exclamation, "Error")
+            SetFocusEnd(txtSSAltitude)
+            Exit Sub
+        End If
         If txtSSAltitude.Text > 5970 Then
             MsgBox("5970 km is the maximum possible altitude for a circular sun-synchronous orbit", MsgBoxStyle.OkOnly, "Entry error")
             txtSSAltitude.Text = "5970.00"
@@ -169,7 +179,13 @@ Partial Friend Class frmSatellite
 
     Private Sub txtSSInclination_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSSInclination.Leave
         Dim cosi As Double
-        Dim incl As Double = txtSSInclination.Text
+        Dim incl As Double
+        If Not IsNumeric(txtSSInclination.Text) Then
+            Err.Number = MsgBox("Please enter a number", MsgBoxStyle.Exclamation, "Error")
+            SetFocusEnd(txtSSInclination)
+            Exit Sub
+        End If
+        incl = txtSSInclination.Text
         ' Calculate the a Sun Synchronous Orbit inclination to get an altitude
         ' ********************************************************************
         If incl < 96 Then
@@ -309,6 +325,9 @@ Partial Friend Class frmSatellite
         txtRAAN.Enabled = True
         txtW.Enabled = True
         txtMu.Enabled = True
+        txtA.ReadOnly = False
+        txtI.ReadOnly = False
+        txtW.ReadOnly = False
     End Sub
 
 
