@@ -48,6 +48,8 @@ Partial Friend Class frmSatellite
             cmbTime.SelectedIndex = 1
             cmbCoordSystem.SelectedIndex = 1
             cmbCoordSystem.Enabled = False
+            cmbSemiMajor.Enabled = False
+            cmbEccentricity.Enabled = False
             lblBstar.Visible = True
             txtBstar.Visible = True
         Else
@@ -387,25 +389,38 @@ Partial Friend Class frmSatellite
             file = listFiles(j)
             '''''' Reception du fichier en mode StreamReader
             If (file <> "") Then
-                nfic = FreeFile()
-                FileOpen(nfic, My.Application.Info.DirectoryPath & "\Data\Norad\" & file, OpenMode.Output)
-                Dim requete As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create(New System.Uri(adresse & file))
-                donnee_recue = requete.GetResponse()
-                FichierNetwork = New System.IO.StreamReader(donnee_recue.GetResponseStream())    ' Creation du stream de lecture
-                ligne = FichierNetwork.ReadToEnd        ' Utilisation de ReadtoEnd pour lire le fichier d'un coup
-                ' WriteLine wraps the string in quotes; cmbType_Sat_SelectedIndexChanged strips
-                ' the leading one when reading the file back.
-                WriteLine(nfic, ligne)
-                If donnee_recue IsNot Nothing Then donnee_recue.Close()
-                If FichierNetwork IsNot Nothing Then FichierNetwork.Close()
-                FileClose(nfic)
+                Dim fichierOuvert As Boolean = False
+                Try
+                    Dim requete As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create(New System.Uri(adresse & file))
+                    donnee_recue = requete.GetResponse()
+                    FichierNetwork = New System.IO.StreamReader(donnee_recue.GetResponseStream())    ' Creation du stream de lecture
+                    ligne = FichierNetwork.ReadToEnd        ' Utilisation de ReadtoEnd pour lire le fichier d'un coup
+                    nfic = FreeFile()
+                    FileOpen(nfic, My.Application.Info.DirectoryPath & "\Data\Norad\" & file, OpenMode.Output)
+                    fichierOuvert = True
+                    ' WriteLine wraps the string in quotes; cmbType_Sat_SelectedIndexChanged strips
+                    ' the leading one when reading the file back.
+                    WriteLine(nfic, ligne)
+                Catch ex As System.Net.WebException
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error")
+                    Exit For
+                Catch ex As System.IO.IOException
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error")
+                    Exit For
+                Finally
+                    If donnee_recue IsNot Nothing Then donnee_recue.Close()
+                    If FichierNetwork IsNot Nothing Then FichierNetwork.Close()
+                    If fichierOuvert Then FileClose(nfic)
+                    donnee_recue = Nothing
+                    FichierNetwork = Nothing
+                End Try
                 System.Windows.Forms.Application.DoEvents()
                 ProgressBar1.Value = j
             End If
 
         Next
         Me.ProgressBar1.Visible = False
-        Me.etat_connex.Text = "Data received !"
+        If j > UBound(listFiles) Then Me.etat_connex.Text = "Data received !" Else Me.etat_connex.Text = ""
         Timer1.Start()
         ' Reloads the current catalog list from the files just written.
         cmbType_Sat_SelectedIndexChanged(cmbType_Sat, New System.EventArgs())
