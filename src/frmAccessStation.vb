@@ -689,7 +689,7 @@ Friend Class frmAccessStation
 
                 Do While dblVisibilityEnd > dblManeuverTime And Not (Maneuver)
                     SatFrames = Last_Orbit(i_cons, dblManeuverTime)
-                    dblVisibilityEnd = Next_visibility(SatFrames, strPropagator, Station, minElevation, maxElevation, maxRange, dblReportEnd)
+                    dblVisibilityEnd = End_visibility(SatFrames, strPropagator, Station, minElevation, maxElevation, maxRange, dblReportEnd)
                     If dblVisibilityEnd = -1 Then
                         dblVisibilityEnd = dblReportEnd
                     End If
@@ -732,7 +732,7 @@ Friend Class frmAccessStation
 
                     Do While dblSatStart < dblVisibilityEnd
                         ' determine last moment of corresponding maneuver
-                        Call Next_Maneuver_Time(i_cons, dblManeuverTime, dblManeuverTime, Maneuver)
+                        Call Next_Maneuver_Time(i_cons, dblSatStart, dblManeuverTime, Maneuver)
 
                         ' calculate position + velocity
                         Call Update_Orbit(strPropagator, dblSatStart, SatFramesBis, SatFrames)
@@ -939,7 +939,7 @@ GestionErreur:
 
                     Do While dblVisibilityEnd > dblManeuverTime And Not (Maneuver)
                         SatFrames = Last_Orbit(i_cons, dblManeuverTime)
-                        dblVisibilityEnd = Next_visibility(SatFrames, strPropagator, Station, minElevation, maxElevation, maxRange, dblReportEnd)
+                        dblVisibilityEnd = End_visibility(SatFrames, strPropagator, Station, minElevation, maxElevation, maxRange, dblReportEnd)
                         If dblVisibilityEnd = -1 Then
                             dblVisibilityEnd = dblReportEnd
                         End If
@@ -1003,7 +1003,7 @@ GestionErreur:
                         Do While dblSatStart < dblVisibilityEnd
 
                             ' determine last moment of corresponding maneuver
-                            Call Next_Maneuver_Time(i_cons, dblManeuverTime, dblManeuverTime, Maneuver)
+                            Call Next_Maneuver_Time(i_cons, dblSatStart, dblManeuverTime, Maneuver)
 
                             ' calculate position + velocity
                             Call Update_Orbit(strPropagator, dblSatStart, SatFramesBis, SatFrames)
