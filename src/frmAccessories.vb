@@ -83,6 +83,7 @@ Friend Class frmAccessories
 		bInitialization = False
 		F.init(satellite, satellite.getAccessory(CShort(lstAccessories.SelectedIndex + 1)), True, "Mount Accessory")
 		F.ShowDialog()
+		F.Dispose()
 		ShowAccessories()
 	End Sub
 

@@ -496,9 +496,9 @@ Friend Class frmMount
         Dim useTexture, useLighting, useWireFrame As Boolean
 
         'Initialize GL to display our world:
-        setupPixelFormat(CInt(User.GetDC(Frame.Handle)))
-        hGLRC = Wgl.wglCreateContext(User.GetDC(Frame.Handle))
         m_intptrHandler = User.GetDC(Frame.Handle)
+        setupPixelFormat(CInt(m_intptrHandler))
+        hGLRC = Wgl.wglCreateContext(m_intptrHandler)
         Wgl.wglMakeCurrent(m_intptrHandler, hGLRC)
         Gl.glEnable(Gl.GL_DEPTH_TEST)                                       'Enables depth testing
         Gl.glMatrixMode(Gl.GL_MODELVIEW)

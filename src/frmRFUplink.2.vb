@@ -730,6 +730,7 @@ Partial Friend Class frmRFUplink
             ElseIf .Text = "Depointing Loss" Then
                 If Link.recvAntenna.antennaType = "Manual" Then
                     txtSatDepError.Text = VB.Format(get_Gain_antman_eta(Link.recvAntenna.depError, "R") - get_Gain_antman_eta(0, "R"), "#0.000000")
+                    lblSatDepError_Units.Text = "dB"
                 Else
                     txtSatDepError.Text = VB.Format(-12 * (Link.recvAntenna.depError / Link.recvAntenna.ang3dB) ^ 2, "#0.000000")
                     lblSatDepError_Units.Text = "dB"

@@ -164,6 +164,7 @@ Partial Friend Class frmRFUplink
             Case "Depointing Loss"
                 If Link.recvAntenna.antennaType = "Manual" Then
                     txtSatDepError.Text = VB.Format(get_Gain_antman_eta(Link.recvAntenna.depError, "R") - get_Gain_antman_eta(0, "R"), "#0.000000")
+                    lblSatDepError_Units.Text = "dB"
                 Else
                     ' Shows -12 (error / 3 dB angle)^2 in dB, e.g. 1 deg error on a 2 deg beam
                     ' gives -3 dB.
@@ -230,6 +231,7 @@ Partial Friend Class frmRFUplink
             Case "Depointing Loss"
                 If Link.transAntenna.antennaType = "Manual" Then
                     txtStaDepError.Text = VB.Format(get_Gain_antman_eta(Link.transAntenna.depError, "T") - get_Gain_antman_eta(0, "T"), "#0.00")
+                    lblStaDepError_Units.Text = "dB"
                 Else
                     txtStaDepError.Text = VB.Format(((-12 * Math.Pow(Link.transAntenna.depError / Link.transAntenna.ang3dB, 2))), "#0.00")
                     lblStaDepError_Units.Text = "dB"

@@ -40,7 +40,7 @@ Partial Friend Class frmSatellite
                     Orbit.SemiMajor_Axis = (398600.8 * ((aValue * 60) / 6.28318530717958) ^ 2) ^ (1 / 3)
                 ElseIf .Text = "Mean Motion" Then
                     ' 16.93 rev/day is a period of 85.06 min, matching the period limit.
-                    If Not WithinLimits(.Text, aValue, 0, 16.93) Then txtA.Focus() : Exit Sub
+                    If Not WithinLimits(.Text, aValue, 0.00000001, 16.93) Then txtA.Focus() : Exit Sub
                     ' Mean motion is in revolutions per day, so 86400 / n is the period in
                     ' seconds.
                     Orbit.SemiMajor_Axis = (398600.8 * ((86400 / aValue) / 6.28318530717958) ^ 2) ^ (1 / 3)
