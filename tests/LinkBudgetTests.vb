@@ -67,7 +67,34 @@ Public Class LinkBudgetTests
         ' 6 GHz seen from 7.5 km/s: the shift stays below 6e9 * 7.5 / 3e5 Hz = 150 kHz.
         TestRunner.Check(budget > 0 And budget < 100 And margin < budget, "budget " & budget & " margin " & margin)
         TestRunner.Check(doppler > 10 And doppler < 150, "doppler " & doppler & " kHz")
+        rep.Close()
 
+        ' The station 1000 m up sees the same Doppler shift within a percent.
+        Dim up As tLonLat = sta.staPos
+        up.alt = 1000
+        sta.staPos = up
+        frm.cmdReport.PerformClick()
+        rep = Application.OpenForms.OfType(Of frmReport)().Last()
+        TestRunner.Check(Math.Abs(MaxValue(rep.txtReport.Text, "Max Doppler Shift:") - doppler) < 0.01 * doppler, "doppler 1000 m up " & MaxValue(rep.txtReport.Text, "Max Doppler Shift:") & " kHz")
+        rep.Close()
+
+        ' Halfway through the first pass a maneuver turns the satellite back where it came from:
+        ' the rows after it follow the new orbit, approaching again, and the pass ends when that
+        ' orbit sets.
+        Dim rows As String() = FirstPass(text)
+        Dim tm As Double = CnesDay(rows(rows.Length \ 2))
+        Dim man As New CManeuver, back As New COrbit, there As tOrbit
+        Update_Orbit("Kepler", tm, Last_Orbit(sat.satid, tm), there)
+        man.construct(sat, New CVector, tm)
+        addManeuver(man)
+        back.construct(getNewOrbitID(), sat, 6378.137 + 700, 0, 179.9, 0, 0, 720 - there.RAAN - there.Argument_Perigee - there.Mean_Anomaly, tm, "", 0, 0, 0)
+        addOrbit(back)
+        frm.cmdReport.PerformClick()
+        rep = Application.OpenForms.OfType(Of frmReport)().Last()
+        Dim turned As String() = FirstPass(rep.txtReport.Text)
+        Dim nextRow As String = turned.FirstOrDefault(Function(r) CnesDay(r) > tm)
+        TestRunner.Check(nextRow IsNot Nothing AndAlso CDbl(nextRow.Split(New Char() {" "c, vbTab}, StringSplitOptions.RemoveEmptyEntries)(4)) > 0, "Doppler after the maneuver: " & nextRow & " in " & turned.Length & " rows")
+        TestRunner.Check(turned.Length <= rows.Length + 2, turned.Length & " rows, " & rows.Length & " without the maneuver")
         rep.Close()
         frm.Close()
         removeLink(link.id)
@@ -82,6 +109,17 @@ Public Class LinkBudgetTests
         mp.dir.SetCoords(1, 0, 0) : mp.up.SetCoords(0, 0, 1)
         mp.maxRotHor = 180 : mp.maxRotVert = 180 : mp.maxVisHor = 180 : mp.maxVisVert = 180
         Return mp
+    End Function
+
+    ''' <summary>The rows of the first pass's table.</summary>
+    Private Function FirstPass(ByVal text As String) As String()
+        Dim lines As String() = text.Split(New String() {vbCrLf}, StringSplitOptions.None)
+        Return lines.SkipWhile(Function(l) Not l.Contains(vbTab)).TakeWhile(Function(l) l.Contains(vbTab)).ToArray()
+    End Function
+
+    ''' <summary>The CNES day of a row's date and time.</summary>
+    Private Function CnesDay(ByVal row As String) As Double
+        Return (Date.Parse(row.Split(vbTab)(0)) - New Date(1950, 1, 1)).TotalDays
     End Function
 
     ''' <summary>The first pass's maximum written after the label, in the label's line.</summary>

@@ -79,6 +79,11 @@ Public Class LinkTests
         TestRunner.Check(Near(dl.txtPhi_3dB_R.Text, 70 * C / f / 2, 0.01), "station beamwidth " & dl.txtPhi_3dB_R.Text)
         ' 20 W through a 0.79 line into the dish.
         TestRunner.Check(Near(dl.lblEIRP.Text, 10 * Math.Log10(0.79 * 20) + CDbl(dl.txtG_T.Text), 0.002), "EIRP " & dl.lblEIRP.Text)
+        ' Shown in percent, the line loss reads 79 and leaving its box twice keeps it.
+        dl.cmbSatLineLossFactor.SelectedIndex = 0
+        Handler(dl, "txt_l_line_T_Leave", EventArgs.Empty)
+        Handler(dl, "txt_l_line_T_Leave", EventArgs.Empty)
+        TestRunner.Check(dl.txt_l_line_T.Text = "79.00" And Near(dl.lblEIRP.Text, 10 * Math.Log10(0.79 * 20) + CDbl(dl.txtG_T.Text), 0.002), "line loss " & dl.txt_l_line_T.Text & " %, EIRP " & dl.lblEIRP.Text)
         TestRunner.Check(CDbl(dl.lblL_Atmo.Text) < 0 And CDbl(dl.lblL_Atmo.Text) > -3, "atmospheric loss " & dl.lblL_Atmo.Text)
         Dim tAnt As Double = CDbl(dl.txtT_Ant.Text)
         TestRunner.Check(Near(dl.lblT_Sys_R.Text, tAnt * 0.79 + 290 * 0.21 + 400, 0.06), "system temperature " & dl.lblT_Sys_R.Text & " from " & tAnt)
@@ -142,6 +147,15 @@ Public Class LinkTests
         TestRunner.Check(isl.cmbTAtype.Text = "Parabolic Lens" And Math.Abs(lambda - 0.000000848) < 0.000000001, "optical preset " & isl.cmbTAtype.Text & " " & lambda)
         TestRunner.Check(Near(isl.txtTAgain.Text, gain, 0.0001), "optical gain " & isl.txtTAgain.Text & " against " & gain)
         TestRunner.Check(Near(isl.txtTOeirp.Text, 10 * Math.Log10(0.79 * 0.06) + gain, 0.0001), "optical EIRP " & isl.txtTOeirp.Text)
+        ' A line "loss" of +3 dB is capped at no loss, which the EIRP shows.
+        isl.txtTLline_dB.Text = "3"
+        Handler(isl, "txtTLline_dB_Validating", New System.ComponentModel.CancelEventArgs())
+        TestRunner.Check(Near(isl.txtTOeirp.Text, 10 * Math.Log10(0.06) + gain, 0.0001), "EIRP at +3 dB line loss " & isl.txtTOeirp.Text)
+        ' Homodyne PSK's bit error rate e^(-2 S) gives the strength back: 1e-5 needs S = 5.76.
+        isl.cmbLPmod.SelectedItem = "homodyne PSK"
+        isl.txtLPDMber.Text = "1E-05"
+        Handler(isl, "txtLPDMber_Validating", New System.ComponentModel.CancelEventArgs())
+        TestRunner.Check(Near(isl.txtLPDMmdssr.Text, -Math.Log(0.00001) / 2, 0.0001), "strength " & isl.txtLPDMmdssr.Text)
         Answering(DialogResult.Yes, Sub() isl.cmbOK.PerformClick())
         Dim link As CLink = getLink(intSelectedLink)
         TestRunner.Check(link IsNot Nothing AndAlso link.LinkName = "TestISL_ISL" And link.linkType = "ISL" And link.ISLtype = 1, "link not added")

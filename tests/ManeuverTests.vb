@@ -33,6 +33,15 @@ Public Class ManeuverTests
         Return orb
     End Function
 
+    ''' <summary>A burn along track added to the project, and the maneuver list shown again.</summary>
+    Private Sub AddBurn(ByVal sat As CSatellite, ByVal dv As Double, ByVal t As Double)
+        Dim man As New CManeuver, v As New CVector
+        v.Y = dv
+        man.construct(sat, v, t)
+        addManeuver(man)
+        Satorb2012.My.MyProject.Forms.frmManeuver.ShowManeuvers(sat.satid)
+    End Sub
+
     ''' <summary>
     ''' ALPHA, the satellite to maneuver, and BETA beside it, whose track the display refresh draws last;
     ''' ALPHA is selected, so the side panel shows it.
@@ -74,6 +83,13 @@ Public Class ManeuverTests
         Dim frm = Satorb2012.My.MyProject.Forms.frmCreateManeuver
         frm.cmdNext.PerformClick()
         TestRunner.Pump(1200)
+        ' An eccentricity of 1.5 is refused and not kept.
+        frm.txtNewE.Text = "1.5"
+        Raise(frm, "txtNewE_Leave")
+        TestRunner.Check(TestRunner.Messages.Count = 1 And NewOrbit.Eccentricity < 0.001 And NewOrbit.SemiMajor_Axis = 7000, "e " & NewOrbit.Eccentricity & ", a " & NewOrbit.SemiMajor_Axis)
+        frm.txtNewE.Text = "0"
+        Raise(frm, "txtNewE_Leave")
+        TestRunner.Messages.Clear()
         frm.txtNewA.Text = "8000"
         Raise(frm, "txtNewA_Leave")
         TestRunner.Pump(1200)
@@ -95,6 +111,16 @@ Public Class ManeuverTests
         list.cmdRemove_Maneuver.PerformClick()
         TestRunner.Check(list.DataManeuver.RowCount = 1 AndAlso MANEUVERS.Count(Function(m) m IsNot Nothing AndAlso m.satid = sat.satid) = 1, "removed")
         TestRunner.Check(Math.Abs(CDbl(list.DataManeuver.Rows(0).Cells(3).Value) - 0.247476) < 0.000001, "kept the first burn")
+        ' A burn added after an earlier one was removed gets an id of its own: removing it keeps the others.
+        AddBurn(sat, 0.001, m2.time + 1)
+        list.DataManeuver.ClearSelection()
+        list.DataManeuver.Rows(0).Selected = True
+        list.cmdRemove_Maneuver.PerformClick()
+        AddBurn(sat, 0.002, m2.time + 2)
+        list.DataManeuver.ClearSelection()
+        list.DataManeuver.Rows(1).Selected = True
+        list.cmdRemove_Maneuver.PerformClick()
+        TestRunner.Check(list.DataManeuver.RowCount = 1 AndAlso CDbl(list.DataManeuver.Rows(0).Cells(3).Value) = 0.001, "kept " & list.DataManeuver.Rows(0).Cells(3).Value)
         list.Close()
         main.NewProject()
     End Sub

@@ -32,5 +32,15 @@ Public Class NoradUpdateTests
         Finally
             server.Kill()
         End Try
+        ' With the server gone, Update says so once and keeps the catalogues.
+        server.WaitForExit()
+        Dim path As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data/Norad/geo.txt")
+        Dim kept As String = IO.File.ReadAllText(path)
+        Satorb2012.My.MyProject.Forms.frmMain.cmdSat_New.PerformClick()
+        Dim again As frmSatellite = Application.OpenForms.OfType(Of frmSatellite)().Last()
+        again.optMain_1.Checked = True
+        again.cmdUpdateNORAD.PerformClick()
+        TestRunner.Check(TestRunner.Messages.Count = 1 And again.etat_connex.Text <> "Data received !" And IO.File.ReadAllText(path) = kept, "status " & again.etat_connex.Text & ", messages: " & String.Join(" | ", TestRunner.Messages))
+        again.Close()
     End Sub
 End Class

@@ -97,6 +97,13 @@ Public Class SatelliteTests
         frm.cmbSemiMajor.SelectedIndex = 4
         LeaveBox(frm.txtA, "15")
         Near(get_period(Elements(frm)), 96, 0.0001, "period from mean motion")
+        ' A mean motion of 0, and an empty NORAD epoch below, are refused with a message; the
+        ' user then types a good value and moves on.
+        LeaveBox(frm.txtA, "0")
+        TestRunner.Check(TestRunner.Messages.Count = 1, "messages: " & String.Join(" | ", TestRunner.Messages))
+        Near(get_period(Elements(frm)), 96, 0.0001, "period after a mean motion of 0")
+        frm.txtA.Text = "15"
+        frm.btnCancel.Focus()
         LeaveBox(frm.txtE, "0.1")
         frm.cmbAnomaly.SelectedIndex = 1
         LeaveBox(frm.txtMu, "90")
@@ -107,6 +114,10 @@ Public Class SatelliteTests
         frm.cmbTime.SelectedIndex = 1
         LeaveBox(frm.txtNoradEpoch, "00001.5")
         Near(Elements(frm).epoch, 18262.5, 0.000001, "NORAD epoch")
+        LeaveBox(frm.txtNoradEpoch, "")
+        TestRunner.Check(TestRunner.Messages.Count = 2 And Elements(frm).epoch = 18262.5, "messages: " & String.Join(" | ", TestRunner.Messages))
+        frm.txtNoradEpoch.Text = "00001.5"
+        frm.btnCancel.Focus()
         frm.cmbRAAN.SelectedIndex = 1
         LeaveBox(frm.txtRAAN, "10")
         Near(Elements(frm).RAAN, 10 + Temps_sideral_50(18262.5) * 180 / Math.PI, 0.000001, "RAAN from node longitude")
@@ -132,6 +143,14 @@ Public Class SatelliteTests
         Near(Elements(frm).SemiMajor_Axis - 6378.137, CDbl(frm.txtSSAltitude.Text), 0.01, "a from inclination")
         LeaveBox(frm.txtSSInclination, "95")
         TestRunner.Check(TestRunner.Messages.Count = 1 And Elements(frm).Inclination = 98, "95 deg refused")
+        ' Empty boxes are refused with a message.
+        LeaveBox(frm.txtSSInclination, "")
+        frm.txtSSInclination.Text = "98"
+        frm.btnCancel.Focus()
+        LeaveBox(frm.txtSSAltitude, "")
+        TestRunner.Check(TestRunner.Messages.Count = 3 And Elements(frm).Inclination = 98, "empty boxes: " & String.Join(" | ", TestRunner.Messages))
+        frm.txtSSAltitude.Text = "653.54"
+        frm.btnCancel.Focus()
         frm.optType_Orbit_3.Checked = True
         TestRunner.Check(Elements(frm).Inclination = 63.4 And frm.txtI.ReadOnly And Not frm.txtSSAltitude.Visible, "critically inclined")
         frm.optType_Orbit_6.Checked = True

@@ -48,6 +48,11 @@ Public Class ToolsTests
             Next
         Next
         TestRunner.Check(TestRunner.Messages.Count = 0, "message shown: " & String.Join(" | ", TestRunner.Messages))
+        ' A Julian day that is no number is refused with a message.
+        frm.txtJD.Text = "x"
+        Leave(frm.txtJD)
+        frm.cmdConv.PerformClick()
+        TestRunner.Check(TestRunner.Messages.Count = 1 And frm.txtCNESJD.Text = cases(4)(3), "messages: " & String.Join(" | ", TestRunner.Messages))
         frm.Close()
     End Sub
 
