@@ -296,18 +296,18 @@ Friend Class CGroundStationView
         Dim vCircle3, vCircle4, v5, v4 As CVector
 
         Dim vNP As New CVector      'northpole
-        Dim vZembra As New CVector ' point to zenith
+        Dim vZenith As New CVector ' point to zenith
         Dim vEarthCenter As New CVector
 
         vNP.SetCoords(0.0#, 0.0#, 6700.0#)
         Call gl_DrawSpecialArrow(vNP, "Northpole", RGB(255, 255, 255), RGB(0, 255, 0))
 
         ' Twice the station position is a point straight above the station along its radius.
-        vZembra.SetCoords(selectedsta.getPos(dblSimulationTime).X * 2, selectedsta.getPos(dblSimulationTime).Y * 2, selectedsta.getPos(dblSimulationTime).Z * 2)
+        vZenith.SetCoords(selectedsta.getPos(dblSimulationTime).X * 2, selectedsta.getPos(dblSimulationTime).Y * 2, selectedsta.getPos(dblSimulationTime).Z * 2)
         vEarthCenter.init0()
         Call gl_DrawSpecialArrow(vEarthCenter, "Earth Center", RGB(255, 255, 255), RGB(68, 68, 4))
 
-        Call gl_DrawSpecialArrow(vZembra, "Zenith", RGB(255, 255, 255), RGB(0, 0, 0))
+        Call gl_DrawSpecialArrow(vZenith, "Zenith", RGB(255, 255, 255), RGB(0, 0, 0))
 
 
         ' vEarthCenter is reused as scratch from here on and no longer holds the centre.

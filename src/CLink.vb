@@ -135,7 +135,7 @@ Class CLink
               ' factors multiplied into the power. For an ISL, atmoLoss in dB and the receive
               ' antenna temperature are used as ISLvisLossCombo last left them. Azel is used only
               ' for ground links.
-              Dim Pdr_W, G_rcv, G_trans, loss_tot, depAngle As Double
+              Dim Pdr_W, G_rcv, G_trans, loss_tot, freeSpaceLoss As Double
               Dim trans_pow_per_dataT, Ptrans_W As Double
               Dim r_Sta As Double
               Dim XYZtoSatAbove As Double
@@ -206,10 +206,9 @@ Class CLink
                      ElseIf Me.optattenuation = "manual" Then       'auto/manual
                             AttLoss_dep = Me.attLossTotal
                      End If
-                     ' depAngle holds the free-space loss factor at the slant range.
-                     depAngle = Me.lossFS(Azel.range)
+                     freeSpaceLoss = Me.lossFS(Azel.range)
                      '
-                     Pdr_W = Me.transPower * Me.transLineLoss * G_trans * depAngle * Me.polarization * Me.radome * Me.addLoss * AttLoss_dep * G_rcv
+                     Pdr_W = Me.transPower * Me.transLineLoss * G_trans * freeSpaceLoss * Me.polarization * Me.radome * Me.addLoss * AttLoss_dep * G_rcv
                      If Me.optNoise = "auto" Then
                             ' A value of optNoise other than auto or manual leaves T_Sys_R at 0 in
                             ' the divisor.

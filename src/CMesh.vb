@@ -516,8 +516,7 @@ DefaultTexture:
         Dim startValue, endValue As Short
         Dim innerLoopDone As Boolean
         Dim vMatches() As Boolean
-        Dim renamed As Boolean
-        Dim aoj As Integer
+        Dim keyMissing As Boolean
         Dim value As Double
         Dim vIndicator() As Short
         Dim j1 As Short
@@ -585,9 +584,8 @@ DefaultTexture:
                         Do Until rrr.key = -1
                             innerLoopDone = True
                             For i = 0 To startValue - 1
-                                aoj = vIndicator(i)
-                                renamed = reverseList(rrr.key).getElementByKey(aoj).key = -1
-                                If renamed = -1 Then
+                                keyMissing = reverseList(rrr.key).getElementByKey(vIndicator(i)).key = -1
+                                If keyMissing = -1 Then
                                     innerLoopDone = False
                                 End If
                             Next i
@@ -657,8 +655,8 @@ DefaultTexture:
         Scene.filename = filename
         Scene.directory = directory
 
-        Dim faemm As Integer = FileLen(filename)
-        Do While fpos < faemm
+        Dim fileLength As Integer = FileLen(filename)
+        Do While fpos < fileLength
             Call ReadChunk(fpos)
         Loop
 
@@ -1097,17 +1095,17 @@ modeldefined:
 
         Dim rollAxis As CVector
         Dim preupVector As CVector
-        Dim tmpVect, yAxis As CVector
+        Dim tmpVect, xAxis As CVector
 
         If Not bInitialized Then Exit Sub
 
         Scene.dirVector.Copy(dirAntenna) : Scene.dirVector.Normalize()
         Scene.upVector.Copy(up) : Scene.upVector.Normalize()
-        yAxis = New CVector
-        yAxis.SetCoords(1, 0, 0)
+        xAxis = New CVector
+        xAxis.SetCoords(1, 0, 0)
 
         'Calculate the axis for the first rotation
-        rollAxis = dirAntenna.CrossProduct(yAxis)
+        rollAxis = dirAntenna.CrossProduct(xAxis)
 
         If rollAxis.IsNull() Then
             'The direction vector is either 0°/360° or 180° to the were we want it to point.
@@ -1122,7 +1120,7 @@ modeldefined:
             'The direction vector is not equal to the desired direction, so we calculate a rotation.
             Scene.rotation.v = rollAxis
             Scene.rotation.v.Normalize()
-            Scene.rotation.angle = (-1 * Math.Acos(yAxis.DotProduct(Scene.dirVector)) * 180) / PI
+            Scene.rotation.angle = (-1 * Math.Acos(xAxis.DotProduct(Scene.dirVector)) * 180) / PI
         End If
 
         '2. We now need to roll the object so that the desired up-vector is the real "up-vector"

@@ -70,7 +70,7 @@ Module basCoverage
 	End Sub
 
 	''' <summary>
-	''' Samples every 10 minutes from StartTime up to, but not including, EndTime. numSat counts the
+	''' Samples every 10 minutes from StartTime up to, but not including, EndTime. numSamples counts the
 	''' samples and divides the statistics, so EndTime must be after StartTime or those results are
 	''' NaN. Lenght(i) is the run of consecutive uncovered samples still open at point i.
 	''' </summary>
@@ -119,7 +119,7 @@ Module basCoverage
 
 		dblJDNow = StartTime	'Start without epsilon for decimales decay
 
-		Dim numSat As Integer
+		Dim numSamples As Integer
 
 		'Compute with all the constellation or one sat only
 		If intIDSat = -1 Then
@@ -133,10 +133,10 @@ Module basCoverage
 			Call Get_ListSatCons(intIDCons, SatList, NumberSatInCons)
 		End If
 
-		numSat = 0
+		numSamples = 0
 		While (dblJDNow < EndTime)
 
-			numSat = numSat + 1
+			numSamples = numSamples + 1
 
 			For i = 0 To numberGridPoints - 1
 
@@ -255,7 +255,7 @@ Module basCoverage
 					tCumulCarre(i) = Lenght(i) * Lenght(i)
 				End If
 				' Example: 36 covered out of 144 samples gives 25 percent.
-				.PercentCoverage = CSng((SimpleCovTemp(i) / (numSat) * 100))	'PERCENT
+				.PercentCoverage = CSng((SimpleCovTemp(i) / (numSamples) * 100))	'PERCENT
 				If CumulNumberInnterval(i) > 0 Then
 					' dblJDStep·1440 is 10 minutes per sample. Gaps of 3 and 5 samples average 4
 					' samples, 40 minutes.
@@ -266,8 +266,8 @@ Module basCoverage
 				.MaxGapLength = CSng((tMaxCoverage(i) * (dblJDStep * 1440)))	'MINUTES
 				' Squared gap lengths over all samples: gaps of 3 and 5 in 144 samples give (9 +
 				' 25) / 144 × 10, about 2.36 minutes.
-				.TimeAverageGap = CSng((tCumulCarre(i) / numSat * (dblJDStep * 1440)))	'MINUTES
-				.MeanResponseTime = CSng((vtCumul(i) / (numSat)) * (dblJDStep * 1440))	'MINUTES
+				.TimeAverageGap = CSng((tCumulCarre(i) / numSamples * (dblJDStep * 1440)))	'MINUTES
+				.MeanResponseTime = CSng((vtCumul(i) / (numSamples)) * (dblJDStep * 1440))	'MINUTES
 			End With
 		Next i
 

@@ -400,8 +400,8 @@ OpenErr:
     ''' </summary>
     Public Sub loadDatabaseXML(ByRef filename As String)
         xmlFile = New XmlDocument
-        Dim judement As Integer
-        Dim check As Integer
+        Dim forwardTrackSize As Integer
+        Dim backTrackSize As Integer
         Dim i As Integer = 0
         Dim tempCons As CConstellation
         Dim tempOrbit As COrbit
@@ -479,12 +479,11 @@ OpenErr:
                 ' propagator, 2 graphics, the order saveSatellites appends them in.
                 conString = node(0).ChildNodes(index).ChildNodes(1).Attributes("Name").Value
                 tempid = CInt(node(0).ChildNodes(index).ChildNodes(2).Attributes("Color").Value)
-                ' judement and check serve only as scratch for the track sizes here. The error
-                ' stage is kept in i.
-                judement = CInt(node(0).ChildNodes(index).ChildNodes(2).Attributes("ForwardTrackSize").Value)
-                check = CInt(node(0).ChildNodes(index).ChildNodes(2).Attributes("BackTrackSize").Value)
+                ' The error stage is kept in i.
+                forwardTrackSize = CInt(node(0).ChildNodes(index).ChildNodes(2).Attributes("ForwardTrackSize").Value)
+                backTrackSize = CInt(node(0).ChildNodes(index).ChildNodes(2).Attributes("BackTrackSize").Value)
                 footprint = CBool(node(0).ChildNodes(index).ChildNodes(2).Attributes("blnFootprint").Value)
-                Call tempSat.construct(tempstring, CShort(pos), getCon(CShort(conID)), conString, tempid, CShort(judement), CShort(check), footprint)
+                Call tempSat.construct(tempstring, CShort(pos), getCon(CShort(conID)), conString, tempid, CShort(forwardTrackSize), CShort(backTrackSize), footprint)
                 ' IDCons -1 means no constellation. saveSatellites writes -1 when satCons is
                 ' Nothing.
                 If Not CShort(conID) = -1 Then
@@ -1575,17 +1574,17 @@ OpenErr:
     ''' part of the format. The object must already exist; nothing is created here.
     ''' </summary>
     Private Sub loadAntenna(ByRef connection As OleDb.OleDbConnection, ByRef linkID As Short, ByRef antenna As CAntenna, ByRef blnTransmitter As Boolean)
-        Dim commymoo As New OleDb.OleDbCommand
+        Dim command As OleDb.OleDbCommand
         Dim tempString As String
         Dim datablock As OleDb.OleDbDataReader
-        commymoo = connection.CreateCommand
+        command = connection.CreateCommand
         tempString = "SELECT * FROM Antennas WHERE IDLink=? AND blnTransmitter="
         ' The transmitter flag is spliced in as the literal True or False. Only IDLink is bound,
         ' and OLE DB binds ? markers by position, not by parameter name.
         If blnTransmitter Then tempString &= "True" Else tempString &= "False"
-        commymoo.CommandText = tempString
-        commymoo.Parameters.AddWithValue("IDLink", linkID)
-        datablock = commymoo.ExecuteReader
+        command.CommandText = tempString
+        command.Parameters.AddWithValue("IDLink", linkID)
+        datablock = command.ExecuteReader
         ' Only the first matching row is used. If no row matches, reading Item raises an error,
         ' which loadDatabase reports as a links error because check is 6 at that point.
         datablock.Read()

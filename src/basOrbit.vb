@@ -613,22 +613,22 @@ Module basOrbit
     '***********************************************************************************************
     Public Function Sat_Radius(ByRef Orbit As tOrbit) As Double
         Dim eccentricAnom As Double
-        Dim TAn As Double
+        Dim meanAnom As Double
         Dim AO As Double
         Dim SemiAxis As Double
-        Dim CosTAn As Double
+        Dim cosEccentricAnom As Double
 
         ' This uses the mean anomaly in degrees. With a = 7000 km, e = 0.01 and M = 0 it returns
         ' 6930 km, the perigee radius.
-        TAn = Orbit.Mean_Anomaly
+        meanAnom = Orbit.Mean_Anomaly
         AO = Orbit.Eccentricity
         SemiAxis = Orbit.SemiMajor_Axis
-        TAn = TAn * Deg_to_Rad
-        TAn = Mod2pi(TAn)
-        eccentricAnom = solveKepler(TAn, AO)
-        CosTAn = Math.Cos(eccentricAnom)
+        meanAnom = meanAnom * Deg_to_Rad
+        meanAnom = Mod2pi(meanAnom)
+        eccentricAnom = solveKepler(meanAnom, AO)
+        cosEccentricAnom = Math.Cos(eccentricAnom)
 
-        Return SemiAxis * (1 - AO * CosTAn)
+        Return SemiAxis * (1 - AO * cosEccentricAnom)
     End Function
     '***********************************************************************************************
     '' Name:

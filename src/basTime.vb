@@ -189,8 +189,6 @@ Error_Time:
 	Public Sub Update_Date(ByRef dblCNESJulianNow As Double)
 		Dim d As Date
 		Dim t As Date
-		Dim 位置 As Double
-		Dim intArdiFormulaTimeConst As Integer
 		Dim udtGregorian As tUniversalTime
 		
 		Convert_CNESJulian_Gregorian(dblCNESJulianNow, udtGregorian)
@@ -205,8 +203,6 @@ Error_Time:
 	Public Function GetDate(ByRef dblCNESJulianTime As Double) As String
 		Dim d As Date
 		Dim t As Date
-		Dim 位置 As Double
-		Dim intArdiFormulaTimeConst As Integer
 		Dim udtGregorian As tUniversalTime
 		Dim dblCNESJulianNow As Double
 		

@@ -16,8 +16,8 @@ Module basVisibility
         Dim Sat_Topo As CVector
         Dim Sat_Topo_rate As CVector
         Dim Station_Vel_Inertial As CVector
-        Dim sideral_time As Double
         Dim greenwich_sideral_time As Double
+        Dim local_sideral_time As Double
         Dim azim_sin As Double
         Dim azim_cos As Double
 
@@ -29,10 +29,10 @@ Module basVisibility
         ' Earth's rotation rate in rad/s about the inertial Z axis. Omega x station position is
         ' the station's inertial velocity, so all rates are relative to the moving station.
         global_vector_omega.SetCoords(0.0#, 0.0#, 7.29211585530000E-05)
-        sideral_time = Temps_sideral_50(CNESJulianTime)
+        greenwich_sideral_time = Temps_sideral_50(CNESJulianTime)
         ' Adding the longitude makes this the station's own sidereal angle, which every rotation
         ' below uses.
-        greenwich_sideral_time = sideral_time + (deg2rad * Station.lon)
+        local_sideral_time = greenwich_sideral_time + (deg2rad * Station.lon)
         z = Station.lat * deg2rad
         geodetic_gamma50(CNESJulianTime, (deg2rad * Station.lon), (deg2rad * Station.lat), Station.alt * 0.001, Station_Pos.X, Station_Pos.Y, Station_Pos.Z)
         Sat_Station = Sat_Pos.Difference(Station_Pos)
@@ -44,18 +44,18 @@ Module basVisibility
         'x axis toward horizon and north
         'y axis toward horizon and east
 
-        Sat_Topo.X = Math.Sin(z) * Math.Cos(greenwich_sideral_time) * Sat_Station.X + Math.Sin(z) * Math.Sin(greenwich_sideral_time) * Sat_Station.Y - Math.Cos(z) * Sat_Station.Z
+        Sat_Topo.X = Math.Sin(z) * Math.Cos(local_sideral_time) * Sat_Station.X + Math.Sin(z) * Math.Sin(local_sideral_time) * Sat_Station.Y - Math.Cos(z) * Sat_Station.Z
 
-        Sat_Topo.Y = -Math.Sin(greenwich_sideral_time) * Sat_Station.X + Math.Cos(greenwich_sideral_time) * Sat_Station.Y
+        Sat_Topo.Y = -Math.Sin(local_sideral_time) * Sat_Station.X + Math.Cos(local_sideral_time) * Sat_Station.Y
 
-        Sat_Topo.Z = Math.Cos(z) * Math.Cos(greenwich_sideral_time) * Sat_Station.X + Math.Cos(z) * Math.Sin(greenwich_sideral_time) * Sat_Station.Y + Math.Sin(z) * Sat_Station.Z
+        Sat_Topo.Z = Math.Cos(z) * Math.Cos(local_sideral_time) * Sat_Station.X + Math.Cos(z) * Math.Sin(local_sideral_time) * Sat_Station.Y + Math.Sin(z) * Sat_Station.Z
 
 
-        Sat_Topo_rate.X = Math.Sin(z) * Math.Cos(greenwich_sideral_time) * Sat_Station_rate.X + Math.Sin(z) * Math.Sin(greenwich_sideral_time) * Sat_Station_rate.Y - Math.Cos(z) * Sat_Station_rate.Z
+        Sat_Topo_rate.X = Math.Sin(z) * Math.Cos(local_sideral_time) * Sat_Station_rate.X + Math.Sin(z) * Math.Sin(local_sideral_time) * Sat_Station_rate.Y - Math.Cos(z) * Sat_Station_rate.Z
 
-        Sat_Topo_rate.Y = -Math.Sin(greenwich_sideral_time) * Sat_Station_rate.X + Math.Cos(greenwich_sideral_time) * Sat_Station_rate.Y
+        Sat_Topo_rate.Y = -Math.Sin(local_sideral_time) * Sat_Station_rate.X + Math.Cos(local_sideral_time) * Sat_Station_rate.Y
 
-        Sat_Topo_rate.Z = Math.Cos(z) * Math.Cos(greenwich_sideral_time) * Sat_Station_rate.X + Math.Cos(z) * Math.Sin(greenwich_sideral_time) * Sat_Station_rate.Y + Math.Sin(z) * Sat_Station_rate.Z
+        Sat_Topo_rate.Z = Math.Cos(z) * Math.Cos(local_sideral_time) * Sat_Station_rate.X + Math.Cos(z) * Math.Sin(local_sideral_time) * Sat_Station_rate.Y + Math.Sin(z) * Sat_Station_rate.Z
 
         ' Visible here means above the geometric horizon only; elevation and range limits are
         ' applied by the callers.
