@@ -1163,11 +1163,11 @@ Friend Class CGroundStationView
         ' Button 1 starts a rotate drag; button 2 records the starting Y for zoom.
         If Button = 1 Then
             'View modification
-            sngViewFormerX = CSng(X)
-            sngViewFormerY = CSng(Y)
+            sngViewFormerX = X
+            sngViewFormerY = Y
         ElseIf Button = 2 Then
             'Zoom modification
-            sngZoomFormerY = CSng(Y)
+            sngZoomFormerY = Y
         End If
     End Sub
 

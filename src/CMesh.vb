@@ -804,7 +804,7 @@ ErrHandler:
 
             Case 16672 'Tri-Loops
                 Call FileGet(nFile, nTriplets)
-                nOfFaces = CInt(CStr(nTriplets))
+                nOfFaces = CInt(nTriplets)
                 Scene.nFaces = Scene.nFaces + nOfFaces
                 esnumber = Scene.nSolids - 1
                 chunkloc = Scene.Solids(esnumber).nSegs - 1

@@ -157,7 +157,7 @@ Module basDatabase
 
             While myOleDbDataReader.Read()
                 tempCons = New CConstellation
-                Call tempCons.construct(CStr(myOleDbDataReader.Item(1)), CInt(CInt(myOleDbDataReader.Item(0))))
+                Call tempCons.construct(CStr(myOleDbDataReader.Item(1)), CInt(myOleDbDataReader.Item(0)))
                 Call addConstellation(tempCons)
             End While
             myOleDbDataReader.Close()
@@ -456,7 +456,7 @@ OpenErr:
             Dim tempid As Integer
             Dim tempstring As String
             ' For an empty section, Count - 1 is -1 and the loop body never runs.
-            For index = 0 To CInt(node(0).ChildNodes.Count - 1)
+            For index = 0 To node(0).ChildNodes.Count - 1
                 tempCons = New CConstellation
                 tempstring = node(0).ChildNodes(index).Attributes("Name").Value
                 tempid = CInt(node(0).ChildNodes(index).Attributes("IDCons").Value)
@@ -467,7 +467,7 @@ OpenErr:
             i = 3
             node = xmlFile.DocumentElement.GetElementsByTagName("Satellites")
             Dim conID As Integer
-            For index = 0 To CInt(node(0).ChildNodes.Count - 1)
+            For index = 0 To node(0).ChildNodes.Count - 1
                 tempSat = New CSatellite
                 Dim footprint As Boolean
                 Dim conString As String
@@ -483,7 +483,7 @@ OpenErr:
                 forwardTrackSize = CInt(node(0).ChildNodes(index).ChildNodes(2).Attributes("ForwardTrackSize").Value)
                 backTrackSize = CInt(node(0).ChildNodes(index).ChildNodes(2).Attributes("BackTrackSize").Value)
                 footprint = CBool(node(0).ChildNodes(index).ChildNodes(2).Attributes("blnFootprint").Value)
-                Call tempSat.construct(tempstring, CShort(pos), getCon(CShort(conID)), conString, tempid, CShort(forwardTrackSize), CShort(backTrackSize), footprint)
+                Call tempSat.construct(tempstring, pos, getCon(CShort(conID)), conString, tempid, CShort(forwardTrackSize), CShort(backTrackSize), footprint)
                 ' IDCons -1 means no constellation. saveSatellites writes -1 when satCons is
                 ' Nothing.
                 If Not CShort(conID) = -1 Then
@@ -497,7 +497,7 @@ OpenErr:
             'load orbits
             node = xmlFile.DocumentElement.GetElementsByTagName("Orbits")
 
-            For index = 0 To CInt(node(0).ChildNodes.Count - 1)
+            For index = 0 To node(0).ChildNodes.Count - 1
                 tempOrbit = New COrbit
                 'find the satellite
                 pos = CShort(node(0).ChildNodes(index).Attributes("IDSat").Value)
@@ -534,7 +534,7 @@ OpenErr:
             i = 5
             'load ground stations
             node = xmlFile.DocumentElement.GetElementsByTagName("GroundStations")
-            For index = 0 To CInt(node(0).ChildNodes.Count - 1)
+            For index = 0 To node(0).ChildNodes.Count - 1
                 tempStation = New CGroundstation
                 Dim staName As String
                 Dim staID As Short
@@ -563,7 +563,7 @@ OpenErr:
 
             ' Attitude targets are read once every satellite and station is loaded.
             node = xmlFile.DocumentElement.GetElementsByTagName("Satellites")
-            For index = 0 To CInt(node(0).ChildNodes.Count - 1)
+            For index = 0 To node(0).ChildNodes.Count - 1
                 tempSat = getsat(CShort(node(0).ChildNodes(index).Attributes("IDSat").Value))
                 tempSat.primaryAxis = node(0).ChildNodes(index).ChildNodes(0).ChildNodes(0).Attributes("Axis").Value
                 tempSat.primaryDir = node(0).ChildNodes(index).ChildNodes(0).ChildNodes(0).Attributes("Dir").Value
@@ -589,7 +589,7 @@ OpenErr:
             i = 6
             'load links
             node = xmlFile.DocumentElement.GetElementsByTagName("Links")
-            For index = 0 To CInt(node(0).ChildNodes.Count - 1)
+            For index = 0 To node(0).ChildNodes.Count - 1
                 tempLink = New CLink
                 ' Link children are read by position, 0 actors through 10 method, in the order of
                 ' saveLinks' elements array.
@@ -668,7 +668,7 @@ OpenErr:
             'load accessories
             i = 7
             node = xmlFile.DocumentElement.GetElementsByTagName("Accessories")
-            For index = 0 To CInt(node(0).ChildNodes.Count - 1)
+            For index = 0 To node(0).ChildNodes.Count - 1
                 tempAntenna = New CAntenna
                 pos = CInt(node(0).ChildNodes(index).Attributes("IDSat").Value)
                 tempAntenna.antennaType = node(0).ChildNodes(index).Attributes("type").Value
@@ -704,7 +704,7 @@ OpenErr:
             i = 8
             node = xmlFile.DocumentElement.GetElementsByTagName("Maneuvers")
             ' Maneuvers are read after satellites so that getsat can resolve IDSat.
-            For index = 0 To CInt(node(0).ChildNodes.Count - 1)
+            For index = 0 To node(0).ChildNodes.Count - 1
                 tempManeuver = New CManeuver
                 tempManeuver.ManSat = getsat(CShort(node(0).ChildNodes(index).Attributes("IDSat").Value))
                 tempManeuver.ManEpoch = CDbl(node(0).ChildNodes(index).Attributes("Epoch").Value)
@@ -1634,7 +1634,7 @@ OpenErr:
         ' xmlFile must already hold the loaded project. This routine only works while
         ' loadDatabaseXML is running.
         node = xmlFile.DocumentElement.GetElementsByTagName("Antennas")
-        For index = 0 To CInt(node(0).ChildNodes.Count - 1)
+        For index = 0 To node(0).ChildNodes.Count - 1
             ' Every antenna node is scanned without stopping. When several match, the last one
             ' wins. When none matches, the antenna keeps whatever values it already had. IDLink is
             ' compared as a number after CDbl, and the transmitter flag as a Boolean parsed from

@@ -109,7 +109,6 @@ Module basPropagation
         NewOrbit.dec1 = Old_Orbit.dec1
         NewOrbit.dec2 = Old_Orbit.dec2
         NewOrbit.bstar = Old_Orbit.bstar
-        NewOrbit = NewOrbit
 
     End Sub
 

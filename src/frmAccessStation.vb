@@ -952,7 +952,7 @@ GestionErreur:
                     ' (numberRows - 1) + 1, so report start maps to 1 and report end to
                     ' numberRows. For a one-day span with 8641 rows, a pass starting at half a day
                     ' plots at x = 4321.
-                    dblXStart = CDbl(CDbl(dblVisibilityStart - dblReportStart) / CDbl(dblReportEnd - dblReportStart) * (numberRows - 1)) + 1
+                    dblXStart = (dblVisibilityStart - dblReportStart) / (dblReportEnd - dblReportStart) * (numberRows - 1) + 1
                     If Not (blnFirstRow) Then
                         If optTypeReport_0.Checked Then
                             ' Empty points between passes break the line, so separate passes are
@@ -973,7 +973,7 @@ GestionErreur:
                     Else
                         blnFirstRow = False
                     End If
-                    dblXEnd = CDbl(CDbl(dblVisibilityEnd - dblReportStart) / CDbl(dblReportEnd - dblReportStart) * (numberRows - 1)) + 1
+                    dblXEnd = (dblVisibilityEnd - dblReportStart) / (dblReportEnd - dblReportStart) * (numberRows - 1) + 1
 
                     If optTypeReport_0.Checked Then 'access summary only
                         For i = dblXStart To dblXEnd
@@ -1011,7 +1011,7 @@ GestionErreur:
                             Call Razel(Station, posvel1, posvel2, dblSatStart, Visibility, AzEl, AzElTopo)
 
                             Dim value_graduation As Double
-                            value_graduation = CDbl(CDbl(dblSatStart - dblReportStart) / CDbl(dblReportEnd - dblReportStart) * (numberRows - 1)) + 1
+                            value_graduation = (dblSatStart - dblReportStart) / (dblReportEnd - dblReportStart) * (numberRows - 1) + 1
                             With NewGraph.chrGraph
                                 .Series("Serie1").Points.AddXY(value_graduation, AzEl.azimuth)
                                 .Series("Serie2").Points.AddXY(value_graduation, AzEl.elevation)

@@ -81,7 +81,7 @@ Partial Friend Class frmLinkBudget
             End If
 
             '-- set progress bar --
-            ndxLinkBudget = basMath.progress(tmpNextDate - CDbl(dblReportStart), dblReportEnd - dblReportStart)
+            ndxLinkBudget = basMath.progress(tmpNextDate - dblReportStart, dblReportEnd - dblReportStart)
             If (ndxLinkBudget Mod 5) = 0 Then
                 ProgressBar1.Value = ndxLinkBudget
                 Application.DoEvents()
@@ -209,7 +209,7 @@ error_handler:
                 End If
 
                 '-- set progress bar --
-                ndxLinkBudget = basMath.progress(tmpNextDate - CDbl(dblReportStart), dblReportEnd - dblReportStart)
+                ndxLinkBudget = basMath.progress(tmpNextDate - dblReportStart, dblReportEnd - dblReportStart)
                 ' The bar is set and DoEvents runs only when the index is a multiple of 5.
                 ' Stop_Calcul is not set inside this routine, so a Stop click can only be seen
                 ' after one of those DoEvents calls.
@@ -467,7 +467,7 @@ error_handler:
                 Update_Orbit(strPropagator, tmpNextVisibility, tmpLastOrbit, tmpCoords)
 
                 ' Progress follows the last-row date of the pass just written.
-                ndxLinkBudget = basMath.progress(tmpNextDate - CDbl(dblReportStart), dblReportEnd - dblReportStart)
+                ndxLinkBudget = basMath.progress(tmpNextDate - dblReportStart, dblReportEnd - dblReportStart)
                 If (ndxLinkBudget Mod 5) = 0 Then
                     ProgressBar1.Value = ndxLinkBudget
                     Application.DoEvents()

@@ -207,7 +207,7 @@ errHandler:
             If graph.Series("Serie" & m_nNumSerie).Points.Count > 0 Then
                 nIntervals = CInt((graph.Series("Serie" & m_nNumSerie).Points(graph.Series("Serie" & m_nNumSerie).Points.Count - 1).XValue / graph.ChartAreas("ChartArea1").AxisX.Interval))
                 For i = 0 To nIntervals
-                    graph.ChartAreas("ChartArea1").AxisX.CustomLabels.Add(CType((dblTimeInterval * i), Double), CType((dblTimeInterval * (i + 1)), Double), sCurrent)
+                    graph.ChartAreas("ChartArea1").AxisX.CustomLabels.Add(dblTimeInterval * i, dblTimeInterval * (i + 1), sCurrent)
                     k += 1
                     'if the day changed
                     sngStart = sngStart + (sngPeriod / 24)

@@ -115,14 +115,14 @@ Partial Friend Class frmSatellite
 
         ' Entries not starting with a space are group headers, so choosing one moves the selection
         ' to the entry below it.
-        If VB.Left(CStr(cmbType_Sat.Text), 1) <> " " Then
+        If VB.Left(cmbType_Sat.Text, 1) <> " " Then
             cmbType_Sat.SelectedIndex = cmbType_Sat.SelectedIndex + 1
         End If
 
         ' listSat and listFiles are parallel arrays; if no label matches, sChoice stays empty.
         For i = 0 To UBound(listFiles)
-            If listSat(i) = CStr(cmbType_Sat.Text) Then
-                sChoice = CStr(listFiles(i))
+            If listSat(i) = cmbType_Sat.Text Then
+                sChoice = listFiles(i)
                 Exit For
             End If
         Next i
