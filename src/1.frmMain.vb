@@ -130,7 +130,7 @@ Partial Friend Class frmMain
         Gl.glColor4f(1, 1, 1, 1.0)
         ' Display list 1 is called twice, once for the Earth and once, scaled up, for the cloud
         ' mask.
-        Gl.glCallList(1)                                'planet display
+        Gl.glCallList(glSphere)                                'planet display
  
         'we place the clouds if required
         If (Clouds) Then
@@ -144,7 +144,7 @@ Partial Friend Class frmMain
             ' The scale stays in force until the pop, so with clouds on, the pole line drawn next
             ' is also enlarged (±1.5 becomes ±1.515).
             Gl.glScaled(1.01, 1.01, 1.01)                   'slightly more voluminous
-            Gl.glCallList(1)                                'projection of the mask
+            Gl.glCallList(glSphere)                                'projection of the mask
             Gl.glBlendFunc(Gl.GL_SRC_ALPHA, Gl.GL_ONE_MINUS_SRC_ALPHA) 'normal order
 
         End If
@@ -297,7 +297,7 @@ Partial Friend Class frmMain
 
                 Gl.glTranslated(0.0, 0.0, 1.0)
 
-                Gl.glCallList(2)                                          'display
+                Gl.glCallList(glStation)                                          'display
 
                 Gl.glPopMatrix()
 

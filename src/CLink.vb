@@ -163,7 +163,7 @@ Class CLink
                      End With
                      loss_tot = Me.radome * Me.polarization * Me.addLoss
                      '
-                     trans_pow_per_dataT = Me.transPower * Me.transLineLoss * G_trans * Me.lossFS(Me.ISLdist(time)) * G_rcv / 1.379E-23 / Me.recvSysTemp / Me.dataRate * basMath.from_dB(Me.atmoLoss)
+                     trans_pow_per_dataT = Me.transPower * Me.transLineLoss * G_trans * Me.lossFS(Me.ISLdist(time)) * G_rcv / K_BOLTZMANN / Me.recvSysTemp / Me.dataRate * basMath.from_dB(Me.atmoLoss)
                      Ptrans_W = trans_pow_per_dataT * loss_tot
               Else
                      r_Sta = 1000.0 * Me.sat.getRadius
@@ -216,10 +216,10 @@ Class CLink
                      ElseIf Me.optNoise = "manual" Then
                             T_Sys_R = Me.recvSysTemp
                      End If
-                     Ptrans_W = Pdr_W / T_Sys_R / 1.379E-23 / Me.dataRate
+                     Ptrans_W = Pdr_W / T_Sys_R / K_BOLTZMANN / Me.dataRate
               End If
 
-              ' budget_dB is the received power over 1.379E-23 × system temperature × data rate,
+              ' budget_dB is the received power over K_BOLTZMANN × system temperature × data rate,
               ' in dB. margin_dB subtracts the required minDigSigStrength, e.g. 12.5 − 9.6 = 2.9
               ' dB. SNR multiplies dataRate back in and stays linear.
               budget_dB = basMath.to_dB(Ptrans_W)
@@ -381,7 +381,7 @@ Class CLink
                             '
                             Me.bitErrorRate = 0.0
                             ' homodyne PSK at strength 10 gives 1·e^−20 ≈ 2.06e-9.
-                            Me.bitErrorRate = fac(0) * (2.718281828 ^ (-fac(1) * Me.minDigSigStrength))
+                            Me.bitErrorRate = fac(0) * (E ^ (-fac(1) * Me.minDigSigStrength))
                      Else
                             ' Any method other than 0 only shows a message; bitErrorRate is left
                             ' unchanged.

@@ -122,11 +122,11 @@ Module basCoordinateSystems
 			'using asymptotic expansions of Geodetic functions when latitude -> +/- 90 deg
 			'(lng does not change the position of a point placed in a pole)
 			If zgr > 0 Then
-				alt = zgr - 6356.7523
+				alt = zgr - POLARRADIUS
 				lat = (3.14159265358979 / 2)
 			End If
 			If zgr < 0 Then
-				alt = (-zgr) - 6356.7523
+				alt = (-zgr) - POLARRADIUS
 				lat = (-3.14159265358979 / 2)
 			End If
 		Else

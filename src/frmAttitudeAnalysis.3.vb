@@ -36,7 +36,7 @@ Partial Friend Class frmAttitudeAnalysis
             noVisibility = False
             currentpos = CalculateAxis(counter)
             Select Case targetType
-                Case 0
+                Case TargetSatellite
                     position_SAT = SATELLITES(intSelectedSat).getCOSVectToSat(currentpos, counter, SATELLITES(intTargetSat).satid)
                     With position_SAT
                         position_SUN.SetCoords(.Z, .X, .Y)
@@ -44,7 +44,7 @@ Partial Friend Class frmAttitudeAnalysis
                     azimuth = Atan(position_SUN.Y, position_SUN.X) * 57.29577951308238
                     elevation = (90 - Atan(Sqrt(position_SUN.X ^ 2 + position_SUN.Y ^ 2), position_SUN.Z) * 57.29577951308238)
                     If chkVisibility.CheckState Then If Not SATELLITES(intSelectedSat).canSatSeePos(SATELLITES(intTargetSat).getPos(counter), counter) Then noVisibility = True
-                Case 1
+                Case TargetStation
                     position_SAT = SATELLITES(intSelectedSat).getCOSCoords(currentpos, counter, STATIONS(intSelectedSta).getPos(counter))
                     With position_SAT
                         position_ROT.SetCoords(.Z, .X, .Y)
@@ -52,14 +52,14 @@ Partial Friend Class frmAttitudeAnalysis
                     azimuth = Atan(position_ROT.Y, position_ROT.X) * 57.29577951308238
                     elevation = (90 - Atan(Sqrt(position_ROT.X ^ 2 + position_ROT.Y ^ 2), position_ROT.Z) * 57.29577951308238)
                     If chkVisibility.CheckState Then If Not SATELLITES(intSelectedSat).canSatSeePos(STATIONS(intSelectedSta).getPos(counter), counter) Then noVisibility = True
-                Case 2
+                Case TargetEarth
                     position_SAT = SATELLITES(intSelectedSat).getCOSCoords(currentpos, counter, position_EARTH)
                     With position_SAT
                         position_ROT.SetCoords(.Z, .X, .Y)
                     End With
                     azimuth = Atan(position_ROT.Y, position_ROT.X) * 57.29577951308238
                     elevation = (90 - Atan(Sqrt(position_ROT.X ^ 2 + position_ROT.Y ^ 2), position_ROT.Z) * 57.29577951308238)
-                Case 3
+                Case TargetMoon
                     position = New CVector
                     Update_Moon(counter, position)
                     position_SAT = SATELLITES(intSelectedSat).getCOSCoords(currentpos, counter, position)
@@ -69,7 +69,7 @@ Partial Friend Class frmAttitudeAnalysis
                     azimuth = Atan(position_ROT.Y, position_ROT.X) * 57.29577951308238
                     elevation = (90 - Atan(Sqrt(position_ROT.X ^ 2 + position_ROT.Y ^ 2), position_ROT.Z) * 57.29577951308238)
                     If chkVisibility.CheckState Then If Not SATELLITES(intSelectedSat).canSatSeePos(position, counter) Then noVisibility = True
-                Case 4
+                Case TargetSun
                     position = New CVector
                     Update_Sun(counter, position)
                     position_SAT = SATELLITES(intSelectedSat).getCOSCoords(currentpos, counter, position)
@@ -79,7 +79,7 @@ Partial Friend Class frmAttitudeAnalysis
                     azimuth = Atan(position_ROT.Y, position_ROT.X) * 57.29577951308238
                     elevation = (90 - Atan(Sqrt(position_ROT.X ^ 2 + position_ROT.Y ^ 2), position_ROT.Z) * 57.29577951308238)
                     If chkVisibility.CheckState Then If Not SATELLITES(intSelectedSat).canSatSeePos(position, counter) Then noVisibility = True
-                Case 5
+                Case SatelliteX
                     position = SATELLITES(intSelectedSat).getX(counter).Sum(SATELLITES(intSelectedSat).getPos(counter))
                     position_SAT = SATELLITES(intSelectedSat).getCOSCoords(currentpos, counter, position)
                     With position_SAT
@@ -87,7 +87,7 @@ Partial Friend Class frmAttitudeAnalysis
                     End With
                     azimuth = Atan(position_ROT.Y, position_ROT.X) * 57.29577951308238
                     elevation = (90 - Atan(Sqrt(position_ROT.X ^ 2 + position_ROT.Y ^ 2), position_ROT.Z) * 57.29577951308238)
-                Case 6
+                Case SatelliteY
                     position = SATELLITES(intSelectedSat).getY(counter).Sum(SATELLITES(intSelectedSat).getPos(counter))
                     position_SAT = SATELLITES(intSelectedSat).getCOSCoords(currentpos, counter, position)
                     With position_SAT
@@ -95,7 +95,7 @@ Partial Friend Class frmAttitudeAnalysis
                     End With
                     azimuth = Atan(position_ROT.Y, position_ROT.X) * 57.29577951308238
                     elevation = (90 - Atan(Sqrt(position_ROT.X ^ 2 + position_ROT.Y ^ 2), position_ROT.Z) * 57.29577951308238)
-                Case 7
+                Case SatelliteZ
                     position = SATELLITES(intSelectedSat).getZ(counter).Sum(SATELLITES(intSelectedSat).getPos(counter))
                     position_SAT = SATELLITES(intSelectedSat).getCOSCoords(currentpos, counter, position)
                     With position_SAT

@@ -292,10 +292,10 @@ Partial Friend Class frmAttitudeAnalysis
     End Sub
 #End Region
     Private Sub cmdSatPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSatPresto.Click
-        createReportPrestoPlot(0)
+        createReportPrestoPlot(TargetSatellite)
     End Sub
     Private Sub cmdStaPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStaPresto.Click
-        createReportPrestoPlot(1)
+        createReportPrestoPlot(TargetStation)
     End Sub
     Private Sub cmdOtherPresto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOtherPresto.Click
         Dim tmpStr As String
@@ -303,22 +303,22 @@ Partial Friend Class frmAttitudeAnalysis
         tmpStr = Me.cmbOther.Text
 
         If tmpStr = "earth" Then
-            createReportPrestoPlot(2)
+            createReportPrestoPlot(TargetEarth)
 
         ElseIf tmpStr = "moon" Then
-            createReportPrestoPlot(3)
+            createReportPrestoPlot(TargetMoon)
 
         ElseIf tmpStr = "sun" Then
-            createReportPrestoPlot(4)
+            createReportPrestoPlot(TargetSun)
 
         ElseIf tmpStr = "satellite x" Then
-            createReportPrestoPlot(5)
+            createReportPrestoPlot(SatelliteX)
 
         ElseIf tmpStr = "satellite y" Then
-            createReportPrestoPlot(6)
+            createReportPrestoPlot(SatelliteY)
 
         ElseIf tmpStr = "satellite z" Then
-            createReportPrestoPlot(7)
+            createReportPrestoPlot(SatelliteZ)
 
         End If
     End Sub

@@ -129,9 +129,9 @@ Partial Friend Class frmISLink
 			End Select
 			
 			' Gain is stored linear and shown in dB.
-			Me.txtTAgain.Text = nice(to_dB(.gain), 6)
-			Me.txtTAdia.Text = nice(.diameter, 4)
-			Me.txtTAabw.Text = nice(.ang3dB, 5)
+			Me.txtTAgain.Text = nice(to_dB(.gain), nice_dB)
+			Me.txtTAdia.Text = nice(.diameter, niceAntMeter)
+			Me.txtTAabw.Text = nice(.ang3dB, niceAngle)
 			' For a helix, the efficiency field shows the length in metres, matching the label
 			' change above.
 			If .antTypeID = eAntennaType.Ant_Helix Then
@@ -139,7 +139,7 @@ Partial Friend Class frmISLink
 			Else
 				' Efficiency is stored as a fraction and shown as a percent, for example 0.55
 				' shows as 55.
-				Me.txtTAeff.Text = nice(.efficiency * 100, 3)
+				Me.txtTAeff.Text = nice(.efficiency * 100, nicePercent)
 			End If
 			
 		End With 'ITRGCISL.transAntenna
@@ -151,15 +151,15 @@ Partial Friend Class frmISLink
 			' the link.
 			tmpTransEIRP = .transLineLoss * .transPower * .transAntenna.gain
 			
-			txtTpower_W.Text = nice(.transPower, 4)
-			txtTpower_dB.Text = nice(to_dB(.transPower), 6)
+			txtTpower_W.Text = nice(.transPower, niceWatt)
+			txtTpower_dB.Text = nice(to_dB(.transPower), nice_dB)
 			
 			' Line loss is stored as the fraction of power passed on, for example 0.9 shows as
 			' 90%.
-			txtTLline_perc.Text = nice(.transLineLoss * 100, 3)
-			txtTLline_dB.Text = nice(to_dB(.transLineLoss), 6)
+			txtTLline_perc.Text = nice(.transLineLoss * 100, nicePercent)
+			txtTLline_dB.Text = nice(to_dB(.transLineLoss), nice_dB)
 			
-			txtTOeirp.Text = nice(to_dB(tmpTransEIRP), 6)
+			txtTOeirp.Text = nice(to_dB(tmpTransEIRP), nice_dB)
 			txtTconst.Text = nice(.tOpticNiaConst, 3)
 		End With 'ITRGCISL
 		
@@ -257,12 +257,12 @@ Partial Friend Class frmISLink
 					.ang3dB = get_Ang3dB(.kappa, CISL.frequency, .diameter, .helixLen, Me.cmbRAtype.Text)
 			End Select
 			
-			Me.txtRAdia.Text = nice(.diameter, 4)
-			Me.txtRAeff.Text = nice(.efficiency * 100, 3)
-			Me.txtRAgain.Text = nice(to_dB(.gain), 6)
-			Me.txtRAabw.Text = nice(.ang3dB, 5)
-			Me.txtRLtmpa_K.Text = nice(.baseTemperature, 4)
-			Me.txtRLtmpa_NF.Text = nice(to_NoiseFigure(.baseTemperature), 3)
+			Me.txtRAdia.Text = nice(.diameter, niceAntMeter)
+			Me.txtRAeff.Text = nice(.efficiency * 100, nicePercent)
+			Me.txtRAgain.Text = nice(to_dB(.gain), nice_dB)
+			Me.txtRAabw.Text = nice(.ang3dB, niceAngle)
+			Me.txtRLtmpa_K.Text = nice(.baseTemperature, niceKelvin)
+			Me.txtRLtmpa_NF.Text = nice(to_NoiseFigure(.baseTemperature), niceNF)
 			
 		End With 'ITRGCISL.recvAntenna
 		
@@ -275,7 +275,7 @@ Partial Friend Class frmISLink
 				' recomputed on every update.
 				.rOpticDetRes = detectorResponsivity(.rOpticQeff, CISL.frequency)
 				txtRDresp_A_W.Text = nice(.rOpticDetRes, 3)
-				txtRDresp_dB.Text = nice(to_dB(.rOpticDetRes), 6)
+				txtRDresp_dB.Text = nice(to_dB(.rOpticDetRes), nice_dB)
 			End If
 			
 			' The temperature is reset to its base value first, so the system temperature is
@@ -284,16 +284,16 @@ Partial Friend Class frmISLink
 			.recvAntenna.temperature = .recvAntenna.baseTemperature
 			Call .calcRecvSysTemp()
 			
-			txtRLline_perc.Text = nice(.recvLineLoss * 100, 3)
-			txtRLline_dB.Text = nice(to_dB(.recvLineLoss), 6)
+			txtRLline_perc.Text = nice(.recvLineLoss * 100, nicePercent)
+			txtRLline_dB.Text = nice(to_dB(.recvLineLoss), nice_dB)
 			
 			'// Receiver
-			txtRLtmpr_K.Text = nice(.recvTemp, 4)
-			txtRLtmpr_NF.Text = nice(to_NoiseFigure(.recvTemp), 3)
+			txtRLtmpr_K.Text = nice(.recvTemp, niceKelvin)
+			txtRLtmpr_NF.Text = nice(to_NoiseFigure(.recvTemp), niceNF)
 			
 			'// SYstem
-			txtROtsys_K.Text = nice(.recvSysTemp, 4)
-			txtROtsys_NF.Text = nice(to_NoiseFigure(.recvSysTemp), 3)
+			txtROtsys_K.Text = nice(.recvSysTemp, niceKelvin)
+			txtROtsys_NF.Text = nice(to_NoiseFigure(.recvSysTemp), niceNF)
 		End With
 		
 		' While blnFormUpdate is True, the change and validating handlers exit early, so the combo
@@ -505,7 +505,7 @@ Partial Friend Class frmISLink
 		With txtLPCfreq
 			If IsNumeric(.Text) Then
 				'/// Set the wave length
-				If nice(to_Frequency(CISL.wavelength) / dividerFreq, 6) = .Text Then Exit Sub 'to handle the rounding issue in wavelength calculation, reject if it equals what you'd get
+				If nice(to_Frequency(CISL.wavelength) / dividerFreq, niceFreq) = .Text Then Exit Sub 'to handle the rounding issue in wavelength calculation, reject if it equals what you'd get
 				tmpDbl = CDbl(.Text) * dividerFreq
 				' The frequency is clamped to rngFreq. If the clamped value equals the current
 				' one, nothing is updated.
@@ -548,7 +548,7 @@ Partial Friend Class frmISLink
 		With txtLPCwave
 			If IsNumeric(.Text) Then
 				'/// Set the frequency
-				If nice(CISL.wavelength * dividerWave, 6) = .Text Then Exit Sub 'to handle the rounding issue in wavelength calculation, reject if it equals what you'd get
+				If nice(CISL.wavelength * dividerWave, niceWave) = .Text Then Exit Sub 'to handle the rounding issue in wavelength calculation, reject if it equals what you'd get
 				' Wavelength is limited only indirectly, through the clamp on the frequency it
 				' implies.
 				tmpDbl = to_Frequency(CDbl(.Text) / dividerWave)

@@ -434,17 +434,17 @@ Partial Friend Class frmISLink
             txtLPname.Text = .name
             ' Frequency is shown in GHz or THz, e.g. 2E9 Hz / 1E9 = 2 GHz, or 3.535E14 Hz / 1E12 =
             ' 353.5 THz; wavelength is scaled to mm or nm.
-            txtLPCfreq.Text = nice(.frequency / dividerFreq, 6)
-            txtLPCwave.Text = nice(.wavelength * dividerWave, 6)
+            txtLPCfreq.Text = nice(.frequency / dividerFreq, niceFreq)
+            txtLPCwave.Text = nice(.wavelength * dividerWave, niceWave)
             txtLPCbw.Text = nice(.bandwidth, 0)
             txtLPCdrate.Text = nice(.dataRate, 0)
-            txtLPCspec.Text = nice(.specUtil, 2)
+            txtLPCspec.Text = nice(.specUtil, niceSpecUtil)
 
-            txtLPDMber.Text = nice(.bitErrorRate, 6)
+            txtLPDMber.Text = nice(.bitErrorRate, niceBER)
             txtLPDMmdssr.Text = nice(.minDigSigStrength, 6)
-            txtLPpolarizationLoss.Text = nice(to_dB(.polarization), 6)
-            txtLPradomeLoss.Text = nice(to_dB(.radome), 6)
-            txtLPaddLoss.Text = nice(to_dB(.addLoss), 6)
+            txtLPpolarizationLoss.Text = nice(to_dB(.polarization), nice_dB)
+            txtLPradomeLoss.Text = nice(to_dB(.radome), nice_dB)
+            txtLPaddLoss.Text = nice(to_dB(.addLoss), nice_dB)
 
             tmpDbl = .baseAtmoLoss
 

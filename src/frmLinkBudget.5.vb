@@ -357,7 +357,7 @@ error_handler:
                     '-- signal to noise and carrier to noise temperature --
                     tmpSigNoise = Link.SNR / Link.bandwidth
 
-                    tmpCarrierNoiseTemp = Link.SNR * 1.379E-23
+                    tmpCarrierNoiseTemp = Link.SNR * K_BOLTZMANN
 
                     With Report.txtReport
                         '-- next date visibility --
@@ -426,7 +426,7 @@ error_handler:
                 '-- signal to noise and carrier to noise temperature --
                 tmpSigNoise = Link.SNR / Link.bandwidth
 
-                tmpCarrierNoiseTemp = Link.SNR * 1.379E-23
+                tmpCarrierNoiseTemp = Link.SNR * K_BOLTZMANN
 
 
                 '-- last TiMEtick --

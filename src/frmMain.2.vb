@@ -18,7 +18,7 @@ Partial Friend Class frmMain
 
         Gl.glBindTexture(Gl.GL_TEXTURE_2D, 17)
         ' The star count is fixed here and is not read from the array.
-        For i = 0 To 4649
+        For i = 0 To NB_STARS - 1
             If (stars(i).Mg > 300) Then
                 ' Grey level falls linearly with Mg: Mg 300 gives 1.01, Mg 400 gives 0.84, and Mg
                 ' near 894 gives about 0.
@@ -182,7 +182,7 @@ Partial Friend Class frmMain
 
     Public Sub cmdPause_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPause.Click
         simloop = False
-        simulationState = 3
+        simulationState = PAUSE
         displayRefresh.Start()
 
     End Sub
@@ -289,13 +289,13 @@ Partial Friend Class frmMain
     Private Sub cmdReverse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReverse.Click
         ' If the loop is already running, only its direction changes.
         If simloop Then
-            simulationState = 2
+            simulationState = REVERSE
             Exit Sub
         End If
         ' The tick baseline is taken before the loop starts, so the first step measures time from
         ' this click.
         TickLast = basDeclaration.GetTickCount
-        simulationState = 2
+        simulationState = REVERSE
         simloop = True
         displayRefresh.Stop()
         simulationloop()
@@ -331,7 +331,7 @@ cmdSat_New_Click_Error:
 
     Public Sub cmdStop_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdStop.Click
         simloop = False
-        simulationState = 0
+        simulationState = RESET
         displayRefresh.Start()
         basProject.dblSimulationTime = basProject.dblSimulationStart
         Update_Frame()

@@ -275,7 +275,7 @@ Partial Friend Class frmMain
                         End If
                     End If
 
-                    If selectedView = 0 Then
+                    If selectedView = VIEW_2D Then
                         ' Tables are looked up by satellite id through getsat, not by loop
                         ' position. Ids must therefore be valid first indices of sngTrackTable.
                         If (getsat(intSatCnt).satBTrackSize <> 0) Or (getsat(intSatCnt).satFTrackSize <> 0) Then
@@ -306,7 +306,7 @@ Partial Friend Class frmMain
                             Next intStarID
                         End If
 
-                    ElseIf selectedView = 1 Then
+                    ElseIf selectedView = VIEW_3D Then
                         SatToBeUpdated = 0
                         dblPeriod = get_period(strOrbit) / 100 / 1440
                         ' 101 samples, each 1/100 of the period apart, cover one full orbit
@@ -348,13 +348,13 @@ Partial Friend Class frmMain
         Select Case selectedView
             ' View codes: 0 = 2D ground track, 1 = 3D orbit, 2 = ground station view, 3 = attitude
             ' sphere. Only 0 and 1 refill the track tables above.
-            Case 3
+            Case VIEW_ATTITUDE
                 attsph.Paint()
-            Case 0
+            Case VIEW_2D
                 Call gl_draw_2D()
-            Case 1
+            Case VIEW_3D
                 Call gl_draw_3D()
-            Case 2
+            Case VIEW_GROUND_STATION
                 gsv.Paint()
         End Select
 
@@ -365,7 +365,7 @@ Partial Friend Class frmMain
     End Sub
 
     Public Sub cmdOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOpen.Click
-        simulationState = 3
+        simulationState = PAUSE
 
         ' The prompt appears when either stations or orbits are loaded. Not (A And B) is true if
         ' at least one is non-Nothing.
@@ -563,7 +563,7 @@ Err_Renamed:
         Dim FileNameMeme As String
         FileNameMeme = ""
         On Error GoTo Err_Renamed
-        simulationState = 3
+        simulationState = PAUSE
         With dlgMainSave
             .OverwritePrompt = True
             .CheckPathExists = False

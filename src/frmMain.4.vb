@@ -88,7 +88,7 @@ Partial Friend Class frmMain
 		
 		'Constitution de la liste d'affichage du globe (1)
 		
-		Gl.glNewList(1, Gl.GL_COMPILE)
+		Gl.glNewList(glSphere, Gl.GL_COMPILE)
 		' m must stay a multiple of 4 so the latitude loop ends exactly at the poles. With 200 the
 		' step is 360/200 = 1.8 degrees, giving 200 x 100 = 20000 quads.
 		m = 200
@@ -122,7 +122,7 @@ Partial Friend Class frmMain
 		
 		'Constitution de la liste d'affichage de la petite sphère (2)
 		
-		Gl.glNewList(2, Gl.GL_COMPILE)
+		Gl.glNewList(glStation, Gl.GL_COMPILE)
 		
 		' With tri = 8 the step is 45 degrees. j only takes 0 and 1, so this list spans latitudes
 		' 0 to 90 degrees.

@@ -23,12 +23,12 @@ Partial Class frmMain
             ' 1 runs forward and 2 backward; any other value leaves the time where it is while the
             ' loop keeps turning.
             Select Case simulationState
-                Case 2
+                Case REVERSE
                     ' dblTimeStep is simulated days per real second: a 60 s step over 500 ms moves
                     ' 30 s, that is 0.000347 days.
                     dblSimulationTime = dblSimulationTime - (dblTimeStep * ticks / 1000)
                     Update_Frame()
-                Case 1
+                Case FORWARD
                     dblSimulationTime = dblSimulationTime + (dblTimeStep * ticks / 1000)
                     Update_Frame()
             End Select
@@ -111,7 +111,7 @@ Partial Class frmMain
         Dim Y As Single = Int(90.0# - e.Y * (180 / picMap.ClientRectangle.Height))
 
         Select Case selectedView
-            Case 1
+            Case VIEW_3D
 
                 If (MouseButton = 1) Then
 
@@ -124,11 +124,11 @@ Partial Class frmMain
 
                 End If
 
-            Case 3
+            Case VIEW_ATTITUDE
                 attsph.MouseDown(MouseButton, KeyPress, X, Y)
-            Case 2
+            Case VIEW_GROUND_STATION
                 gsv.MouseDown(MouseButton, KeyPress, X, Y)
-            Case 0
+            Case VIEW_2D
 
                 ' 162000 is 360² + 180², the largest squared distance on the map in degrees, so
                 ' any satellite will replace it.
@@ -211,7 +211,7 @@ Partial Class frmMain
 
         Select Case selectedView
 
-            Case 1
+            Case VIEW_3D
 
                 If (MouseButton = 1) Then
 
@@ -249,9 +249,9 @@ Partial Class frmMain
                 OeilX = CSng(distance_oeil * Math.Cos(phi) * Math.Cos(psi))
                 OeilY = CSng(distance_oeil * Math.Sin(phi))
                 OeilZ = CSng(distance_oeil * Math.Cos(phi) * Math.Sin(psi))
-            Case 3
+            Case VIEW_ATTITUDE
                 attsph.MouseMove(MouseButton, KeyPress, X, Y)
-            Case 2
+            Case VIEW_GROUND_STATION
                 gsv.MouseMove(MouseButton, KeyPress, X, Y)
                 ' The ground-station view is redrawn only while a button is held.
                 If MouseButton = 2 Or MouseButton = 1 Then
@@ -266,7 +266,7 @@ Partial Class frmMain
         Dim X As Single = Int(e.X * (360 / picMap.ClientRectangle.Width) - 180)
         Dim Y As Single = Int(90.0# - e.Y * (180 / picMap.ClientRectangle.Height))
 
-        If selectedView = 3 Then attsph.MouseUp(MouseButton, KeyPress, X, Y)
+        If selectedView = VIEW_ATTITUDE Then attsph.MouseUp(MouseButton, KeyPress, X, Y)
     End Sub
 
     Private Sub picMap_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picMap.Paint
@@ -279,13 +279,13 @@ Partial Class frmMain
 
             ' Gérer l'affichage de la vue
             Select Case (selectedView)
-                Case 3
+                Case VIEW_ATTITUDE
                     attsph.Paint()
-                Case 0
+                Case VIEW_2D
                     gl_draw_2D()
-                Case 1
+                Case VIEW_3D
                     gl_draw_3D()
-                Case 2
+                Case VIEW_GROUND_STATION
                     gsv.Paint()
             End Select
         End If
@@ -303,7 +303,7 @@ Partial Class frmMain
         ' CheckedChanged also fires for the button being unchecked; only the newly checked one
         ' acts.
         If sender.Checked Then
-            selectedView = 0
+            selectedView = VIEW_2D
 
             ' Demander un refresh de l'image
 
@@ -319,7 +319,7 @@ Partial Class frmMain
         If bInitialization Then Exit Sub
 
         If sender.Checked Then
-            selectedView = 1
+            selectedView = VIEW_3D
 
             Update_Frame()
             basGraphics.resizeGLWindow(picMap.Width, picMap.Height)
@@ -332,7 +332,7 @@ Partial Class frmMain
         If bInitialization Then Exit Sub
 
         If sender.Checked Then
-            selectedView = 2
+            selectedView = VIEW_GROUND_STATION
 
             Update_Frame()
             basGraphics.resizeGLWindow(picMap.Width, picMap.Height)
@@ -345,7 +345,7 @@ Partial Class frmMain
         If bInitialization Then Exit Sub
 
         If sender.Checked Then
-            selectedView = 3
+            selectedView = VIEW_ATTITUDE
 
             Update_Frame()
 
@@ -398,7 +398,7 @@ Partial Class frmMain
         dblSimulationTime = dblSimulationStart
 
         Update_Date(dblSimulationTime)
-        simulationState = 0
+        simulationState = RESET
 
     End Sub
 
@@ -436,10 +436,10 @@ Partial Class frmMain
         ' When the loop is already running, only the direction changes, so a second loop is never
         ' started.
         If simloop Then
-            simulationState = 1
+            simulationState = FORWARD
         Else
             TickLast = GetTickCount
-            simulationState = 1
+            simulationState = FORWARD
             simloop = True
             ' The timer is stopped so it does not draw as well as the loop.
             displayRefresh.Stop()
