@@ -19,7 +19,7 @@ Partial Friend Class frmMain
 
         Dim NbFace As Short
 
-        Dim SatName As Short
+        Dim satId As Short
         Dim i As Short
 
         ' This local shadows the form-level Link field and is only read here.
@@ -167,12 +167,12 @@ Partial Friend Class frmMain
         'we draw the satellites
         For i = 0 To lstSat.Items.Count - 1
 
-            SatName = SATELLITES(i).satid
+            satId = SATELLITES(i).satid
             ' satColor is packed as &HBBGGRR with red in the low byte. For example, &H00FF80 gives
             ' R 0.50, G 1.0, B 0.0.
-            falocolor(0) = (getsat(SatName).satColor And &HFFS) / &HFF
-            falocolor(1) = ((getsat(SatName).satColor \ &H100) And &HFFS) / &HFF
-            falocolor(2) = ((getsat(SatName).satColor \ &H10000) And &HFFS) / &HFF
+            falocolor(0) = (getsat(satId).satColor And &HFFS) / &HFF
+            falocolor(1) = ((getsat(satId).satColor \ &H100) And &HFFS) / &HFF
+            falocolor(2) = ((getsat(satId).satColor \ &H10000) And &HFFS) / &HFF
             falocolor(3) = 1.0F
 
             Gl.glMaterialfv(Gl.GL_FRONT, Gl.GL_DIFFUSE, falocolor(0))
@@ -180,7 +180,7 @@ Partial Friend Class frmMain
             Gl.glPushMatrix()
 
             ' sat position
-            Gl.glTranslated(getsat(SatName).getPos(dblSimulationTime).Y / 6378.137, getsat(SatName).getPos(dblSimulationTime).Z / 6378.137, getsat(SatName).getPos(dblSimulationTime).X / 6378.137)
+            Gl.glTranslated(getsat(satId).getPos(dblSimulationTime).Y / 6378.137, getsat(satId).getPos(dblSimulationTime).Z / 6378.137, getsat(satId).getPos(dblSimulationTime).X / 6378.137)
 
             'sat sizing
             Glu.gluSphere(myquad, 0.02 * distance_oeil / 5.0, 10, 10)
@@ -196,11 +196,11 @@ Partial Friend Class frmMain
 
         For i = 0 To lstSat.Items.Count - 1
 
-            SatName = SATELLITES(i).satid
+            satId = SATELLITES(i).satid
 
-            Gl.glColor3f((getsat(SatName).satColor And &HFFS) / &HFF, _
-                                  ((getsat(SatName).satColor \ &H100) And &HFFS) / &HFF, _
-                                  ((getsat(SatName).satColor \ &H10000) And &HFFS) / &HFF)
+            Gl.glColor3f((getsat(satId).satColor And &HFFS) / &HFF, _
+                                  ((getsat(satId).satColor \ &H100) And &HFFS) / &HFF, _
+                                  ((getsat(satId).satColor \ &H10000) And &HFFS) / &HFF)
 
             Gl.glPushMatrix()
 
@@ -212,9 +212,9 @@ Partial Friend Class frmMain
 
                 'reminder: in the table we find the position in J2000 and in Earth radii.
                 'in OpenGL, z is the pole so the other coordinates are inverted in y,z,x
-                Gl.glVertex3f(dblOrbitTable(SatName, NbFace).Y, _
-                                           dblOrbitTable(SatName, NbFace).Z, _
-                                           dblOrbitTable(SatName, NbFace).X)
+                Gl.glVertex3f(dblOrbitTable(satId, NbFace).Y, _
+                                           dblOrbitTable(satId, NbFace).Z, _
+                                           dblOrbitTable(satId, NbFace).X)
 
             Next NbFace
 

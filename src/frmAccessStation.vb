@@ -597,7 +597,7 @@ Friend Class frmAccessStation
         Dim Maneuver, Visibility As Boolean
         Dim AzElTopo As tAzEl
         Dim AzEl As tAzEl
-        Dim dblMeanDurationPercent As Short
+        Dim progressPercent As Short
         Dim SatFramesBis As tOrbit
         Dim dblSatStart, dblTimeStep As Double
         Dim SatToBeAnalyse, i_cons As Short
@@ -826,11 +826,11 @@ Friend Class frmAccessStation
 
 
                 'determine progression (in percentage) and display it
-                dblMeanDurationPercent = progress(dblVisibilityStart - dblReportStart, dblReportEnd - dblReportStart)
+                progressPercent = progress(dblVisibilityStart - dblReportStart, dblReportEnd - dblReportStart)
                 ' The bar and DoEvents only run when the percentage is a multiple of 5. DoEvents
                 ' is what lets a cmdStop click be processed inside this loop.
-                If (dblMeanDurationPercent Mod 5) = 0 Then
-                    ProgressBar1.Value = dblMeanDurationPercent
+                If (progressPercent Mod 5) = 0 Then
+                    ProgressBar1.Value = progressPercent
                     Application.DoEvents()
                 End If
                 ' A stop leaves the report as it stands, without the global statistics. The caller

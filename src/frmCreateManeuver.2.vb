@@ -64,31 +64,31 @@ Partial Friend Class frmCreateManeuver
 
 #Region "OK Button "
     Private Sub cmdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOk.Click
-        Dim Old_maneuverA As CManeuver
-        Dim Old_maneuverB As New CManeuver
-        Dim Old_orbitA As COrbit
-        Dim Old_orbitB As New COrbit
+        Dim newManeuverA As CManeuver
+        Dim newManeuverB As New CManeuver
+        Dim finalOrbit As COrbit
+        Dim transferOrbit As New COrbit
 
-        Old_maneuverA = New CManeuver
-        Old_orbitA = New COrbit
+        newManeuverA = New CManeuver
+        finalOrbit = New COrbit
 
-        Old_maneuverA.construct(sat, maneuver1.deltaV, maneuver1.time)
-        addManeuver(Old_maneuverA)
+        newManeuverA.construct(sat, maneuver1.deltaV, maneuver1.time)
+        addManeuver(newManeuverA)
         ' The second burn and the transfer orbit are added only in orbit mode and only for
         ' two-burn maneuvers. A delta-V entry or a plane change adds a single maneuver and orbit.
         If optOrbitvsV_0.Checked And Not (optNoncoplanar_0.Checked Or optNoncoplanar_1.Checked Or optNoncoplanar_2.Checked) Then
-            Old_maneuverB.construct(sat, maneuver2.deltaV, maneuver2.time)
-            addManeuver(Old_maneuverB)
+            newManeuverB.construct(sat, maneuver2.deltaV, maneuver2.time)
+            addManeuver(newManeuverB)
         End If
         ' The resulting orbit keeps the old orbit's bstar drag term, and each orbit gets its own
         ' ID from getNewOrbitID. The transfer orbit is added before the final one, because
         ' Last_Orbit takes the last added orbit whose epoch has passed.
         If optOrbitvsV_0.Checked And Not (optNoncoplanar_0.Checked Or optNoncoplanar_1.Checked Or optNoncoplanar_2.Checked) Then
-            Old_orbitB.construct(getNewOrbitID, sat, Transfer_Orbit.SemiMajor_Axis, Transfer_Orbit.Eccentricity, Transfer_Orbit.Inclination, Transfer_Orbit.Argument_Perigee, Transfer_Orbit.RAAN, Transfer_Orbit.Mean_Anomaly, Transfer_Orbit.epoch, "", 0, 0, Old_Orbit.bstar)
-            addOrbit(Old_orbitB)
+            transferOrbit.construct(getNewOrbitID, sat, Transfer_Orbit.SemiMajor_Axis, Transfer_Orbit.Eccentricity, Transfer_Orbit.Inclination, Transfer_Orbit.Argument_Perigee, Transfer_Orbit.RAAN, Transfer_Orbit.Mean_Anomaly, Transfer_Orbit.epoch, "", 0, 0, Old_Orbit.bstar)
+            addOrbit(transferOrbit)
         End If
-        Old_orbitA.construct(getNewOrbitID, sat, NewOrbit.SemiMajor_Axis, NewOrbit.Eccentricity, NewOrbit.Inclination, NewOrbit.Argument_Perigee, NewOrbit.RAAN, NewOrbit.Mean_Anomaly, NewOrbit.epoch, "", 0, 0, Old_Orbit.bstar)
-        addOrbit(Old_orbitA)
+        finalOrbit.construct(getNewOrbitID, sat, NewOrbit.SemiMajor_Axis, NewOrbit.Eccentricity, NewOrbit.Inclination, NewOrbit.Argument_Perigee, NewOrbit.RAAN, NewOrbit.Mean_Anomaly, NewOrbit.epoch, "", 0, 0, Old_Orbit.bstar)
+        addOrbit(finalOrbit)
         ' The maneuver list is refreshed before this window closes, so the new entries show at
         ' once.
         frmManeuver.ShowManeuvers(intSelectedSat)

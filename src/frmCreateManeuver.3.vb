@@ -451,24 +451,24 @@ Partial Class frmCreateManeuver
             optNoncoplanar_2.Checked = False
         End If
     End Sub
-    Private Sub txtOldA_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldA.KeyPress
+    Private Sub txtOldA_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldA.KeyPress
         ' Handles KeyPress despite the name. Only digits (codes 48–57), backspace (8) and '.' are
         ' accepted, so these fields take no minus sign or exponent.
         If (e.KeyChar < Chr(48) Or e.KeyChar > Chr(57)) And e.KeyChar <> Chr(8) And e.KeyChar <> "."c Then e.Handled = True
     End Sub
-    Private Sub txtOldE_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldE.KeyPress
+    Private Sub txtOldE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldE.KeyPress
         If (e.KeyChar < Chr(48) Or e.KeyChar > Chr(57)) And e.KeyChar <> Chr(8) And e.KeyChar <> "."c Then e.Handled = True
     End Sub
-    Private Sub txtOldW_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldW.KeyPress
+    Private Sub txtOldW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldW.KeyPress
         If (e.KeyChar < Chr(48) Or e.KeyChar > Chr(57)) And e.KeyChar <> Chr(8) And e.KeyChar <> "."c Then e.Handled = True
     End Sub
-    Private Sub txtOldI_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldI.KeyPress
+    Private Sub txtOldI_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldI.KeyPress
         If (e.KeyChar < Chr(48) Or e.KeyChar > Chr(57)) And e.KeyChar <> Chr(8) And e.KeyChar <> "."c Then e.Handled = True
     End Sub
-    Private Sub txtOldRAAN_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldRAAN.KeyPress
+    Private Sub txtOldRAAN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldRAAN.KeyPress
         If (e.KeyChar < Chr(48) Or e.KeyChar > Chr(57)) And e.KeyChar <> Chr(8) And e.KeyChar <> "."c Then e.Handled = True
     End Sub
-    Private Sub txtOldAnom_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldAnom.KeyPress
+    Private Sub txtOldAnom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOldAnom.KeyPress
         If (e.KeyChar < Chr(48) Or e.KeyChar > Chr(57)) And e.KeyChar <> Chr(8) And e.KeyChar <> "."c Then e.Handled = True
     End Sub
 

@@ -72,18 +72,18 @@ Friend Class frmReport
         Dim iPageIndex As Int32 = 0
         Dim yPos As Single = 0
         Dim linesPerPage As Single = 0
-        Dim topAbsis As Single = 50
-        Dim leftAbsis As Single = 80
+        Dim leftMargin As Single = 50
+        Dim topMargin As Single = 80
 
         iPageIndex = 0
         ' Lines that fit the margin height, e.g. 900 / 15 = 60.
         linesPerPage = ev.MarginBounds.Height / printFont.GetHeight(ev.Graphics)
         ' Header goes at y 50; body lines start at y 80, one font height apart.
-        ev.Graphics.DrawString("Page " & nbPage, printFont, System.Drawing.Brushes.Black, topAbsis, 50, New StringFormat())
+        ev.Graphics.DrawString("Page " & nbPage, printFont, System.Drawing.Brushes.Black, leftMargin, 50, New StringFormat())
         Dim line As String = streamToPrint.ReadLine
         Do While iPageIndex < linesPerPage And Not line Is Nothing
-            yPos = leftAbsis + (iPageIndex * printFont.GetHeight(ev.Graphics))
-            ev.Graphics.DrawString(line, printFont, System.Drawing.Brushes.Black, topAbsis, yPos, New StringFormat())
+            yPos = topMargin + (iPageIndex * printFont.GetHeight(ev.Graphics))
+            ev.Graphics.DrawString(line, printFont, System.Drawing.Brushes.Black, leftMargin, yPos, New StringFormat())
             iPageIndex += 1
             ' Read ahead only while another line fits on this page; the next page starts with its
             ' own ReadLine, so reading here at the page end would drop a line.

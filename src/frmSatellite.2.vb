@@ -9,7 +9,7 @@ Private Sub frmSatellite_Load(ByVal eventSender As System.Object, ByVal eventArg
 	''''''hinzugefügt------------------------------
     Dim i As Short
     Dim oSatellite As CSatelliteModel
-    Dim intLineCount As Integer
+    Dim fileNo As Integer
     Dim strLine As String
     Dim tUniTab1, tUniTab2 As tUniversalTime
 
@@ -20,8 +20,8 @@ Private Sub frmSatellite_Load(ByVal eventSender As System.Object, ByVal eventArg
 	ReDim listSat(40)
     bInitalized = False
     'open listfile
-    intLineCount = FreeFile()
-    FileOpen(intLineCount, My.Application.Info.DirectoryPath & "\Data\Norad\lst_norad.txt", OpenMode.Input)
+    fileNo = FreeFile()
+    FileOpen(fileNo, My.Application.Info.DirectoryPath & "\Data\Norad\lst_norad.txt", OpenMode.Input)
     i = 0
 
     Do
@@ -32,8 +32,8 @@ Private Sub frmSatellite_Load(ByVal eventSender As System.Object, ByVal eventArg
     i = 0
 
 
-    While Not EOF(intLineCount)
-        strLine = LineInput(intLineCount)
+    While Not EOF(fileNo)
+        strLine = LineInput(fileNo)
 
 
         cmbType_Sat.Items.Add(RTrim(Microsoft.VisualBasic.Left(strLine, 49)))
@@ -47,7 +47,7 @@ Private Sub frmSatellite_Load(ByVal eventSender As System.Object, ByVal eventArg
 
     End While
 
-    FileClose(intLineCount)
+    FileClose(fileNo)
 	'--------------------------------------------------------------
 
 	'Model----------------------------------------------------------

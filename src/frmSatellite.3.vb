@@ -401,7 +401,7 @@ Partial Friend Class frmSatellite
         Orbit.epoch = Convert_Gregorian_CNESJulian(UTeDate)
 	End Sub
 	Private Sub txtMu_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMu.Leave
-		Dim Etmp, Ee, inter, Mtmp, Emov As Double
+		Dim Etmp, meanAnomRad, inter, eccAnomRad, Emov As Double
         If IsNumeric(txtMu.Text) Then
             Emov = CDbl(txtMu.Text)
             Select Case cmbAnomaly.Text
@@ -423,20 +423,20 @@ Partial Friend Class frmSatellite
                     ' Uses the eccentricity held at this moment, so eccentricity must be set
                     ' before a true anomaly is entered.
                     Etmp = trueAnom_to_eccentricAnom(inter, Orbit.Eccentricity) * Deg_to_Rad ' E0 phase shift
-                    Ee = Etmp - (Orbit.Eccentricity) * Math.Sin(Etmp)
+                    meanAnomRad = Etmp - (Orbit.Eccentricity) * Math.Sin(Etmp)
                     ' Radians back to degrees. Orbit always stores the mean anomaly, while the box
                     ' keeps the value in the form chosen. For e = 0.1 and E = 90°: M = 1.5708 −
                     ' 0.1 = 1.4708 rad ≈ 84.27°.
-                    Orbit.Mean_Anomaly = Ee * 57.29577951308238
+                    Orbit.Mean_Anomaly = meanAnomRad * 57.29577951308238
                     txtMu.Text = Format(Emov, "#0.0000")
                 Case "Eccentric Anomaly"
                     If WithinLimits((cmbAnomaly.Text), Emov, -180, 360) = False Then
                         txtMu.Focus()
                         Exit Sub
                     End If
-                    Mtmp = (Emov) * 0.017453292519943278 ' Phip
-                    Ee = Mtmp - (Orbit.Eccentricity) * Math.Sin(Mtmp)
-                    Orbit.Mean_Anomaly = Ee * 57.29577951308238
+                    eccAnomRad = (Emov) * 0.017453292519943278 ' Phip
+                    meanAnomRad = eccAnomRad - (Orbit.Eccentricity) * Math.Sin(eccAnomRad)
+                    Orbit.Mean_Anomaly = meanAnomRad * 57.29577951308238
                     txtMu.Text = Format(Emov, "#0.0000")
             End Select
 

@@ -196,7 +196,7 @@ Partial Friend Class frmSatellite
         End If
     End Sub
 
-    Private Sub txtNoradEpoch_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtNoradEpoch.KeyPress
+    Private Sub txtNoradEpoch_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtNoradEpoch.KeyPress
         ' The filter works per keystroke. It allows digits, backspace (ChrW(8)), '.' and '-', and
         ' every other key is swallowed by Handled = True. It does not check where or how often '.'
         ' and '-' appear.
@@ -205,7 +205,7 @@ Partial Friend Class frmSatellite
         End If
     End Sub
 
-    Private Sub txtA_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtA.KeyPress
+    Private Sub txtA_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtA.KeyPress
         ' This is the same keystroke filter used on every element field. Change them together so
         ' the fields accept the same characters.
         If (eventArgs.KeyChar < "0"c Or eventArgs.KeyChar > "9"c) And Not (eventArgs.KeyChar = ChrW(8)) And Not (eventArgs.KeyChar = "."c) And Not (eventArgs.KeyChar = "-"c) Then
@@ -213,31 +213,31 @@ Partial Friend Class frmSatellite
         End If
     End Sub
 
-    Private Sub txtE_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtE.KeyPress
+    Private Sub txtE_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtE.KeyPress
         If (eventArgs.KeyChar < "0"c Or eventArgs.KeyChar > "9"c) And Not (eventArgs.KeyChar = ChrW(8)) And Not (eventArgs.KeyChar = "."c) And Not (eventArgs.KeyChar = "-"c) Then
             eventArgs.Handled = True
         End If
     End Sub
 
-    Private Sub txtI_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtI.KeyPress
+    Private Sub txtI_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtI.KeyPress
         If (eventArgs.KeyChar < "0"c Or eventArgs.KeyChar > "9"c) And Not (eventArgs.KeyChar = ChrW(8)) And Not (eventArgs.KeyChar = "."c) And Not (eventArgs.KeyChar = "-"c) Then
             eventArgs.Handled = True
         End If
     End Sub
 
-    Private Sub txtW_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtW.KeyPress
+    Private Sub txtW_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtW.KeyPress
         If (eventArgs.KeyChar < "0"c Or eventArgs.KeyChar > "9"c) And Not (eventArgs.KeyChar = ChrW(8)) And Not (eventArgs.KeyChar = "."c) And Not (eventArgs.KeyChar = "-"c) Then
             eventArgs.Handled = True
         End If
     End Sub
 
-    Private Sub txtRAAN_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtRAAN.KeyPress
+    Private Sub txtRAAN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtRAAN.KeyPress
         If (eventArgs.KeyChar < "0"c Or eventArgs.KeyChar > "9"c) And Not (eventArgs.KeyChar = ChrW(8)) And Not (eventArgs.KeyChar = "."c) And Not (eventArgs.KeyChar = "-"c) Then
             eventArgs.Handled = True
         End If
     End Sub
 
-    Private Sub txtMU_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtMu.KeyPress
+    Private Sub txtMU_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtMu.KeyPress
         If (eventArgs.KeyChar < "0"c Or eventArgs.KeyChar > "9"c) And Not (eventArgs.KeyChar = ChrW(8)) And Not (eventArgs.KeyChar = "."c) And Not (eventArgs.KeyChar = "-"c) Then
             eventArgs.Handled = True
         End If
