@@ -56,16 +56,7 @@ Partial Class frmLinkBudget
             'checkBoxes management for different link types
 			If Link.linkType = "ISL" Then
 				If Link.satsSharePosition Then
-					' Refreshes the info panels, combos and buttons for the new link, then exits
-					' before the check boxes, which keep the previous link's state.
 					Call notify("The satellites in the link you selected ('" & Link.name & "') have the same position." & vbCrLf & "Any link budget calculations are senseless with this setup!" & vbCrLf & "Please change the link setup.", "Message...", 0, MsgBoxStyle.Exclamation, False)
-					getInfosFromLink(Link)
-					IHM_refreshTransmitterInfos(EMETTEUR_NAME, EMETTEUR_TYPE, EMETTEUR_CONSTEL)
-					IHM_refreshReceiverInfos(RECEPTEUR_NAME, RECEPTEUR_TYPE, RECEPTEUR_CONSTEL)
-					IHM_majComboConstTrans(EMETTEUR_CONSTEL)
-					IHM_majComboConstRecv(RECEPTEUR_CONSTEL)
-					IHM_refreshBtnsConstFromTo(Link)
-					Exit Sub
 				End If
 				' Earth warmth loss keeps its check state here, while the other ISL options are
 				' reset to unchecked.
