@@ -12,7 +12,6 @@ Module basPointerTo
             lngBytes = lstrlenW(lngPtr) * 2
 
             If lngBytes Then
-                strString = Space(lngBytes)
                 strString = System.Runtime.InteropServices.Marshal.PtrToStringUni(New IntPtr(lngPtr), lngBytes \ 2)
                 ret = Replace(strString, Chr(0), "")
             End If
