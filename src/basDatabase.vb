@@ -162,6 +162,37 @@ Module basDatabase
             End While
             myOleDbDataReader.Close()
 
+            ' Stations come before satellites, whose attitude may point at one.
+            check = 5
+            tempstring = "SELECT * FROM GroundStations"
+            myOleDbCommand.CommandText = tempstring
+            myOleDbDataReader = myOleDbCommand.ExecuteReader
+
+            While myOleDbDataReader.Read()
+                tempStation = New CGroundstation
+                Dim Location As tLonLat
+                Dim staName As String
+                Dim staID As Short
+                Dim staMinElevation As Double
+                Dim staMaxElevation As Double
+                Dim staMaxRange As Double
+                Dim staColor As Integer
+                Dim staPlot As Boolean
+                Location.alt = CDbl(myOleDbDataReader.Item(0))
+                Location.lat = CDbl(myOleDbDataReader.Item(4))
+                Location.lon = CDbl(myOleDbDataReader.Item(5))
+                staName = CStr(myOleDbDataReader.Item(9))
+                staID = CShort(myOleDbDataReader.Item(3))
+                staMinElevation = CDbl(myOleDbDataReader.Item(8))
+                staMaxElevation = CDbl(myOleDbDataReader.Item(6))
+                staColor = CInt(myOleDbDataReader.Item(2))
+                staMaxRange = CDbl(myOleDbDataReader.Item(7))
+                staPlot = CBool(myOleDbDataReader.Item(1))
+                Call tempStation.construct(staName, staID, Location, staMinElevation, staMaxElevation, staColor, staMaxRange, staPlot)
+                Call addStation(tempStation)
+            End While
+            myOleDbDataReader.Close()
+
             ' Satellites come after constellations because getCon and addSat need the
             ' constellations already added.
             check = 3
@@ -220,38 +251,8 @@ Module basDatabase
                 dec1 = CDbl(myOleDbDataReader.Item(1))
                 ' Stored orbit IDs are not read. Each orbit gets a new ID from getNewOrbitID and
                 ' an empty coordinate-system string.
-                Call tempOrbit.construct(getNewOrbitID, tempSat, epoch, ecc, angPerigee, raan, bstar, dec2, meanAnomaly, "", inclin, semi, dec1)
+                Call tempOrbit.construct(getNewOrbitID, tempSat, semi, ecc, inclin, angPerigee, raan, meanAnomaly, epoch, "", dec1, dec2, bstar)
                 Call addOrbit(tempOrbit)
-            End While
-            myOleDbDataReader.Close()
-
-            check = 5
-            tempstring = "SELECT * FROM GroundStations"
-            myOleDbCommand.CommandText = tempstring
-            myOleDbDataReader = myOleDbCommand.ExecuteReader
-
-            While myOleDbDataReader.Read()
-                tempStation = New CGroundstation
-                Dim Location As tLonLat
-                Dim staName As String
-                Dim staID As Short
-                Dim staMinElevation As Double
-                Dim staMaxElevation As Double
-                Dim staMaxRange As Double
-                Dim staColor As Integer
-                Dim staPlot As Boolean
-                Location.alt = CDbl(myOleDbDataReader.Item(0))
-                Location.lat = CDbl(myOleDbDataReader.Item(4))
-                Location.lon = CDbl(myOleDbDataReader.Item(5))
-                staName = CStr(myOleDbDataReader.Item(9))
-                staID = CShort(myOleDbDataReader.Item(3))
-                staMinElevation = CDbl(myOleDbDataReader.Item(8))
-                staMaxElevation = CDbl(myOleDbDataReader.Item(6))
-                staColor = CInt(myOleDbDataReader.Item(2))
-                staMaxRange = CDbl(myOleDbDataReader.Item(7))
-                staPlot = CBool(myOleDbDataReader.Item(1))
-                Call tempStation.construct(staName, staID, Location, staMinElevation, staMaxElevation, staColor, staMaxRange, staPlot)
-                Call addStation(tempStation)
             End While
             myOleDbDataReader.Close()
 
@@ -278,7 +279,7 @@ Module basDatabase
                 tempLink.polarization = CDbl(myOleDbDataReader.Item(16))
                 tempLink.radome = CDbl(myOleDbDataReader.Item(17))
                 tempLink.addLoss = CDbl(myOleDbDataReader.Item(0))
-                tempLink.attLossTotal = CDbl(myOleDbDataReader.Item(1))
+                tempLink.attLossTotal = CDbl(myOleDbDataReader.Item(2))
                 tempLink.optattenuation = CStr(myOleDbDataReader.Item(14))
                 tempLink.weather = CStr(myOleDbDataReader.Item(28))
                 'maximum rain attenuation
@@ -355,8 +356,8 @@ Module basDatabase
                 tempAntenna.upOriginal.X = CDbl(myOleDbDataReader.Item(14))
                 tempAntenna.upOriginal.Y = CDbl(myOleDbDataReader.Item(15))
                 tempAntenna.upOriginal.Z = CDbl(myOleDbDataReader.Item(16))
-                tempAntenna.vertAngle = CDbl(myOleDbDataReader.Item(21))
-                tempAntenna.horAngle = CDbl(myOleDbDataReader.Item(20))
+                tempAntenna.maxRotVert = CDbl(myOleDbDataReader.Item(21))
+                tempAntenna.maxRotHor = CDbl(myOleDbDataReader.Item(20))
                 tempAntenna.rollAngle = CDbl(myOleDbDataReader.Item(13))
                 tempAntenna.vertAngle = CDbl(myOleDbDataReader.Item(9))
                 tempAntenna.horAngle = CDbl(myOleDbDataReader.Item(8))

@@ -288,9 +288,8 @@ Module basGraphics
 		'* is referenced when drawing the model.  We
 		'* need to redefine the size of this array.
 		If bitmapInfoHead.biBitCount < 24 Then
-			' The upper bound is biClrUsed, so biClrUsed + 1 four-byte entries are read. With
-			' biClrUsed = 0, one entry is still read.
-			ReDim paletteSize(bitmapInfoHead.biClrUsed)
+			' biClrUsed four-byte entries are read, or the full 2 ^ biBitCount when it is 0.
+			ReDim paletteSize(If(bitmapInfoHead.biClrUsed = 0, 1 << bitmapInfoHead.biBitCount, bitmapInfoHead.biClrUsed) - 1)
 			FileGet(Inc1, paletteSize)
 		End If
 		' True only when width and height are both powers of two from 2 to 2048. 512 × 256 gives
@@ -310,13 +309,25 @@ Module basGraphics
 		ipByte = bitmapInfoHead.biBitCount / (8)
 		' Determine the size of the bitmap data from the
 		' width, heigth, and bits per pixel
-		bitmapsize = bitmapInfoHead.biWidth * bitmapInfoHead.biHeight * ipByte
+		bitmapsize = bitmapInfoHead.biWidth * bitmapInfoHead.biHeight * bitmapInfoHead.biBitCount / 8
 		' Read in and store the bitmap image data
 		ReDim bitmapData(bitmapsize)
 		FileGet(Inc1, bitmapData, bitmapFileHead.bfOffBits + 1)
 		'...Close the bitmap file now that we have all the image data
 		FileClose(Inc1)
 		Inc1 = 0
+		' Palette pixels are looked up and uploaded as three bytes each, like 24-bit ones.
+		If bitmapInfoHead.biBitCount <= 8 Then
+			Dim bgr(bitmapInfoHead.biWidth * bitmapInfoHead.biHeight * 3) As Byte
+			Dim px, bit As Integer
+			For px = 0 To bitmapInfoHead.biWidth * bitmapInfoHead.biHeight - 1
+				bit = px * bitmapInfoHead.biBitCount
+				With paletteSize((bitmapData(bit \ 8) >> (8 - bitmapInfoHead.biBitCount - bit Mod 8)) And ((1 << bitmapInfoHead.biBitCount) - 1))
+					bgr(3 * px) = .rgbBlue : bgr(3 * px + 1) = .rgbGreen : bgr(3 * px + 2) = .rgbRed
+				End With
+			Next
+			bitmapData = bgr
+		End If
 
 		ReDim arg(1)
 
@@ -341,14 +352,14 @@ Module basGraphics
 		' data to the texture number
 		If CheckExtension("GL_ARB_texture_compression") Then
 			' GL_BGR_EXT with GL_UNSIGNED_BYTE reads width × height × 3 bytes in blue-green-red
-			' order, the order in which bitmap files store pixels.
+			' order, the order in which bitmap files store pixels; 32-bit files add an alpha byte.
 			glTexImage2D(GL_TEXTURE_2D, _
 			0, _
 			GL_COMPRESSED_RGB_ARB, _
 			bitmapInfoHead.biWidth, _
 			bitmapInfoHead.biHeight, _
 			0, _
-			GL_BGR_EXT, _
+			If(bitmapInfoHead.biBitCount = 32, GL_BGRA_EXT, GL_BGR_EXT), _
 			GL_UNSIGNED_BYTE, _
 			bitmapData)
 			'*********************************************************************
@@ -359,7 +370,7 @@ Module basGraphics
 			bitmapInfoHead.biWidth, _
 			bitmapInfoHead.biHeight, _
 			0, _
-			GL_BGR_EXT, _
+			If(bitmapInfoHead.biBitCount = 32, GL_BGRA_EXT, GL_BGR_EXT), _
 			GL_UNSIGNED_BYTE, _
 			bitmapData)
 		End If

@@ -139,7 +139,7 @@ Module basManeuver
     End Sub
 
     ''' <summary>
-    ''' Checks only when the departure velocity points outward and the arrival inward, the case
+    ''' Checks only when the departure velocity points inward and the arrival outward, the case
     ''' where periapsis is passed in between. Then periapsis a(1 - e) is found from energy and
     ''' angular momentum and compared with the equatorial radius in km.
     ''' </summary>
@@ -148,7 +148,7 @@ Module basManeuver
         Hit_Earth = False
         Const mu As Double = 398600.8
         Const Re As Double = 6378.137
-        If (rint.DotProduct(va) > 0) And (rtgt.DotProduct(vb) < 0) Then
+        If (rint.DotProduct(va) < 0) And (rtgt.DotProduct(vb) > 0) Then
             e = (va.DotProduct(va) / 2) - mu / rint.Length()
             az = -mu / (2 * e)
             hh = (rint.CrossProduct(va)).Length()

@@ -574,6 +574,8 @@ Module basOrbit
         'phase = 1 if above equator, -1 otherwise
         Kepler_to_PosVel(Orbit, CurPos, CurVel)
         PhaseCheck = Math.Sign(CurPos.Z)
+        ' An equatorial orbit stays at Z = 0, where every point is a node.
+        If PhaseCheck = 0 Then Return epoch
         '
         'step the time forward until CurPos.z changes sign
         Do

@@ -102,6 +102,8 @@ Module basRFLink
             ' The first line is a header of frequencies in GHz, 5 characters each, one every 6
             ' characters from column 7.
             X0 = Val(Mid(Line, 7, 5)) 'minimum is always 1 !
+            ' Below the first column the first two columns are used.
+            X1 = Val(Mid(Line, 13, 5))
             'Here the X1 integer is used to store the recno.
             i = 1
             ' When the loop ends, X0 is header column i-1 and X1 is header column i. Data rows use
@@ -306,7 +308,7 @@ Module basRFLink
 
             'calculate the distance d_e of the slant path traversing the rain zone
             'is there any satellite visibility ? then run the iteration
-            If elevation < 90 Then Theta_e = Math.Atan((h_eff - StatPosGeoc.alt) / (L_s * r))
+            If elevation < 90 Then Theta_e = Math.Atan((h_eff - StatPosGeoc.alt) / (L_s * r)) / 0.017453292519943278
             If elevation = 90 Then Theta_e = 90
             'now here we have a problem. Do we have to use the old elevation value,
             'or the corrected due to the spherical model of the earth ?

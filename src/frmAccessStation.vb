@@ -394,6 +394,7 @@ Friend Class frmAccessStation
         Dim dGreg As tUniversalTime
 
         If isTime(txtStartTime.Text) Then
+            If Not IsDate(txtStartDate.Text) Then Exit Sub
 
             Date_Start = CDate(txtStartDate.Text)
             Time_Start = TimeValue(txtStartTime.Text)
@@ -444,6 +445,7 @@ Friend Class frmAccessStation
         Dim dGreg As tUniversalTime
 
         If isTime(txtEndTime.Text) Then
+            If Not IsDate(txtEndDate.Text) Then Exit Sub
 
             Date_End = CDate(txtEndDate.Text)
             Time_End = TimeValue(txtEndTime.Text)

@@ -245,6 +245,7 @@ Partial Friend Class frmAttitudeAnalysis
         Dim dtmTime As Date
         Dim tUT As tUniversalTime
         If isTime(txtStartTime.Text) Then
+            If Not IsDate(txtStartDate.Text) Then Exit Sub
             dtmDate = CType(txtStartDate.Text, Date)
             dtmTime = TimeValue(txtStartTime.Text)
 
@@ -289,6 +290,7 @@ Partial Friend Class frmAttitudeAnalysis
         Dim dtmTime As Date
         Dim tUT As tUniversalTime
         If isTime(txtEndTime.Text) Then
+            If Not IsDate(txtEndDate.Text) Then Exit Sub
             dtmDate = CType(txtEndDate.Text, Date)
             dtmTime = TimeValue(txtEndTime.Text)
 

@@ -530,6 +530,7 @@ Friend Class frmEphemeris
         Dim dtCurrent_Time As Date
 
         If isTime(txtStartTime.Text) Then
+            If Not IsDate(txtStartDate.Text) Then Exit Sub
             dtCurrent_Date = txtStartDate.Text
             dtCurrent_Time = TimeValue(txtStartTime.Text)
             tCurrent_Date.wYear = Year(dtCurrent_Date)
@@ -582,6 +583,7 @@ Friend Class frmEphemeris
         Dim dtCurrent_Time As Date
 
         If isTime(txtEndTime.Text) Then
+            If Not IsDate(txtEndDate.Text) Then Exit Sub
             dtCurrent_Date = txtEndDate.Text
             dtCurrent_Time = TimeValue(txtEndTime.Text)
             tCurrent_Date.wYear = Year(dtCurrent_Date)

@@ -393,7 +393,7 @@ Partial Friend Class frmISLink
 			If Not blnIsModified Then
 				If Not askForSave("You haven't modified any of the link values.", "Save?") Then Exit Sub
 			End If
-			Me.linkCreateOrSave()
+			If Not Me.linkCreateOrSave() Then Exit Sub
 		End If
 		Me.formClose(True)
 	End Sub
@@ -403,8 +403,8 @@ Partial Friend Class frmISLink
 		If basLink.IsNew Then
 			If blnIsModified Then
 				If askForSave("You have modified some of the link values.", "Save?") Then
-					Call linkCreateOrSave()
-					Me.formClose(True)
+					If linkCreateOrSave() Then Me.formClose(True)
+					Exit Sub
 				End If
 			End If
 			' A new link registers antennas on both satellites under its id plus "t" and "r". They
@@ -561,6 +561,7 @@ Partial Friend Class frmISLink
 			End If
 		End With
 		'MODIFIED without message
+		If Not blnFormUpdate Then CISL.isAtmoPatternAvailable = False '/// Mark that the atmoPattern has to be (!ASAP) updated
 		updateLinkType()
 		Call updatePeers()
 		eventArgs.Cancel = Cancel

@@ -48,10 +48,10 @@ Partial Friend Class frmLinkBudget
         txtEndTime.Text = EndTime
 
         ' Calling the Leave handlers directly recomputes dblReportStart and dblReportEnd from the
-        ' restored text. Only the time handlers are called, so the date text is parsed but never
-        ' checked. A bad time shows the error box on every activation.
-        txtStartTime_Leave(txtStartTime, New System.EventArgs())
-        txtEndTime_Leave(txtEndTime, New System.EventArgs())
+        ' restored text. A bad time is left to its box's own Leave, since an error box here would
+        ' close, activate the form again and show once more.
+        If isTime(txtStartTime.Text) Then txtStartTime_Leave(txtStartTime, New System.EventArgs())
+        If isTime(txtEndTime.Text) Then txtEndTime_Leave(txtEndTime, New System.EventArgs())
 
     End Sub
 
@@ -144,17 +144,16 @@ Partial Friend Class frmLinkBudget
 
     End Sub
 
-    Function textBoxDateToSatOrbDate(ByRef textBoxDate As String, ByRef textBoxTime As String) As Short
+    Function textBoxDateToSatOrbDate(ByRef textBoxDate As String, ByRef textBoxTime As String) As Double
         Dim dtmGregDate As Date
         Dim dtmGregTime As Date
-        ' A return of -1 means the date text was not a date.
+        ' A return of -1 means the date or time text could not be read.
         textBoxDateToSatOrbDate = -1
         'Conversion du date 'date calendaire' en date Julienne du CNES
         Dim utDate As tUniversalTime
         'Conversion de la date de début de la période de report
-        If IsDate(textBoxDate) Then
+        If IsDate(textBoxDate) And isTime(textBoxTime) Then
             dtmGregDate = CDate(textBoxDate)
-            ' Only the date text is checked. TimeValue throws on a time it cannot parse.
             dtmGregTime = TimeValue(textBoxTime)
 
             utDate.wYear = Year(dtmGregDate)
@@ -206,6 +205,8 @@ Partial Friend Class frmLinkBudget
 
         'VÚrification de la date de fin de la période de report
         If isTime(txtEndTime.Text) Then
+            ' A bad date is left to the date box's own Leave.
+            If Not IsDate(txtEndDate.Text) Then Exit Sub
             'Conversion de la date en Julienne CNES
             dtmEndDate = CDate(txtEndDate.Text)
             dtmEndTime = TimeValue(txtEndTime.Text)
@@ -271,6 +272,8 @@ Partial Friend Class frmLinkBudget
 
 
         If isTime(txtStartTime.Text) Then
+            ' A bad date is left to the date box's own Leave.
+            If Not IsDate(txtStartDate.Text) Then Exit Sub
 
             'Conversion de la date en Julienne CNES
             dtmStartDate = CDate(txtStartDate.Text)

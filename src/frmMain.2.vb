@@ -461,6 +461,7 @@ cmdSat_New_Click_Error:
 frmMain_Load_Error:
 
         Debug.Assert(False)
+        Resume Next
 
 
     End Sub
@@ -489,6 +490,7 @@ frmMain_Load_Error:
 
             Case MsgBoxResult.Cancel
                 If wasonrun Then
+                    eventArgs.Cancel = True
                     simloop = True
                     simulationloop()
                 Else
@@ -758,7 +760,7 @@ frmMain_Load_Error:
         basSatellite.SatEvent.SatellitesChanged()
 
         ' The start is today at 00:00:00.
-        txt_date_debut.Value = CDate(Format(DateAndTime.Day(Now), "00") & "/" & Format(Month(Now), "00") & "/" & Format(Year(Now), "0000") & " " & Format(0, "00") & ":" & Format(0, "00") & ":" & Format(0, "00"))
+        txt_date_debut.Value = Date.ParseExact(Format(DateAndTime.Day(Now), "00") & "/" & Format(Month(Now), "00") & "/" & Format(Year(Now), "0000") & " " & Format(0, "00") & ":" & Format(0, "00") & ":" & Format(0, "00"), "dd/MM/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
 
         t.wYear = CShort(Year(txt_date_debut.Value))
         t.wMonth = CShort(Month(txt_date_debut.Value))

@@ -245,10 +245,10 @@ Partial Friend Class frmMain
                                 End If
                             Else
                                 'ISL
-                                blnEventVisibility = Link.ISLvisLossCombo(dblSimulationTime, False)
                                 ' The budget is skipped when both satellites share a position,
-                                ' where the range between them would be zero.
-                                If blnEventVisibility And Not Link.satsSharePosition Then Call Link.calcBudget(dblSimulationTime, strVisStatSta)
+                                ' where the range between them would be zero. blnEventVisibility
+                                ' stays the station's.
+                                If Link.ISLvisLossCombo(dblSimulationTime, False) And Not Link.satsSharePosition Then Call Link.calcBudget(dblSimulationTime, strVisStatSta)
                             End If
 
                         Next j
@@ -454,12 +454,12 @@ Err_Renamed:
             Me.Text = "SatOrb 2012 -  " & sProjectName
 
             Call Convert_CNESJulian_Gregorian(dblSimulationStart, [When])
-            txt_date_debut.Value = CDate(Format([When].wDay, "00") & "/" & _
+            txt_date_debut.Value = Date.ParseExact(Format([When].wDay, "00") & "/" & _
                                                 Format([When].wMonth, "00") & "/" & _
                                                 Format([When].wYear, "0000") & " " & _
                                                 Format([When].wHour, "00") & ":" & _
                                                 Format([When].wMinute, "00") & ":" & _
-                                                Format([When].wSecond, "00"))
+                                                Format([When].wSecond, "00"), "dd/MM/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
 
             ' The first entry of each collection becomes the working selection. A Nothing first
             ' entry means the collection is empty.

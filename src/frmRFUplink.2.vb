@@ -474,6 +474,38 @@ Partial Friend Class frmRFUplink
         End With
 
 
+        ' The beamwidth is set before the noise temperature and the depointing loss, which read it.
+        If cmbSatAnt.Text = "Dipole 1/2 Wave" Or cmbSatAnt.Text = "Vertical Whip 1/4 Wave" Then
+
+            lblPhi_3dB_R_Units.Text = "° x 360°"
+            '---eqn 12-20, Spreng---
+            txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
+        ElseIf cmbSatAnt.Text = "Patch" Then
+
+            lblPhi_3dB_R_Units.Text = "deg"
+            txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
+
+        ElseIf cmbSatAnt.Text = "Yagi" Then
+
+            lblPhi_3dB_R_Units.Text = "deg"
+            txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
+
+        ElseIf cmbSatAnt.Text = "Manual" Then
+
+            lblPhi_3dB_R_Units.Text = "deg"
+            txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
+        Else
+
+            lblPhi_3dB_R_Units.Text = "deg"
+
+            ' Only parabolic, horn, helix and any unmatched type text get a computed beamwidth.
+            ' The other types keep the stored ang3dB.
+            Link.recvAntenna.ang3dB = get_Ang3dB(kappa_Ant_R, Link.frequency, D_Ant_R, L_Helix_R, cmbSatAnt.Text)
+
+            txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
+        End If
+
+
         'Receive antenna noise temperature
         If optNTemp = "auto" Then
             ' Sat_Orbit is refreshed only in the auto attenuation branch above. When attenuation
@@ -738,37 +770,6 @@ Partial Friend Class frmRFUplink
             End If
 
         End With
-
-
-        If cmbSatAnt.Text = "Dipole 1/2 Wave" Or cmbSatAnt.Text = "Vertical Whip 1/4 Wave" Then
-
-            lblPhi_3dB_R_Units.Text = "° x 360°"
-            '---eqn 12-20, Spreng---
-            txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
-        ElseIf cmbSatAnt.Text = "Patch" Then
-
-            lblPhi_3dB_R_Units.Text = "deg"
-            txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
-
-        ElseIf cmbSatAnt.Text = "Yagi" Then
-
-            lblPhi_3dB_R_Units.Text = "deg"
-            txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
-
-        ElseIf cmbSatAnt.Text = "Manual" Then
-
-            lblPhi_3dB_R_Units.Text = "deg"
-            txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
-        Else
-
-            lblPhi_3dB_R_Units.Text = "deg"
-
-            ' Only parabolic, horn, helix and any unmatched type text get a computed beamwidth.
-            ' The other types keep the stored ang3dB.
-            Link.recvAntenna.ang3dB = get_Ang3dB(kappa_Ant_R, Link.frequency, D_Ant_R, L_Helix_R, cmbSatAnt.Text)
-
-            txtPhi_3dB_R.Text = VB.Format(Link.recvAntenna.ang3dB, "0.00")
-        End If
 
 
         If cmbSatAnt.Text = "Circular Parabolic" Or cmbSatAnt.Text = "Horn" Or cmbSatAnt.Text = "Helix" Then

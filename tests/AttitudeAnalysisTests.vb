@@ -49,7 +49,7 @@ Public Class AttitudeAnalysisTests
         Dim ahead = NewSatellite("AHEAD", 20)
         Dim sat = NewSatellite("ANALYSED", 0)
         Try
-            RunAttitudeAnalysis("cmdSatReport")
+            TestRunner.LeaveTimeBesideBadDate(RunAttitudeAnalysis("cmdSatReport"))
             Dim report = Application.OpenForms.OfType(Of frmReport)().Single()
             TestRunner.Check(report.Text = "ANALYSED to AHEAD satellite - Attitude Analysis Report", "caption: " & report.Text)
             Dim rows = report.txtReport.Lines.Where(Function(l) l.Split(vbTab).Length = 3 And Not l.StartsWith("Time")).ToList()

@@ -42,5 +42,15 @@ Public Class DataFilesTests
         TestRunner.Check(Math.Abs(get_specAtt(10000000000.0, 10) + 0.2199) < 0.0005, "rain " & get_specAtt(10000000000.0, 10))
         Dim t As Double = get_TempSky(11000000000.0, 90)
         TestRunner.Check(t > 5 And t < 8, "sky temperature " & t)
+        ' At 10 deg from the equator, under rain up to 5360 m, the rain path is the horizontal
+        ' extent cut by the reduction factor r: d_e = L_s·r / cos(10 deg).
+        Dim link As New CLink, sta As New CGroundstation, el As Double = 10
+        link.Sta = sta : link.frequency = 10000000000.0 : link.rainGamma = get_specAtt(link.frequency, 10)
+        Dim rad As Double = el * Math.PI / 180, g As Double = -link.rainGamma
+        Dim ls As Double = 5360 / Math.Tan(rad)
+        Dim r As Double = 1 / (1 + 0.78 * Math.Sqrt(ls * g * 1000000.0 / link.frequency) - 0.38 * (1 - Math.Exp(-0.002 * ls)))
+        Dim de As Double = ls * r / Math.Cos(rad)
+        Dim y As Double = 1 + Math.Sqrt(Math.Sin(rad)) * (31 * (1 - Math.Exp(-el / 37)) * Math.Sqrt(de * g * 1.0E+15 / link.frequency ^ 2) - 0.45)
+        TestRunner.Check(r < 1 And Math.Abs(to_dB(get_l_Rain(link, el)) + g * de / y / 1000) < 0.00001, "rain loss " & to_dB(get_l_Rain(link, el)) & " dB")
     End Sub
 End Class

@@ -44,6 +44,7 @@ Public Class EphemerisAccessTests
         Next
         TestRunner.Check(g.chrGraph.ChartAreas("ChartArea1").AxisX.CustomLabels.Count > 0 And g.Visible, "graph not shown with time labels")
         g.Close()
+        TestRunner.LeaveTimeBesideBadDate(eph)
         eph.Close()
         removeSatellite(sat.satid)
     End Sub
@@ -127,6 +128,7 @@ Public Class EphemerisAccessTests
         Dim elevations = g.chrGraph.Series("Serie2").Points.Where(Function(p) Not p.IsEmpty).Select(Function(p) p.YValues(0)).ToList()
         TestRunner.Check(elevations.Count > 14 * 70 And elevations.Min() >= 4.9 And elevations.Max() > 80, elevations.Count & " points, " & elevations.Min() & " to " & elevations.Max())
         g.Close()
+        TestRunner.LeaveTimeBesideBadDate(acc)
         acc.Close()
 
         Dim frm = Satorb2012.My.MyProject.Forms.frmNewConstellation

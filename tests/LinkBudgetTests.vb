@@ -96,6 +96,13 @@ Public Class LinkBudgetTests
         TestRunner.Check(nextRow IsNot Nothing AndAlso CDbl(nextRow.Split(New Char() {" "c, vbTab}, StringSplitOptions.RemoveEmptyEntries)(4)) > 0, "Doppler after the maneuver: " & nextRow & " in " & turned.Length & " rows")
         TestRunner.Check(turned.Length <= rows.Length + 2, turned.Length & " rows, " & rows.Length & " without the maneuver")
         rep.Close()
+        ' A bad time box is left to its own Leave when the form is activated, or each error box
+        ' would activate it again.
+        frm.txtStartTime.Text = "bad"
+        frm.GetType().GetMethod("frmLinkBudget_Activated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {frm, EventArgs.Empty})
+        TestRunner.Check(TestRunner.Messages.Count = 0, "activated with a bad time: " & String.Join(" | ", TestRunner.Messages))
+        frm.txtStartTime.Text = "00:00:00"
+        TestRunner.LeaveTimeBesideBadDate(frm)
         frm.Close()
         removeLink(link.id)
         removeStation(sta.staid)

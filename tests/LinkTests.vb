@@ -120,6 +120,11 @@ Public Class LinkTests
         TestRunner.Check(d > 0 And eta > 0 And ul.imgSatAntType.Image IsNot Nothing, "horn preset " & d & " m, " & eta)
         TestRunner.Check(Near(ul.txtG_R.Text, 10 * Math.Log10(eta * (Math.PI * d * f / C) ^ 2), 0.002), "horn gain " & ul.txtG_R.Text)
         TestRunner.Check(Near(ul.txtPhi_3dB_R.Text, 1.25 * C / f * 180 / Math.PI / d, 0.01), "horn beamwidth " & ul.txtPhi_3dB_R.Text)
+        ' A 2 cm horn is wider than the Earth seen from 700 km, 2·asin(Re/r), so it sees 290 K on that share only.
+        ul.txtD_Ant_R.Text = "0.02"
+        Handler(ul, "txtD_Ant_R_Leave", EventArgs.Empty)
+        Dim earth As Double = 2 * Math.Asin(6378.137 / 7078.137) * 180 / Math.PI
+        TestRunner.Check(Near(ul.txtT_Ant.Text, earth / CDbl(ul.txtPhi_3dB_R.Text) * 290, 0.01), "antenna temperature " & ul.txtT_Ant.Text & " for " & ul.txtPhi_3dB_R.Text)
         ul.btnOK.PerformClick()
         Application.OpenForms.OfType(Of frmMount)().Last().OK.PerformClick()
         ul.btnOK.PerformClick()
@@ -173,8 +178,24 @@ Public Class LinkTests
         isl.cmbRAtype.SelectedItem = "Yagi"
         TestRunner.Check(isl.txtTAgain.Text = "10" And isl.txtTAabw.Text = "50", "transmitter " & isl.txtTAgain.Text & " dB, " & isl.txtTAabw.Text)
         TestRunner.Check(isl.txtRAgain.Text = "10" And isl.txtRAabw.Text = "50", "receiver " & isl.txtRAgain.Text & " dB, " & isl.txtRAabw.Text)
+        ' A new wavelength gives the frequency and calls for a new atmosphere pattern.
+        Dim cisl As CLink = isl.GetType().GetField("CISL", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(isl)
+        cisl.isAtmoPatternAvailable = True
+        isl.txtLPCwave.Text = "50"
+        Handler(isl, "txtLPCwave_Validating", New System.ComponentModel.CancelEventArgs())
+        TestRunner.Check(Near(isl.txtLPCfreq.Text, C / 0.05 / 1000000000.0, 0.001) And Not cisl.isAtmoPatternAvailable, "frequency " & isl.txtLPCfreq.Text & ", pattern kept " & cisl.isAtmoPatternAvailable)
+        ' OK, with Cancel at the attitude reminder, keeps the editor open.
+        isl.cmbOK.PerformClick()
+        TestRunner.Check(isl.Visible And Not LINKS.Any(Function(l) l IsNot Nothing AndAlso l.LinkName = "YagiISL_ISL"), "closed after the reminder")
         isl.cmbCancel.PerformClick()
         TestRunner.Check(Not LINKS.Any(Function(l) l IsNot Nothing AndAlso l.LinkName = "YagiISL_ISL"), "added on Cancel")
+        ' Cancel, then Yes to saving: the saved link keeps its antennas on both satellites.
+        isl = OpenEditor(Of frmISLink)("SavedISL", Function(rf) rf.optLinkType_ISL)
+        isl.cmbTAtype.SelectedItem = "Yagi"
+        Answering(DialogResult.Yes, Sub() isl.cmbCancel.PerformClick())
+        Dim link As CLink = LINKS.First(Function(l) l IsNot Nothing AndAlso l.LinkName = "SavedISL_ISL")
+        Dim mounted = Function(sat As CSatellite, ant As CAntenna) Enumerable.Range(1, sat.getAntennaCount()).Any(Function(i) sat.getAntenna(CShort(i)) Is ant)
+        TestRunner.Check(mounted(link.sat, link.transAntenna) And mounted(link.Sat2, link.recvAntenna) And Not isl.Visible, "antennas of the saved link removed")
     End Sub
 
     ''' <summary>

@@ -156,6 +156,10 @@ Public Class ManeuverTests
             TestRunner.Check(Math.Abs(man.deltaV.Length - 2 * v * Math.Sin(0.75 * Math.PI / 180)) < 0.0001, "inclination burn")
             TestRunner.Check(Math.Abs(target.Inclination - 30) < 0.01 And Math.Abs(target.SemiMajor_Axis - 7000) < 1, m & ": inclination " & target.Inclination)
         Next
+        ' From the equator, where every point is a node, 0 to 10 deg costs 2v sin(5 deg).
+        Dim flat As tOrbit = Circular(7000, 0, 0, 0), tilted As tOrbit = Circular(7000, 10, 0, 0), burn As tManeuver
+        inclination_only(flat, tilted, burn)
+        TestRunner.Check(Math.Abs(burn.deltaV.Length - 2 * v * Math.Sin(5 * Math.PI / 180)) < 0.0001 And Math.Abs(tilted.Inclination - 10) < 0.01, "from the equator: " & tilted.Inclination)
         For Each d As Double In {10, -10}
             Dim old As tOrbit = Circular(7000, 28.5, 20, 0), target As tOrbit = Circular(7000, 28.5, 20 + d, 0), man As tManeuver
             RAAN_only(old, target, man)
@@ -164,13 +168,25 @@ Public Class ManeuverTests
         Next
     End Sub
 
-    ''' <summary>Lambert from 7000 km (30 deg past the node) to 8000 km ends on the target orbit.</summary>
+    ''' <summary>
+    ''' Lambert from 7000 km (30 deg past the node) to 8000 km ends on the target orbit. A transfer
+    ''' that leaves inbound and arrives outbound passes its periapsis, which lies inside the Earth
+    ''' at 6000 km.
+    ''' </summary>
     Public Sub LambertEndsOnTarget()
         TestRunner.StartProgram()
         Dim old As tOrbit = Circular(7000, 28.5, 0, 30), target As tOrbit = Circular(8000, 28.5, 0, 0), transfer As tOrbit
         Dim m1, m2 As tManeuver
         Lambert(old, target, transfer, m1, m2)
         TestRunner.Check(Math.Abs(target.SemiMajor_Axis - 8000) < 5 And target.Eccentricity < 0.001, "final orbit")
+        ' Periapsis 6000 km and apoapsis 8000 km: from 90 deg before periapsis to 90 deg after it.
+        Dim p As Double = 7000 * (1 - (1 / 7) ^ 2), s As Double = Math.Sqrt(MU / p)
+        Dim vec = Function(x As Double, y As Double)
+                      Dim r As New CVector
+                      r.SetCoords(x, y, 0)
+                      Return r
+                  End Function
+        TestRunner.Check(Hit_Earth(vec(0, -p), vec(0, p), vec(s, s / 7), vec(-s, s / 7)), "periapsis inside the Earth")
     End Sub
 
     ''' <summary>

@@ -73,16 +73,26 @@ Public Class ProjectTests
         TestRunner.StartProgram()
         Dim main = Satorb2012.My.MyProject.Forms.frmMain
         main.NewProject()
+        dblSimulationStart = (New Date(2026, 3, 25, 12, 0, 0) - New Date(1950, 1, 1)).TotalDays
         BuildProject()
         Dim first As String = Path.Combine(Path.GetTempPath(), "RoundTrip.xml")
         Dim second As String = Path.Combine(Path.GetTempPath(), "RoundTrip2.xml")
         ' what cmdSave_Click does once its dialog returns OK
         sProjectName = extractProjectName(first)
         saveDatabase(first)
-        main.NewProject()
-        ' what cmdOpen_Click does once its dialog returns OK
-        main.filename = first
-        main.OpenProject(False)
+        ' New and Open under a month-first culture read their dates day first, as they are written.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            main.NewProject()
+            TestRunner.Check(main.txt_date_debut.Value = Date.Today, "New starts on " & main.txt_date_debut.Value)
+            ' what cmdOpen_Click does once its dialog returns OK
+            main.filename = first
+            main.OpenProject(False)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        TestRunner.Check(main.txt_date_debut.Value = New Date(2026, 3, 25, 12, 0, 0), "opened start " & main.txt_date_debut.Value)
         TestRunner.Check(TestRunner.Messages.Count = 0, "message shown: " & String.Join(" | ", TestRunner.Messages))
         TestRunner.Check(UBound(SATELLITES) = 1 And UBound(ORBITS) = 1 And UBound(STATIONS) = 0 And UBound(CONSTELLATIONS) = 0 And UBound(LINKS) = 1 And UBound(MANEUVERS) = 0, "counts")
         TestRunner.Check(SATELLITES(0).satCons Is CONSTELLATIONS(0) And CONSTELLATIONS(0).getSats.Length = 1, "constellation member")
@@ -148,7 +158,7 @@ Public Class ProjectTests
         TestRunner.Check(Not IO.File.ReadAllText(dir & "proj2.xml").Contains("RoundSat1"), "not saved to the last file")
     End Sub
 
-    ''' <summary>Quit asks to save first; Cancel keeps the main window open.</summary>
+    ''' <summary>Quit asks to save first; Cancel keeps the main window open, also while the simulation runs.</summary>
     Public Sub QuitAsksToSaveAndCancelKeepsTheWindow()
         TestRunner.StartProgram()
         Dim main = Satorb2012.My.MyProject.Forms.frmMain
@@ -156,5 +166,19 @@ Public Class ProjectTests
         TestRunner.Check(TestRunner.Messages.Count = 1, "prompts: " & String.Join(" | ", TestRunner.Messages))
         TestRunner.Check(TestRunner.Messages(0).Contains("Do you want to save it first?"), "prompt: " & TestRunner.Messages(0))
         TestRunner.Check(main.Visible And Not main.IsDisposed, "main window closed")
+        ' Quit while running, then pause the simulation that Cancel runs on.
+        Dim quit As New Timer With {.Interval = 200}, pause As New Timer With {.Interval = 800}
+        AddHandler quit.Tick, Sub()
+                                  quit.Stop()
+                                  main.cmdQuit_Click(main.cmdQuit, EventArgs.Empty)
+                              End Sub
+        AddHandler pause.Tick, Sub()
+                                   pause.Stop()
+                                   main.cmdPause_Click(main.cmdPause, EventArgs.Empty)
+                               End Sub
+        quit.Start()
+        pause.Start()
+        Invoke("cmdFwd_Click")
+        TestRunner.Check(TestRunner.Messages.Count = 2 And main.Visible And Not main.IsDisposed, "main window closed while running")
     End Sub
 End Class

@@ -98,6 +98,21 @@ Public Class SimulationTests
         main.optSatDisplay_2.Checked = True
         TestRunner.Check(main.txtDynDisplSat.Text.StartsWith("Longitude " & Format(g.lon, "#0.0") & "°" & vbCrLf & "Latitude  " & Format(g.lat, "#0.0") & "°" & vbCrLf & "Altitude  " & Format(g.alt, "#0.0")), "lon/lat/alt: " & main.txtDynDisplSat.Text)
         main.optSatDisplay_0.Checked = True
+        ' The station under the satellite sees it, whatever an inter-satellite link to the far
+        ' side of the Earth finds.
+        Dim sta As New CGroundstation, far As New CSatellite, orb As New COrbit, isl As New CLink
+        sta.construct("SimSta", getNewStaID(), g, 5, 90, 0, 3000, True)
+        addStation(sta)
+        far.construct("FarSat", getNewSatID(), Nothing, "Kepler", 0, 0, 0, False)
+        orb.construct(getNewOrbitID(), far, 7000.5, 0.001, 51.5, 0, 0, 180, dblSimulationStart, "", 0, 0, 0)
+        addSatellite(far)
+        addOrbit(orb)
+        isl.id = getNewLinkID() : isl.name = "FarISL" : isl.linkType = "ISL" : isl.sat = sat : isl.Sat2 = far
+        addLink(isl)
+        intSelectedSat = sat.satid
+        intSelectedSta = sta.staid
+        main.Update_Frame()
+        TestRunner.Check(main.txtDynDisplaySta.Text.StartsWith("SimSat visible"), "station: " & main.txtDynDisplaySta.Text)
         main.NewProject()
     End Sub
 End Class

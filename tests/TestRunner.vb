@@ -56,6 +56,19 @@ Public Module TestRunner
         Pump(200)
     End Sub
 
+    ''' <summary>Leaving either time box of a period while its date box holds bad text shows no error box.</summary>
+    Public Sub LeaveTimeBesideBadDate(ByVal frm As Form)
+        Dim shown As Integer = Messages.Count
+        For Each period As String In {"Start", "End"}
+            Dim dateBox As Control = frm.Controls.Find("txt" & period & "Date", True)(0)
+            Dim kept As String = dateBox.Text
+            dateBox.Text = "bad"
+            frm.GetType().GetMethod("txt" & period & "Time_Leave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {frm, EventArgs.Empty})
+            dateBox.Text = kept
+        Next
+        Check(Messages.Count = shown, frm.Name & ": " & String.Join(" | ", Messages))
+    End Sub
+
     ''' <summary>Lets the forms handle their pending messages for ms milliseconds.</summary>
     Public Sub Pump(ByVal ms As Integer)
         Dim watch As Stopwatch = Stopwatch.StartNew()
