@@ -262,7 +262,6 @@ Module basGraphics
 		Dim bitmapData() As Byte
 		Dim paletteSize As RGBQUAD()
 		Dim arg() As Object
-		Dim ipByte As Short
 		Dim Inc1 As Short
 		Dim bitmapsize As Integer
 		Dim bitmapHas8bitColor As Boolean
@@ -305,8 +304,6 @@ Module basGraphics
 			Case Else
 				bitmapHas8bitColor = False
 		End Select
-		' Save the bytes per pixel as a short
-		ipByte = bitmapInfoHead.biBitCount / (8)
 		' Determine the size of the bitmap data from the
 		' width, heigth, and bits per pixel
 		bitmapsize = bitmapInfoHead.biWidth * bitmapInfoHead.biHeight * bitmapInfoHead.biBitCount / 8
