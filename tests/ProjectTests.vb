@@ -104,6 +104,17 @@ Public Class ProjectTests
         saveDatabase(second)
         TestRunner.Check(File.ReadAllText(first) = File.ReadAllText(second), "second save differs from the first")
         main.NewProject()
+        ' A file with a bad number in an orbit says which section is corrupted, and keeps none of it.
+        Dim doc As New Xml.XmlDocument
+        doc.Load(first)
+        doc.DocumentElement.GetElementsByTagName("Orbits")(0).ChildNodes(0).ChildNodes(0).Attributes("altitude").Value = "high"
+        doc.Save(second)
+        TestRunner.FileAnswer = second
+        main.cmdOpen_Click(main.cmdOpen, EventArgs.Empty)
+        TestRunner.Check(TestRunner.Messages.Exists(Function(m) m.Contains("An error with the orbits has occured.")), "messages: " & String.Join(" | ", TestRunner.Messages))
+        TestRunner.Check(SATELLITES(0) Is Nothing And main.lstSat.Items.Count = 0, "satellites kept without their orbits")
+        main.cmdOneFwd.PerformClick()
+        main.NewProject()
     End Sub
 
     ''' <summary>New asks to save a project that is not new, then starts an empty one, stepping 60 s as its step box shows.</summary>
