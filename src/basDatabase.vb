@@ -387,8 +387,8 @@ OpenErr:
             Case 7
                 tempMessage = "An error with the accessories has occured. A new project will be started."
         End Select
-        ' Entities added before the failing stage are dropped, as in loadDatabaseXML.
-        Call init()
+        ' Entities added before the failing stage are dropped with the new project.
+        Call frmMain.NewProject()
         basProject.IsNew = True
         MessageBox.Show(tempMessage, "File corrupted !", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
@@ -720,7 +720,7 @@ OpenErr:
             ' XmlDocument.Load throws for malformed XML while i is still 0. A missing section, node
             ' or attribute, a failed conversion, or the Err.Raise for an orbit without a satellite
             ' is caught at the stage reached, and i names that section in the message. What was read
-            ' before it is dropped, so no satellite is left without its orbit.
+            ' before it is dropped with the new project, so no satellite is left without its orbit.
             tempMessage = Nothing
             Select Case i
                 Case 0, 1
@@ -740,7 +740,7 @@ OpenErr:
                 Case 8
                     tempMessage = "An error with the maneuvers has occured. A new project will be started."
             End Select
-            Call init()
+            Call frmMain.NewProject()
             basProject.IsNew = True
             MessageBox.Show(tempMessage, "File corrupted !", MessageBoxButtons.OK, MessageBoxIcon.Error)
 

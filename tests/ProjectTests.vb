@@ -113,7 +113,9 @@ Public Class ProjectTests
         main.cmdOpen_Click(main.cmdOpen, EventArgs.Empty)
         TestRunner.Check(TestRunner.Messages.Exists(Function(m) m.Contains("An error with the orbits has occured.")), "messages: " & String.Join(" | ", TestRunner.Messages))
         TestRunner.Check(SATELLITES(0) Is Nothing And main.lstSat.Items.Count = 0, "satellites kept without their orbits")
+        Dim shown As String = main.lblDate.Text
         main.cmdOneFwd.PerformClick()
+        TestRunner.Check(main.lblDate.Text <> shown, "a step after it redraws nothing")
         main.NewProject()
     End Sub
 
